@@ -1,0 +1,57 @@
+Partial Class MaliyetForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents MGridToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents Ekle_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Sil_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Undo_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents Kur1Label As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents Kur2Label As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RefreshLoad_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents IsTanım As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IscıBRM As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents MoveUp_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MoveDown_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Save_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MGrid1 As System.Windows.Forms.DataGridView
+    Friend WithEvents FullMoveUp_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents FullMoveDown_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DeleteAll_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SelRel_But1 As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents SelBrm_But1 As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents Select_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Selection_Combo1 As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Sum_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SortAZ_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SortZA_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SelSorter As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents FillerMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FillUp_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents FillDown_But1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MGridToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents LabelSatir1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents MGrid2ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents Save_But2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Ekle_But2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Selection_Combo2 As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents Select_But2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Sum_But2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Sil_But2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DeleteAll_But2 As System.Windows.Forms.ToolStripButton
+End Class
