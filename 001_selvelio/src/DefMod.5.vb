@@ -223,11 +223,11 @@ Partial Public Module DefMod
                                     MyMallArray(MyMallArrayCount).wIDName = "Sarfiyat Malzemeleri"
                                     MyMallArray(MyMallArrayCount).IDName = "Çimento"
                                     MyMallArray(MyMallArrayCount).IsTanim = MyMallArray(MyMallArrayCount).Auto_IsTanim
-                                    MyMallArray(MyMallArrayCount).Miktar = .Tuglasi(j).CimentoDeger() * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
+                                    MyMallArray(MyMallArrayCount).Miktar = .Tuglasi(j).CimentoDeger * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
                                     MyMallArray(MyMallArrayCount).Birim = "m3"
                                     MyMallArrayCount += 1
                                 Else
-                                    MyMallArray(Mevcut_MiktarPointer).Miktar += .Tuglasi(j).CimentoDeger() * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
+                                    MyMallArray(Mevcut_MiktarPointer).Miktar += .Tuglasi(j).CimentoDeger * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
                                 End If
                                 Mevcut_MiktarPointer = ExistInMyMal(MyMallArray, "Kaba Kum", "Sarfiyat Malzemeleri", "kg", "")
                                 If Mevcut_MiktarPointer = -1 Then
@@ -235,11 +235,11 @@ Partial Public Module DefMod
                                     MyMallArray(MyMallArrayCount).wIDName = "Sarfiyat Malzemeleri"
                                     MyMallArray(MyMallArrayCount).IDName = "Kaba Kum"
                                     MyMallArray(MyMallArrayCount).IsTanim = MyMallArray(MyMallArrayCount).Auto_IsTanim
-                                    MyMallArray(MyMallArrayCount).Miktar = .Tuglasi(j).KumDeger() * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
+                                    MyMallArray(MyMallArrayCount).Miktar = .Tuglasi(j).KumDeger * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
                                     MyMallArray(MyMallArrayCount).Birim = "kg"
                                     MyMallArrayCount += 1
                                 Else
-                                    MyMallArray(Mevcut_MiktarPointer).Miktar += .Tuglasi(j).KumDeger() * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
+                                    MyMallArray(Mevcut_MiktarPointer).Miktar += .Tuglasi(j).KumDeger * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
                                 End If
                                 Mevcut_MiktarPointer = ExistInMyMal(MyMallArray, "Su", "Sarfiyat Malzemeleri", "litre", "")
                                 If Mevcut_MiktarPointer = -1 Then
@@ -247,11 +247,11 @@ Partial Public Module DefMod
                                     MyMallArray(MyMallArrayCount).wIDName = "Sarfiyat Malzemeleri"
                                     MyMallArray(MyMallArrayCount).IDName = "Su"
                                     MyMallArray(MyMallArrayCount).IsTanim = MyMallArray(MyMallArrayCount).Auto_IsTanim
-                                    MyMallArray(MyMallArrayCount).Miktar = .Tuglasi(j).SuDeger() * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
+                                    MyMallArray(MyMallArrayCount).Miktar = .Tuglasi(j).SuDeger * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
                                     MyMallArray(MyMallArrayCount).Birim = "litre"
                                     MyMallArrayCount += 1
                                 Else
-                                    MyMallArray(Mevcut_MiktarPointer).Miktar += .Tuglasi(j).SuDeger() * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
+                                    MyMallArray(Mevcut_MiktarPointer).Miktar += .Tuglasi(j).SuDeger * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
                                 End If
                                 Mevcut_MiktarPointer = ExistInMyMal(MyMallArray, "Tuğla", "Sarfiyat Malzemeleri", "adet", "")
                                 If Mevcut_MiktarPointer = -1 Then
@@ -259,11 +259,11 @@ Partial Public Module DefMod
                                     MyMallArray(MyMallArrayCount).wIDName = "Sarfiyat Malzemeleri"
                                     MyMallArray(MyMallArrayCount).IDName = "Tuğla"
                                     MyMallArray(MyMallArrayCount).IsTanim = MyMallArray(MyMallArrayCount).Auto_IsTanim
-                                    MyMallArray(MyMallArrayCount).Miktar = .Tuglasi(j).Adet() * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
+                                    MyMallArray(MyMallArrayCount).Miktar = .Tuglasi(j).Adet * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
                                     MyMallArray(MyMallArrayCount).Birim = "adet"
                                     MyMallArrayCount += 1
                                 Else
-                                    MyMallArray(Mevcut_MiktarPointer).Miktar += .Tuglasi(j).Adet() * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
+                                    MyMallArray(Mevcut_MiktarPointer).Miktar += .Tuglasi(j).Adet * ScaleFactor * Dairesi(GenArrayCount).ScaleFactor
                                 End If
                             Next j
 

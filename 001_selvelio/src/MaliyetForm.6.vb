@@ -3,8 +3,8 @@ Option Explicit On
 Imports System
 Imports System.Windows.Forms
 
-Imports DefMod.MaliyetSatiriType
-Imports ProjeFunc
+Imports selvelio.DefMod.MaliyetSatiriType
+Imports selvelio.ProjeFunc
 
 Partial Public Class MaliyetForm
     Inherits System.Windows.Forms.Form

@@ -1,0 +1,4 @@
+Public Structure CalcItemType
+    Public Name As String
+    Public Value As String
+End Structure
