@@ -1427,7 +1427,7 @@ Module DBFunctions
     Sub AddTuglaTip(ByVal Cins As String, ByVal En As Single, ByVal Boy As Single, ByVal Yukseklik As Single)
         Try
             Dim cn As New OleDb.OleDbConnection(MyDB1Conn)
-            With New OleDb.OleDbCommand("INSERT INTO Tuglalar (Cins, En, Boy, Yukseklik) VALUES (?, " & En & ", " & Boy & ", " & Yukseklik & ")", cn)
+            With New OleDb.OleDbCommand("INSERT INTO Tuglalar (Cins, En, Boy, Yukseklik) VALUES (?, " & Str(En) & ", " & Str(Boy) & ", " & Str(Yukseklik) & ")", cn)
                 .Parameters.AddWithValue("?", If(Cins, ""))
                 cn.Open()
                 .ExecuteNonQuery()

@@ -1,0 +1,51 @@
+Imports System.Drawing
+Imports System.IO
+
+' Each test starts on a fresh Database1.mdb made from Database1.sql (the build copies it beside the tests) at the file
+' MyDB1Conn names; under xunit that is the shadow-copy folder of selvelio.exe.
+<Collection("Database1")>
+Public Class DatabaseTests
+    Public Sub New()
+        Dim db = CStr(MyDB1Conn).Substring(CStr(MyDB1Conn).IndexOf("Data Source=") + 12).Replace("\", "/")
+        File.Delete(db)
+        Dim sql = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database1.sql")
+        Using p = Process.Start(New ProcessStartInfo("sqlite3", """" & db & """ "".read '" & sql & "'""") With {.UseShellExecute = False})
+            p.WaitForExit()
+            Assert.Equal(0, p.ExitCode)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Companies_SaveThenLoad_ReplacesRowsAndStoresNothingAsEmpty()
+        MyCompanies = {New Companies("Yılmaz İnşaat Ş.") With {.Adress = "İzmir", .VergiNo = 1234567890, .Tel = "0232", .Fax = "0233", .Web = "w.com", .EMail = "a@w.com"},
+                       New Companies("B")}
+        DB_Save()
+        MyCompanies = Nothing
+        DB_Load()
+
+        Assert.Equal(2, MyCompanies.Length)
+        With MyCompanies(0)
+            Assert.Equal({"Yılmaz İnşaat Ş.", "İzmir", "0232", "0233", "w.com", "a@w.com"}, {.Name, .Adress, .Tel, .Fax, .Web, .EMail})
+            Assert.Equal(1234567890L, .VergiNo)
+        End With
+        Assert.Equal({"B", "", ""}, {MyCompanies(1).Name, MyCompanies(1).Adress, MyCompanies(1).EMail})
+    End Sub
+
+    <Fact>
+    Public Sub Colours_SaveThenLoad_ComeBackFromRow4ByPosition()
+        DB_Load()
+        Assert.Equal(Color.Black.ToArgb, POnColor.ToArgb)
+        Assert.Equal(Color.White.ToArgb, TArkaColor.ToArgb)
+
+        POnColor = Color.Red
+        KArkaColor = Color.FromArgb(128, 1, 2, 3)
+        TArkaColor = Color.Navy
+        DB_Save()
+        POnColor = Color.Empty : KArkaColor = Color.Empty : TArkaColor = Color.Empty
+        DB_Load()
+
+        Assert.Equal(Color.Red.ToArgb, POnColor.ToArgb)
+        Assert.Equal(Color.FromArgb(128, 1, 2, 3).ToArgb, KArkaColor.ToArgb)
+        Assert.Equal(Color.Navy.ToArgb, TArkaColor.ToArgb)
+    End Sub
+End Class
