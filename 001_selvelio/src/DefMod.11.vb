@@ -327,6 +327,131 @@ Public Class KabaInsaat
         End Try
     End Function
 
+    ''' <summary>
+    ''' Cost rows of this rough-construction part. Row 0 is the header with ID -10, the section ID
+    ''' MaliyetForm's second table lists and sums (its headers lie in -20..-10), then the merged
+    ''' rows of all works, then the TOPLAM row with ID -66. Never Nothing: an error is logged and
+    ''' the rows built so far are returned.
+    ''' </summary>
+    Public Function Auto_KabaMaliyet() As MaliyetSatiriType()
+        Dim Maliyet() As MaliyetSatiriType
+        Dim RowAdet As Int64
+        ReDim Maliyet(0)
+        Maliyet(0).ID = -10
+        Maliyet(0).IsTanim = "Kaba İnşaat:" & Me.Name & " [x" & Me.ScaleFactor & "]"
+        RowAdet = 1
+        Try
+            KabaMaliyetEkle(Maliyet, RowAdet)
+            ReDim Preserve Maliyet(RowAdet)
+            Maliyet(RowAdet).ID = -66
+            Maliyet(RowAdet).IsTanim = "TOPLAM"
+        Catch ex As Exception
+            AddtoAppDebugger("Exception Raised")
+            AddtoAppDebugger("    Source:" & ex.Source)
+            AddtoAppDebugger("    StackTrace:" & ex.StackTrace)
+            AddtoAppDebugger("    Message:" & ex.Message)
+        End Try
+        Return Maliyet
+    End Function
+
+    ''' <summary>
+    ''' Adds the rows of every work of this part to pMyMal from index pRowAdet on, merging with
+    ''' the rows already there, and leaves pRowAdet at the next free index. Every quantity is
+    ''' scaled by ScaleFactor. Proje.Auto_KabaMaliyet passes one list through all parts.
+    ''' Sub-items give MinhaliDeger; machines give Deger in their unit and trucks their trips, each
+    ''' followed by the -700 fuel, -701 repair and -702 special-cost rows their flags ask for;
+    ''' pipes (0-based, as Form1.BuzBoruEdit stores them) give Büz, Manşon and Conta pieces;
+    ''' transport gives trips in -900 rows as in Proje.Auto_InceMaliyet.
+    ''' </summary>
+    Friend Sub KabaMaliyetEkle(ByRef pMyMal() As MaliyetSatiriType, ByRef pRowAdet As Int64)
+        Dim i, j, k As Int64
+        Dim Sc As Int32 = Me.ScaleFactor
+        Try
+            For i = 1 To Me.KabaInsIsAdet
+                With Me.KabaInsIsı(i)
+                    For j = 1 To .IsKalemAdet
+                        With .IsKalemi(j)
+                            For k = 1 To .AltIsKalemAdet
+                                SatirEkleVeyaArtir(pMyMal, pRowAdet, .ID, .AltIsKalemi(k).ID, .Name, .AltIsKalemi(k).Name, .AltIsKalemi(k).MinhaliDeger * Sc, .AltIsKalemi(k).Birim, .AltIsKalemi(k).Comments)
+                            Next
+                            For k = 1 To .IsMakineAdet
+                                MakineEkle(pMyMal, pRowAdet, False, .ID, .Name, .IsMakinesi(k).Name, .IsMakinesi(k).Deger, .IsMakinesi(k).Birim, .IsMakinesi(k).Mazot, .IsMakinesi(k).TamiratBakim, .IsMakinesi(k).OzelGider, .IsMakinesi(k).Comment)
+                            Next
+                            For k = 1 To .KamyonAdet
+                                MakineEkle(pMyMal, pRowAdet, True, .ID, .Name, .Kamyonu(k).Name, .Kamyonu(k).Sefer, "sefer", .Kamyonu(k).Mazot, .Kamyonu(k).TamiratBakim, .Kamyonu(k).OzelGider, .Kamyonu(k).Comment)
+                            Next
+                            For k = 0 To .BuzBoruAdet - 1
+                                SatirEkleVeyaArtir(pMyMal, pRowAdet, .ID, 0, .Name, "Büz " & .BuzBorusu(k).Capi, .BuzBorusu(k).Adet * Sc, "adet", "")
+                                SatirEkleVeyaArtir(pMyMal, pRowAdet, .ID, 0, .Name, "Manşon " & .BuzBorusu(k).Capi, .BuzBorusu(k).Manson * Sc, "adet", "")
+                                SatirEkleVeyaArtir(pMyMal, pRowAdet, .ID, 0, .Name, "Conta " & .BuzBorusu(k).Capi, .BuzBorusu(k).Conta * Sc, "adet", "")
+                            Next
+                        End With
+                    Next
+                    If Not IsNothing(.Nakliye) Then
+                        For j = 0 To .Nakliye.Length - 1
+                            SatirEkleVeyaArtir(pMyMal, pRowAdet, 0, -900, "Nakliye :", .Nakliye(j).AracTipi, .Nakliye(j).Sefer * Sc, "sefer", .Nakliye(j).IsKalemAdi)
+                        Next
+                    End If
+                End With
+            Next
+        Catch ex As Exception
+            AddtoAppDebugger("Exception Raised")
+            AddtoAppDebugger("    Source:" & ex.Source)
+            AddtoAppDebugger("    StackTrace:" & ex.StackTrace)
+            AddtoAppDebugger("    Message:" & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Appends one row at pRowAdet; IsTanim is Auto_IsTanim followed by pEk.
+    ''' </summary>
+    Private Sub SatirEkle(ByRef pMyMal() As MaliyetSatiriType, ByRef pRowAdet As Int64, ByVal pwID As Int64, ByVal pID As Int64, ByVal pwIDName As String, ByVal pIDName As String, ByVal pEk As String, ByVal pMiktar As Single, ByVal pBirim As String, ByVal pComment As String)
+        ReDim Preserve pMyMal(CInt(pRowAdet))
+        pMyMal(pRowAdet).wID = pwID
+        pMyMal(pRowAdet).ID = pID
+        pMyMal(pRowAdet).wIDName = pwIDName
+        pMyMal(pRowAdet).IDName = pIDName
+        pMyMal(pRowAdet).IsTanim = pMyMal(pRowAdet).Auto_IsTanim & pEk
+        pMyMal(pRowAdet).Miktar = pMiktar
+        pMyMal(pRowAdet).Birim = pBirim
+        pMyMal(pRowAdet).Comment = Trim(pComment)
+        pRowAdet += 1
+    End Sub
+
+    ''' <summary>
+    ''' Adds pMiktar to the row with the same names, unit and comment, or appends a new row.
+    ''' </summary>
+    Private Sub SatirEkleVeyaArtir(ByRef pMyMal() As MaliyetSatiriType, ByRef pRowAdet As Int64, ByVal pwID As Int64, ByVal pID As Int64, ByVal pwIDName As String, ByVal pIDName As String, ByVal pMiktar As Single, ByVal pBirim As String, ByVal pComment As String)
+        Dim x As Int64 = ExistInMyMal(pMyMal, pIDName, pwIDName, pBirim, pComment)
+        If x = -1 Then
+            SatirEkle(pMyMal, pRowAdet, pwID, pID, pwIDName, pIDName, "", pMiktar, pBirim, pComment)
+        Else
+            pMyMal(x).Miktar += pMiktar
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A machine (or, with pKamyon, a truck) row followed by its fuel, repair and special-cost
+    ''' rows in that order, as the Auto_InceMaliyet family writes them. A group found by
+    ''' ExistInMyMalIsMakinesi has exactly the flagged rows after it, so they are reached by
+    ''' counting the flags that are set.
+    ''' </summary>
+    Private Sub MakineEkle(ByRef pMyMal() As MaliyetSatiriType, ByRef pRowAdet As Int64, ByVal pKamyon As Boolean, ByVal pwID As Int64, ByVal pwIDName As String, ByVal pIDName As String, ByVal pDeger As Single, ByVal pBirim As String, ByVal pMazot As Single, ByVal pTamiratBakim As Boolean, ByVal pOzelGider As Boolean, ByVal pComment As String)
+        Dim Sc As Int32 = Me.ScaleFactor
+        Dim x As Int64 = ExistInMyMalIsMakinesi(pMyMal, pIDName, pwIDName, pBirim, pMazot > 0, pTamiratBakim, pOzelGider)
+        If x = -1 Then
+            SatirEkle(pMyMal, pRowAdet, pwID, If(pKamyon, KamyonIDbyName(pIDName), IsMakineIDbyNAME(pIDName)), pwIDName, pIDName, "", pDeger * Sc, pBirim, pComment)
+            If pMazot > 0 Then SatirEkle(pMyMal, pRowAdet, pwID, -700, pwIDName, pIDName, " Mazot", pMazot * Sc, "litre", pComment)
+            If pTamiratBakim Then SatirEkle(pMyMal, pRowAdet, pwID, -701, pwIDName, pIDName, " Tamirat & Bakım", Sc, "adet", pComment)
+            If pOzelGider Then SatirEkle(pMyMal, pRowAdet, pwID, -702, pwIDName, pIDName, " Özel Gider", Sc, "adet", pComment)
+        Else
+            pMyMal(x).Miktar += pDeger * Sc
+            If pMazot > 0 Then x += 1 : pMyMal(x).Miktar += pMazot * Sc
+            If pTamiratBakim Then x += 1 : pMyMal(x).Miktar += Sc
+            If pOzelGider Then x += 1 : pMyMal(x).Miktar += Sc
+        End If
+    End Sub
+
     Public Sub New()
 
     End Sub

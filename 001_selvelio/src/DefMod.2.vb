@@ -169,6 +169,39 @@ Partial Public Module DefMod
         End Function
 
 
+        ''' <summary>
+        ''' All rough-construction parts in one list, merged as Auto_InceMaliyet merges the blocks:
+        ''' a header with ID -10 named "PROJE GENEL" like the first table's (MaliyetForm's
+        ''' GetValueFromGenel2 looks the second table's general section up by that name), the rows
+        ''' of every KabaInsaat, each scaled by its own factor and merged into the same rows, and the
+        ''' TOPLAM row with ID -66. Never Nothing.
+        ''' </summary>
+        Public Function Auto_KabaMaliyet() As MaliyetSatiriType()
+            Dim i As Long
+            Dim j As Long
+            Dim Sonuc() As MaliyetSatiriType
+            ReDim Sonuc(0)
+            Sonuc(0).ID = -10
+            Sonuc(0).IsTanim = "PROJE GENEL"
+            j = 1
+            Try
+                For i = 1 To KabaINSAdet
+                    KabaInsaati(i).KabaMaliyetEkle(Sonuc, j)
+                Next i
+                ReDim Preserve Sonuc(j)
+                Sonuc(j).ID = -66
+                Sonuc(j).IsTanim = "TOPLAM"
+            Catch ex As Exception
+                AddtoAppDebugger("Exception Raised")
+                With ex
+                    AddtoAppDebugger("    Source:" & .Source)
+                    AddtoAppDebugger("    StackTrace:" & .StackTrace)
+                    AddtoAppDebugger("    Message:" & .Message)
+                End With
+            End Try
+            Return Sonuc
+        End Function
+
         Public Function Auto_KabaMaliyetKabaInsaatlar() As MaliyetSatiriType()
             Try
                 Dim i As Long
