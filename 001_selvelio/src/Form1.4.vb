@@ -447,7 +447,12 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub KabaIsKalemSil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KabaIsKalemSil.Click
+    ''' <summary>
+    ''' Also the "Büz Boru Sil" item of RM_BuzBoru, the menu a work item named with "Büz" gets instead
+    ''' of RM_KabaInsIsKalem. Its pipes are no tree nodes (BuzBoruCard edits them as rows), so it
+    ''' deletes the pipe work item itself.
+    ''' </summary>
+    Private Sub KabaIsKalemSil_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KabaIsKalemSil.Click, BuzBoruSil.Click
         Try
 
             UndoProje = MyProje.Clone()

@@ -1,0 +1,127 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class KabaIsKalemCard
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel
+        Me.OK_Button = New System.Windows.Forms.Button
+        Me.Cancel_Button = New System.Windows.Forms.Button
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.frmAdi = New System.Windows.Forms.ComboBox
+        Me.Sil_Button = New System.Windows.Forms.Button
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 2
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.OK_Button, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.Cancel_Button, 1, 0)
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(224, 62)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 1
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(146, 63)
+        Me.TableLayoutPanel1.TabIndex = 2
+        '
+        'OK_Button
+        '
+        Me.OK_Button.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.OK_Button.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(162, Byte))
+        Me.OK_Button.Image = My.Resources.Resource1.TaskHS
+        Me.OK_Button.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.OK_Button.Location = New System.Drawing.Point(5, 9)
+        Me.OK_Button.Name = "OK_Button"
+        Me.OK_Button.Size = New System.Drawing.Size(63, 44)
+        Me.OK_Button.TabIndex = 0
+        Me.OK_Button.Text = "Tamam"
+        Me.OK_Button.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        '
+        'Cancel_Button
+        '
+        Me.Cancel_Button.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.Cancel_Button.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Cancel_Button.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(162, Byte))
+        Me.Cancel_Button.Image = My.Resources.Resource1.DeleteHS
+        Me.Cancel_Button.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.Cancel_Button.Location = New System.Drawing.Point(78, 9)
+        Me.Cancel_Button.Name = "Cancel_Button"
+        Me.Cancel_Button.Size = New System.Drawing.Size(63, 44)
+        Me.Cancel_Button.TabIndex = 1
+        Me.Cancel_Button.Text = "İptal"
+        Me.Cancel_Button.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(6, 9)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(55, 13)
+        Me.Label1.Text = "İş Kalemi:"
+        '
+        'frmAdi
+        '
+        Me.frmAdi.FormattingEnabled = True
+        Me.frmAdi.Location = New System.Drawing.Point(70, 6)
+        Me.frmAdi.Name = "frmAdi"
+        Me.frmAdi.Size = New System.Drawing.Size(300, 21)
+        Me.frmAdi.TabIndex = 0
+        '
+        'Sil_Button
+        '
+        Me.Sil_Button.Location = New System.Drawing.Point(70, 33)
+        Me.Sil_Button.Name = "Sil_Button"
+        Me.Sil_Button.Size = New System.Drawing.Size(100, 23)
+        Me.Sil_Button.TabIndex = 1
+        Me.Sil_Button.Text = "Listeden Sil"
+        Me.Sil_Button.UseVisualStyleBackColor = True
+        '
+        'KabaIsKalemCard
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(376, 130)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.frmAdi)
+        Me.Controls.Add(Me.Sil_Button)
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "KabaIsKalemCard"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Kaba İnşaat İş Kalemi Kartı"
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents OK_Button As System.Windows.Forms.Button
+    Friend WithEvents Cancel_Button As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents frmAdi As System.Windows.Forms.ComboBox
+    Friend WithEvents Sil_Button As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,178 @@
+Imports System.IO
+Imports System.Linq
+
+' Mono's Windows Forms crashes (SIGSEGV) or fails to read resources when test classes show or
+' build forms on several threads at once, so the whole assembly runs one test at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' The cards are shown as their callers show them (ShowDialog); the buttons are pressed once the
+' card is on screen. Numbers are whole, so the culture's decimal separator plays no part.
+<Collection("Database1")>
+Public Class CardTests
+
+    ' Is1 runs once the dialog is on screen. A failed assertion in it closes the dialog and is
+    ' thrown once ShowDialog has returned.
+    Private Shared Sub Goster(ByVal f As Form, ByVal Is1 As Action)
+        Dim Hata As Exception = Nothing
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               If Not f.Visible Then Exit Sub
+                               t.Stop()
+                               Try
+                                   Is1()
+                               Catch ex As Exception
+                                   Hata = ex
+                                   f.Close()
+                               End Try
+                           End Sub
+        t.Start()
+        f.ShowDialog()
+        t.Dispose()
+        If Hata IsNot Nothing Then Throw Hata
+    End Sub
+
+    ' A fresh Database1.mdb from Database1.sql, as in DatabaseTests.
+    Private Shared Sub YeniVeritabani()
+        Dim db = CStr(MyDB1Conn).Substring(CStr(MyDB1Conn).IndexOf("Data Source=") + 12).Replace("\", "/")
+        File.Delete(db)
+        Dim sql = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database1.sql")
+        Using p = Process.Start(New ProcessStartInfo("sqlite3", """" & db & """ "".read '" & sql & "'""") With {.UseShellExecute = False})
+            p.WaitForExit()
+            Assert.Equal(0, p.ExitCode)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RoomCard_Ok_CopiesEveryBoxIntoItsField_AndOnlyShowsHb()
+        Dim c As New RoomCard With {.rName = "Salon", .rAlan = 20, .rhb = 7}
+        Goster(c, Sub()
+                      Assert.Equal({"Salon", "20", "7"}, {c.frmName.Text, c.frmAlan.Text, c.frmHb.Text})
+                      c.frmName.Text = "Mutfak"
+                      c.frmAlan.Text = "1" : c.frmCevre.Text = "2" : c.frmHa.Text = "3" : c.frmHk.Text = "4" : c.frmHd.Text = "5"
+                      c.frmHb.Text = "99" : c.frmHs.Text = "6" : c.frmHser.Text = "8" : c.frmSK.Text = "9"
+                      c.OK_Button.PerformClick()
+                  End Sub)
+        Assert.Equal(DialogResult.OK, c.DialogResult)
+        Assert.Equal("Mutfak", c.rName)
+        Assert.Equal({1.0F, 2, 3, 4, 5, 7, 6, 8, 9}, {c.rAlan, c.rCevre, c.rha, c.rhk, c.rhd, c.rhb, c.rhs, c.rhser, c.rSK})
+    End Sub
+
+    <Fact>
+    Public Sub GardenCard_Ok_CopiesEveryBox_AndCancelKeepsTheGivenValues()
+        Dim c As New GardenCard With {.bName = "BAHÇE", .bAlan = 40, .bBHAToprak = 2}
+        Goster(c, Sub()
+                      Assert.Equal("BAHÇE Kartı", c.Text)
+                      c.frmAlan.Text = "99"
+                      c.Cancel_Button.PerformClick()
+                  End Sub)
+        Assert.Equal(DialogResult.Cancel, c.DialogResult)
+        Assert.Equal({40.0F, 2}, {c.bAlan, c.bBHAToprak})
+
+        ' The same card again, as Form1 reuses its default instance: Load fills the boxes anew.
+        Goster(c, Sub()
+                      Assert.Equal("40", c.frmAlan.Text)
+                      c.frmAlan.Text = "1" : c.frmCevre.Text = "2" : c.frmCparapet.Text = "3" : c.frmHParapet.Text = "4"
+                      c.frmCkorkuluk.Text = "5" : c.frmHkorkuluk.Text = "6" : c.frmHtoprak.Text = "7" : c.frmBHAToprak.Text = "8"
+                      c.frmHcakil.Text = "9" : c.frmBHACakil.Text = "10" : c.frmHdolgu.Text = "11" : c.frmAdolgu.Text = "12"
+                      c.OK_Button.PerformClick()
+                  End Sub)
+        Assert.Equal({1.0F, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12},
+                     {c.bAlan, c.bCevre, c.bCparapet, c.bHParapet, c.bCkorkuluk, c.bHkorkuluk, c.bHtoprak, c.bBHAToprak, c.bHcakil, c.bBHACakil, c.bHdolgu, c.bAdolgu})
+    End Sub
+
+    <Fact>
+    Public Sub IsKalemCard_ListsItsClassAndClass2_PicksAddsAndRemovesEntries()
+        YeniVeritabani()
+        Dim Boya As Long = AddIsKalem("Boya", "oda", Nothing)
+        Dim Cim As Long = AddIsKalem("Çim", "oda", "bc")
+        AddIsKalem("Şap", "kat", Nothing)
+
+        ' Garden item: only oda/bc rows; picking one gives its ID. CallingFor2 is cleared on close.
+        Dim c As New IsKalemCard With {.SelectedName = "Yeni İş Kalemi", .CallingFor = "oda", .CallingFor2 = "bc"}
+        Goster(c, Sub()
+                      Assert.Equal({"Çim"}, c.frmAdi.Items.Cast(Of String).ToArray)
+                      c.frmAdi.Text = "Çim"
+                      c.OK_Button.PerformClick()
+                  End Sub)
+        Assert.Equal({Cim, "Çim"}, {c.SelectedID, c.SelectedName})
+        Assert.Null(c.CallingFor2)
+
+        ' A typed name becomes a new oda row; Listeden Sil drops the picked one.
+        c.SelectedName = "Boya"
+        Goster(c, Sub()
+                      Assert.Equal({"Boya"}, c.frmAdi.Items.Cast(Of String).ToArray)
+                      c.Sil_Button.PerformClick()
+                      Assert.Empty(c.frmAdi.Items)
+                      c.frmAdi.Text = "Sıva"
+                      c.OK_Button.PerformClick()
+                  End Sub)
+        Assert.Equal({"Sıva"}, IsKalemNAMELIST("oda").Cast(Of String).ToArray)
+        Assert.Equal({IsKalemIDbyName("Sıva"), "Sıva"}, {c.SelectedID, c.SelectedName})
+        Assert.NotEqual(0L, c.SelectedID)
+        Assert.Equal(0L, IsKalemIDbyName("Boya"))
+    End Sub
+
+    <Fact>
+    Public Sub IsKalemCard_Cancel_GivesBackTheIdOfTheNameItWasGiven()
+        YeniVeritabani()
+        Dim Boya As Long = AddIsKalem("Boya", "oda", Nothing)
+        Dim c As New IsKalemCard With {.SelectedName = "Boya", .SelectedID = 12345, .CallingFor = "oda"}
+        Goster(c, Sub()
+                      c.frmAdi.Text = "Çim"
+                      c.Cancel_Button.PerformClick()
+                  End Sub)
+        Assert.Equal({Boya, "Boya"}, {c.SelectedID, c.SelectedName})
+    End Sub
+
+    <Fact>
+    Public Sub KabaIsKalemCard_Level1ListsKabains_Level2TheParentsKabains2Rows()
+        YeniVeritabani()
+        Dim Temel As Long = AddKabaINS("Temel")
+        AddKabaINS("Çatı")
+        Dim Beton As Long = AddKabaINS2(Temel, "Beton")
+        AddKabaINS2(AddKabaINS("Duvar"), "Tuğla")
+
+        Dim c1 As New KabaIsKalemCard("Yeni İş", 0) With {.KabaInsaatLevel = 1}
+        Goster(c1, Sub()
+                       Assert.Equal({"Çatı", "Duvar", "Temel"}, c1.frmAdi.Items.Cast(Of String).ToArray)
+                       c1.frmAdi.Text = "Temel"
+                       c1.OK_Button.PerformClick()
+                   End Sub)
+        Assert.Equal({Temel, "Temel"}, {c1.SelectedID, c1.SelectedName})
+
+        Dim c2 As New KabaIsKalemCard("Yeni İş Kalemi", 0, Temel) With {.KabaInsaatLevel = 2}
+        Goster(c2, Sub()
+                       Assert.Equal({"Beton"}, c2.frmAdi.Items.Cast(Of String).ToArray)
+                       c2.frmAdi.Text = "Kalıp"
+                       c2.OK_Button.PerformClick()
+                   End Sub)
+        Assert.Equal({"Beton", "Kalıp"}, DBKabaINS2_NAMELIST(Temel).Cast(Of String).ToArray)
+        Assert.Equal(DBKabaINS2_IDLIST(Temel)(1), c2.SelectedID)
+        Assert.NotEqual(Beton, c2.SelectedID)
+    End Sub
+
+    <Fact>
+    Public Sub BuzBoruSil_DeletesTheSelectedPipeWorkItemAndRedrawsTheTree()
+        ProjeFunc.NewProje()
+        MyProje.AddKaba(New KabaInsaat("Temel"))
+        MyProje.KabaInsaati(1).AddSubIs(New KabaInsaatIsı("Altyapı"))
+        With MyProje.KabaInsaati(1).KabaInsIsı(1)
+            .AddIskalem(New IsKalem("Büz Boru Döşenmesi"))
+            .IsKalemi(1).BuzBorusu = {New BuzBoru With {.Capi = "30", .Adet = 4}}
+            .IsKalemi(1).BuzBoruAdet = 1
+            .AddIskalem(New IsKalem("Hafriyat"))
+        End With
+        RefreshTreeView()
+
+        Dim F1 As Form1 = Global.selvelio.My.MyProject.Forms.Form1
+        F1.TreeView1.SelectedNode = F1.TreeView1.Nodes("P").Nodes("Z1").Nodes("X1").Nodes("C1")
+        F1.BuzBoruSil.PerformClick()
+
+        With MyProje.KabaInsaati(1).KabaInsIsı(1)
+            Assert.Equal(1L, .IsKalemAdet)
+            Assert.Equal("Hafriyat", .IsKalemi(1).Name)
+        End With
+        Assert.Equal({"Hafriyat"}, F1.TreeView1.Nodes("P").Nodes("Z1").Nodes("X1").Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray)
+        Assert.Equal(2L, UndoProje.KabaInsaati(1).KabaInsIsı(1).IsKalemAdet)
+    End Sub
+End Class
