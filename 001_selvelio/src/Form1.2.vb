@@ -51,6 +51,10 @@ Partial Public Class Form1
         ' right-click menu opens.
         TreeView1.SelectedNode = e.Node
     End Sub
+    Private Sub TreeView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TreeView1.MouseDown
+        ' Mono opens the right-click menu before NodeMouseClick, so the node is selected here already.
+        If e.Button = MouseButtons.Right AndAlso TreeView1.GetNodeAt(e.X, e.Y) IsNot Nothing Then TreeView1.SelectedNode = TreeView1.GetNodeAt(e.X, e.Y)
+    End Sub
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         Try
             Select Case TypeOfKey(TreeView1.SelectedNode.Name)

@@ -12,9 +12,9 @@ Public Class ProjectCard
             Next
             frmProjeAdi.Text = DefMod.MyProje.Name
             frmSirketAdi.Text = DefMod.MyProje.SirketAdi
-            ' The date is parsed from text. An unparsable value ends the load, leaving the later
-            ' fields empty.
-            frmTarih.Text = DefMod.MyProje.Tarih
+            ' A date outside the picker's range (a new project's is empty) ends the load, leaving
+            ' the later fields empty. Mono's picker can't parse the date from text.
+            frmTarih.Value = DefMod.MyProje.Tarih
             frmAdaParsel.Text = DefMod.MyProje.AdaParsel
             frmRuhsatNo.Text = DefMod.MyProje.RuhsatNo
             frmMevkii.Text = DefMod.MyProje.Mevkii
