@@ -45,6 +45,9 @@ Public Class TB_Calc
             ' Numbers are typed and listed in the culture's format ("12,5" under Turkish);
             ' DataTable.Compute reads them with ".".
             Dim Ifade As String = frmIfade.Text.Replace(Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")
+            ' Only numbers (listed values may read "1.5E-05") and + - * / ( ): Compute also takes
+            ' comparisons, text and functions, and CDbl would turn "1=1" (True) into -1.
+            If Ifade Like "*[!0-9.Ee+*/() -]*" Then Throw New FormatException()
             Dim Sonuc As Double = CDbl(New DataTable().Compute(Ifade, ""))
             If Double.IsInfinity(Sonuc) Or Double.IsNaN(Sonuc) Then Throw New OverflowException()
             ReturnValue = Sonuc

@@ -59,6 +59,7 @@ Public Class CalcTests
     <InlineData("")>
     <InlineData("2*")>
     <InlineData("1/0")>
+    <InlineData("1=1")>
     Public Sub TB_Calc_EmptyOrMalformedExpressionIsNotOk(ByVal Ifade As String)
         Dim f As New TB_Calc(0, 0, Ifade)
         TamamaBas(f)
