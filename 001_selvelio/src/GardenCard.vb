@@ -79,27 +79,6 @@ Public Class GardenCard
     ''' Every calculator button Calc_X writes into the box frmX, as MSCard's Calc_But handlers do.
     ''' </summary>
     Private Sub Calc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calc_Alan.Click, Calc_Cevre.Click, Calc_Cparapet.Click, Calc_HParapet.Click, Calc_Ckorkuluk.Click, Calc_Hkorkuluk.Click, Calc_Htoprak.Click, Calc_BHAToprak.Click, Calc_Hcakil.Click, Calc_BHACakil.Click, Calc_Hdolgu.Click, Calc_Adolgu.Click
-        Try
-            Dim Box As TextBox = Me.Controls("frm" & Mid(sender.Name, 6))
-            Dim pntMouse As System.Drawing.Point
-            Dim RetItems() As CalcItemType
-            Call SagTusItemleri(RetItems)
-            pntMouse = Cursor.Position
-            Dim MyDialog As New TB_Calc(pntMouse.X, pntMouse.Y, Box.Text)
-            If IsNothing(RetItems) = False Then
-                MyDialog.GetItem = RetItems
-            End If
-            MyDialog.ShowDialog()
-            If MyDialog.DialogResult = Windows.Forms.DialogResult.OK Then
-                Box.Text = CSng(MyDialog.ReturnValue)
-            End If
-        Catch ex As Exception
-            AddtoAppDebugger("Exception Raised")
-            With ex
-                AddtoAppDebugger("    Source:" + ex.Source)
-                AddtoAppDebugger("    StackTrace:" + ex.StackTrace)
-                AddtoAppDebugger("    Message:" + ex.Message)
-            End With
-        End Try
+        TB_Calc.KutuyaHesapla(Me.Controls("frm" & Mid(sender.Name, 6)))
     End Sub
 End Class

@@ -63,4 +63,30 @@ Public Class TB_Calc
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
+
+    ''' <summary>
+    ''' Opens the calculator at the cursor with Box's text and the project's quantities; OK writes the
+    ''' result into Box.
+    ''' </summary>
+    Public Shared Sub KutuyaHesapla(ByVal Box As TextBox)
+        Try
+            Dim pntMouse As System.Drawing.Point
+            Dim RetItems() As CalcItemType
+            Call SagTusItemleri(RetItems)
+            pntMouse = Cursor.Position
+            Dim MyDialog As New TB_Calc(pntMouse.X, pntMouse.Y, Box.Text)
+            If IsNothing(RetItems) = False Then
+                MyDialog.GetItem = RetItems
+            End If
+            MyDialog.ShowDialog()
+            If MyDialog.DialogResult = Windows.Forms.DialogResult.OK Then
+                Box.Text = CSng(MyDialog.ReturnValue)
+            End If
+        Catch ex As Exception
+            AddtoAppDebugger("Exception Raised")
+            AddtoAppDebugger("    Source:" + ex.Source)
+            AddtoAppDebugger("    StackTrace:" + ex.StackTrace)
+            AddtoAppDebugger("    Message:" + ex.Message)
+        End Try
+    End Sub
 End Class
