@@ -22,3 +22,8 @@ INSERT INTO OptionsSettings (ID, POnColor, PArkaColor, ZOnColor, ZArkaColor, XOn
   BOnColor, BArkaColor, DOnColor, DArkaColor, KOnColor, KArkaColor, OOnColor, OArkaColor, IOnColor, IArkaColor, AOnColor, AArkaColor, TOnColor, TArkaColor)
   VALUES (4, -16777216, -1, -16777216, -1, -16777216, -1, -16777216, -1, -16777216, -1, -16777216, -1,
   -16777216, -1, -16777216, -1, -16777216, -1, -16777216, -1, -16777216, -1, -16777216, -1);
+-- Form1.4.vb adds trucks under the KABAINS2 items with ID 15 or 26 and machines under 16, 27, 41 to 47 and 51: one of each,
+-- and new items numbered after 51 so that none of them lands on those IDs.
+INSERT INTO KABAINS (ID, Isler) VALUES (1, 'Hafriyat');
+INSERT INTO KABAINS2 (ID, wid, AltIsler) VALUES (15, 1, 'Kamyon'), (16, 1, 'İş Makinesi');
+UPDATE sqlite_sequence SET seq = 51 WHERE name = 'KABAINS2';

@@ -9,10 +9,12 @@ Public Class ExcelTests
             File.Delete(f)
         Next
         Dim Grid1 As New DataGridView With {.AllowUserToAddRows = False}
+        Grid1.Columns.Add("ID", "ID")
+        Grid1.Columns("ID").Visible = False
         Grid1.Columns.Add("IsTanim", "İşin Tanımı")
         Grid1.Columns.Add("Miktar", "Miktar")
-        Grid1.Rows.Add("Sıva", 12)
-        Grid1.Rows.Add("Boya", 3)
+        Grid1.Rows.Add(1, "Sıva", 12)
+        Grid1.Rows.Add(2, "Boya", 3)
         Dim Grid2 As New DataGridView With {.AllowUserToAddRows = False}
         Grid2.Columns.Add("IsTanim", "İşin Tanımı")
         Grid2.Rows.Add("Beton")
