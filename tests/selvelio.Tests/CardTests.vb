@@ -134,7 +134,7 @@ Public Class CardTests
 
         Dim c1 As New KabaIsKalemCard("Yeni İş", 0) With {.KabaInsaatLevel = 1}
         Goster(c1, Sub()
-                       Assert.Equal({"Çatı", "Duvar", "Temel"}, c1.frmAdi.Items.Cast(Of String).ToArray)
+                       Assert.Equal({"Çatı", "Duvar", "Hafriyat", "Temel"}, c1.frmAdi.Items.Cast(Of String).ToArray)
                        c1.frmAdi.Text = "Temel"
                        c1.OK_Button.PerformClick()
                    End Sub)
