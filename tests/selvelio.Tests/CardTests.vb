@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Linq
 
 ' Mono's Windows Forms crashes (SIGSEGV) or fails to read resources when test classes show or
@@ -29,17 +28,6 @@ Public Class CardTests
         f.ShowDialog()
         t.Dispose()
         If Hata IsNot Nothing Then Throw Hata
-    End Sub
-
-    ' A fresh Database1.mdb from Database1.sql, as in DatabaseTests.
-    Private Shared Sub YeniVeritabani()
-        Dim db = CStr(MyDB1Conn).Substring(CStr(MyDB1Conn).IndexOf("Data Source=") + 12).Replace("\", "/")
-        File.Delete(db)
-        Dim sql = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database1.sql")
-        Using p = Process.Start(New ProcessStartInfo("sqlite3", """" & db & """ "".read '" & sql & "'""") With {.UseShellExecute = False})
-            p.WaitForExit()
-            Assert.Equal(0, p.ExitCode)
-        End Using
     End Sub
 
     <Fact>
@@ -82,7 +70,7 @@ Public Class CardTests
 
     <Fact>
     Public Sub IsKalemCard_ListsItsClassAndClass2_PicksAddsAndRemovesEntries()
-        YeniVeritabani()
+        DatabaseTests.YeniVeritabani()
         Dim Boya As Long = AddIsKalem("Boya", "oda", Nothing)
         Dim Cim As Long = AddIsKalem("Çim", "oda", "bc")
         AddIsKalem("Şap", "kat", Nothing)
@@ -114,7 +102,7 @@ Public Class CardTests
 
     <Fact>
     Public Sub IsKalemCard_Cancel_GivesBackTheIdOfTheNameItWasGiven()
-        YeniVeritabani()
+        DatabaseTests.YeniVeritabani()
         Dim Boya As Long = AddIsKalem("Boya", "oda", Nothing)
         Dim c As New IsKalemCard With {.SelectedName = "Boya", .SelectedID = 12345, .CallingFor = "oda"}
         Goster(c, Sub()
@@ -126,7 +114,7 @@ Public Class CardTests
 
     <Fact>
     Public Sub KabaIsKalemCard_Level1ListsKabains_Level2TheParentsKabains2Rows()
-        YeniVeritabani()
+        DatabaseTests.YeniVeritabani()
         Dim Temel As Long = AddKabaINS("Temel")
         AddKabaINS("Çatı")
         Dim Beton As Long = AddKabaINS2(Temel, "Beton")

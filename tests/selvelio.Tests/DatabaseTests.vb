@@ -2,10 +2,14 @@ Imports System.Drawing
 Imports System.IO
 
 ' Each test starts on a fresh Database1.mdb made from Database1.sql (the build copies it beside the tests) at the file
-' MyDB1Conn names; under xunit that is the shadow-copy folder of selvelio.exe.
+' MyDB1Conn names, the folder of selvelio.exe.
 <Collection("Database1")>
 Public Class DatabaseTests
     Public Sub New()
+        YeniVeritabani()
+    End Sub
+
+    Friend Shared Sub YeniVeritabani()
         Dim db = CStr(MyDB1Conn).Substring(CStr(MyDB1Conn).IndexOf("Data Source=") + 12).Replace("\", "/")
         File.Delete(db)
         Dim sql = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database1.sql")
