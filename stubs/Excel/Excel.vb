@@ -58,17 +58,16 @@ Namespace Global.Microsoft.Office.Interop.Excel
     Public Class Worksheet
         Public Name As String
         Private ReadOnly Values As New Dictionary(Of Point, Object)
-        Private RowCount, ColumnCount As Integer
 
         Public ReadOnly Property Cells(ByVal Row As Integer, ByVal Column As Integer) As Range
             Get
-                RowCount = Math.Max(RowCount, Row)
-                ColumnCount = Math.Max(ColumnCount, Column)
                 Return New Range(Values, New Point(Column, Row))
             End Get
         End Property
 
         Friend Function ToText() As String
+            Dim RowCount As Integer = Values.Keys.Select(Function(p) p.Y).DefaultIfEmpty().Max()
+            Dim ColumnCount As Integer = Values.Keys.Select(Function(p) p.X).DefaultIfEmpty().Max()
             Dim Lines As New List(Of String)
             For r As Integer = 1 To RowCount
                 Dim Fields As New List(Of String)
