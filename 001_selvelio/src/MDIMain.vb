@@ -12,6 +12,8 @@ Public Class MDIMain
         Else
             Status1.Text = String.Empty
         End If
+        ' The Dosya menu's items follow the project too, so that Ctrl+S works without the menu.
+        FileMenu_Click(Nothing, Nothing)
     End Sub
 
     Private Sub ShowNewForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewToolStripMenuItem.Click, NewToolStripButton.Click
@@ -23,6 +25,7 @@ Public Class MDIMain
         End If
 
         NewProje()
+        FileName = Nothing
 
         Form1.MdiParent = Me
         Form1.Show()
@@ -39,10 +42,15 @@ Public Class MDIMain
         OpenFileDialog.Filter = "Proje Dosyaları (*.sbm)|*.sbm|All Files (*.*)|*.*"
 
         If (OpenFileDialog.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK) Then
+            ' Same order as ShowNewForm and the command-line path in MDIMain_Load: close an open
+            ' Form1 (its save question can cancel), NewProje, load, show Form1 as a child, then the
+            ' modal project card.
+            If Form1Closed = False Then
+                Form1.Close()
+                If Form1Closed = False Then Exit Sub
+            End If
             FileName = OpenFileDialog.FileName
 
-            ' Same order as ShowNewForm and the command-line path in MDIMain_Load: NewProje, load,
-            ' show Form1 as a child, then the modal project card.
             NewProje()
             Load_Binary(FileName)
 
@@ -117,7 +125,7 @@ Public Class MDIMain
     ''' A project that has never been saved has no FileName yet, so this goes through Save As to ask
     ''' for one.
     ''' </summary>
-    Sub SaveToolStripButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
+    Sub SaveToolStripButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click, SaveToolStripMenuItem.Click
         If Not IsNothing(FileName) Then
             Call SaveToolStripMenuItem_Click(sender, e)
         Else
@@ -137,15 +145,13 @@ Public Class MDIMain
         Call CheckKey()
 
         ' Init Job Done
-        Status1.Text = ""
+        SetStatus1()
         MyOpacity = 0.9
 
         ' Enable OPEN FORM from COMMAND LINE
         If Command() <> "" Then
-            ' Assumes the whole argument is one path in a single pair of quotes and drops the
-            ' first and last character. Example: a 10-character argument "C:\p.sbm" in quotes
-            ' gives Mid(arg, 2, 8) = C:\p.sbm. An unquoted path would lose real characters.
-            FileName = Mid(Command(), 2, Len(Command()) - 2)
+            ' The whole argument is one path, in quotes or not.
+            FileName = Command().Trim(""""c)
 
             NewProje()
             Load_Binary(FileName)
@@ -177,25 +183,20 @@ Public Class MDIMain
     End Sub
 
     Private Sub FileMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileMenu.Click
-        ' In Visual Basic a String compared with "= Nothing" is also True for an empty string, so
-        ' an empty FileName disables Save here too.
-        If FileName = Nothing Then
-            SaveToolStripMenuItem.Enabled = False
-        Else
-            SaveToolStripMenuItem.Enabled = True
-        End If
-
-        ' Save As and the cost tables need a project in memory, not a file name.
+        ' Save (through Save As when there is no file name yet), Save As and the cost tables need
+        ' a project in memory, not a file name.
         If IsNothing(MyProje) Then
+            SaveToolStripMenuItem.Enabled = False
             SaveAsToolStripMenuItem.Enabled = False
             MaliyetMenuItem.Enabled = False
         Else
+            SaveToolStripMenuItem.Enabled = True
             SaveAsToolStripMenuItem.Enabled = True
             MaliyetMenuItem.Enabled = True
         End If
     End Sub
 
-    Private Sub SaveToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
+    Private Sub SaveToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Save_Binary(FileName)
 
         If Form1Closed = True Then
