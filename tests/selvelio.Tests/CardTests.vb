@@ -122,7 +122,7 @@ Public Class CardTests
 
         Dim c1 As New KabaIsKalemCard("Yeni İş", 0) With {.KabaInsaatLevel = 1}
         Goster(c1, Sub()
-                       Assert.Equal({"Çatı", "Duvar", "Hafriyat", "Temel"}, c1.frmAdi.Items.Cast(Of String).ToArray)
+                       Assert.Equal({"Çatı", "Duvar", "Hafriyat", "Temel", "Temel İşleri"}, c1.frmAdi.Items.Cast(Of String).ToArray)
                        c1.frmAdi.Text = "Temel"
                        c1.OK_Button.PerformClick()
                    End Sub)
@@ -162,5 +162,51 @@ Public Class CardTests
         End With
         Assert.Equal({"Hafriyat"}, F1.TreeView1.Nodes("P").Nodes("Z1").Nodes("X1").Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray)
         Assert.Equal(2L, UndoProje.KabaInsaati(1).KabaInsIsı(1).IsKalemAdet)
+    End Sub
+
+    <Fact>
+    Public Sub IsKalemCard_OnAFlat_ListsBekspenser_WhichTakesAMachineInsteadOfASubItem()
+        DatabaseTests.YeniVeritabani()
+        Dim c As New IsKalemCard With {.SelectedName = "Yeni İş Kalemi", .CallingFor = "daire", .CallingFor2 = Nothing}
+        Goster(c, Sub()
+                      Assert.Contains("BEKSPENSER", c.frmAdi.Items.Cast(Of String))
+                      c.frmAdi.Text = "BEKSPENSER"
+                      c.OK_Button.PerformClick()
+                  End Sub)
+
+        ProjeFunc.NewProje()
+        MyProje.AddBlok(New Blok("A"))
+        MyProje.Bloku(1).AddDaire(New Daire("Yeni Daire", "normal"))
+        MyProje.Bloku(1).Dairesi(1).AddIskalem(New IsKalem(c.SelectedName) With {.ID = c.SelectedID})
+        RefreshTreeView()
+        Dim F1 As Form1 = Global.selvelio.My.MyProject.Forms.Form1
+        F1.TreeView1.SelectedNode = F1.TreeView1.Nodes("P").Nodes("B1").Nodes("D1").Nodes("ID1")
+        F1.AltIsKalemiEkle.PerformClick()
+
+        With MyProje.Bloku(1).Dairesi(1).IsKalemi(1)
+            Assert.Equal({1L, 0L}, {.IsMakineAdet, .AltIsKalemAdet})
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub AltIsKalemCard_AutoCalc_GivesBlokajMalzemesiFromTheFoundationCard()
+        DatabaseTests.YeniVeritabani()
+        Dim Temel As Long = DBKabaINS_IDLIST()(DBKabaINS_NAMELIST().IndexOf("Temel İşleri"))
+        Dim Blokaj As Long = DBKabaINS2_IDLIST(Temel)(DBKabaINS2_NAMELIST(Temel).IndexOf("Blokaj Malzemesi"))
+        ProjeFunc.NewProje()
+        MyProje.AddKaba(New KabaInsaat("Temel") With {.TemelAlan = 120, .BlokajKalinlik = 0.15})
+        MyProje.KabaInsaati(1).AddSubIs(New KabaInsaatIsı("Temel"))
+        MyProje.KabaInsaati(1).KabaInsIsı(1).AddIskalem(New IsKalem("Blokaj Malzemesi") With {.ID = Blokaj})
+
+        Dim c As New AltIsKalemCard With {.KabaInsaatmi = True, .MyParentIsKalemID = Blokaj, .MyKabaNo = 1, .MyKabaINSNo = 1, .MyKabaINS2No = 1,
+                                          .SelectedName = "Yeni Alt İş Kalemi"}
+        Goster(c, Sub()
+                      c.frmAdi.Text = "Blokaj Malzemesi"
+                      c.AutoCalcBut.PerformClick()
+                      Assert.Equal("18", c.frmDeger.Text)
+                      c.OK_Button.PerformClick()
+                  End Sub)
+        Assert.Equal({18.0F}, {c.SelectedValue})
+        Assert.Equal("m3", c.SelectedBirim)
     End Sub
 End Class
