@@ -16,10 +16,11 @@ Public Class OptionsCard
             FontDialog1.Font = Form1Font
             FontDialog1.FontMustExist = True
             ' The result is not checked. If the user cancels, the dialog keeps the font set just
-            ' above, so Form1Font is assigned its own value.
+            ' above, so Form1Font is assigned a copy of its own value. Each place keeps its own
+            ' copy: Mono's dialog disposes its Font when the choice changes.
             FontDialog1.ShowDialog()
-            Form1Font = FontDialog1.Font
-            frmFont1Disp.Font = FontDialog1.Font
+            Form1Font = FontDialog1.Font.Clone
+            frmFont1Disp.Font = FontDialog1.Font.Clone
         Catch ex As Exception
             Call AddtoAppDebugger("Exception Raised")
             With ex
@@ -150,7 +151,7 @@ Public Class OptionsCard
     ''' </summary>
     Private Sub OptionsCard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            frmFont1Disp.Font = FontDialog1.Font
+            frmFont1Disp.Font = FontDialog1.Font.Clone
             ' Stored opacity is a fraction and the list shows percentages, so 0.8 becomes "80".
             ' The list is DropDownList, so the text must match one of its ten entries to select
             ' it.

@@ -209,4 +209,14 @@ Public Class CardTests
         Assert.Equal({18.0F}, {c.SelectedValue})
         Assert.Equal("m3", c.SelectedBirim)
     End Sub
+
+    ' Mono's FontDialog disposes its Font when the choice changes: the sample box keeps a copy.
+    <Fact>
+    Public Sub OptionsCard_SampleBoxHasItsOwnCopyOfTheDialogsFont()
+        Dim c As New OptionsCard
+        Goster(c, Sub()
+                      Assert.NotSame(c.FontDialog1.Font, c.frmFont1Disp.Font)
+                      c.ButClose.PerformClick()
+                  End Sub)
+    End Sub
 End Class
