@@ -106,7 +106,7 @@ Partial Class BuzBoruCard
         Me.frmThickness.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.frmThickness.Name = "frmThickness"
         Me.frmThickness.Size = New System.Drawing.Size(100, 25)
-        Me.frmThickness.Text = "0.5"
+        Me.frmThickness.Text = CStr(0.5)
         '
         'TableLayoutPanel2
         '

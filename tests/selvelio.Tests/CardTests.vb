@@ -219,4 +219,27 @@ Public Class CardTests
                       c.ButClose.PerformClick()
                   End Sub)
     End Sub
+
+    ' Under Turkish "." groups thousands; the default thickness must still be 0,5.
+    <Fact>
+    Public Sub BuzBoruCard_DefaultThicknessUnderTurkish_GivesSixPipesFrom10To7()
+        Dim Eski As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("tr-TR")
+        Try
+            Dim c As New BuzBoruCard
+            Goster(c, Sub()
+                          c.SatirEkle.PerformClick()
+                          c.Grid1(1, 0).Value = 10
+                          c.Grid1.CurrentCell = c.Grid1(2, 0)
+                          c.Grid1.BeginEdit(True)
+                          c.Grid1.EditingControl.Text = "7"
+                          c.Grid1.EndEdit()
+                          c.OK_Button.PerformClick()
+                      End Sub)
+            Assert.Equal(0.5F, c.SelBuzBoru(0).Thickness)
+            Assert.Equal(6, c.SelBuzBoru(0).Adet)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Eski
+        End Try
+    End Sub
 End Class
