@@ -256,7 +256,8 @@ Partial Public Class MaliyetForm
                 TB_Calc1.ShowDialog()
                 If TB_Calc1.DialogResult = Windows.Forms.DialogResult.OK Then
                     ' The result is stored as Single, the same type CellEndEdit converts numeric
-                    ' cells to.
+                    ' cells to. Mono may have opened the cell's editor: its text is committed first.
+                    MGrid1.EndEdit()
                     MGrid1.SelectedCells(0).Value = CSng(TB_Calc1.ReturnValue)
                 End If
                 Dim lParam As New System.Windows.Forms.DataGridViewCellEventArgs(MGrid1.SelectedCells(0).ColumnIndex, MGrid1.SelectedCells(0).RowIndex)
@@ -288,6 +289,7 @@ Partial Public Class MaliyetForm
                 Dim TB_Calc1 As New TB_Calc(p1.X, p1.Y, f1.ToString)
                 TB_Calc1.ShowDialog()
                 If TB_Calc1.DialogResult = Windows.Forms.DialogResult.OK Then
+                    MGrid2.EndEdit()
                     MGrid2.SelectedCells(0).Value = CSng(TB_Calc1.ReturnValue)
                 End If
                 Dim lParam As New System.Windows.Forms.DataGridViewCellEventArgs(MGrid2.SelectedCells(0).ColumnIndex, MGrid2.SelectedCells(0).RowIndex)

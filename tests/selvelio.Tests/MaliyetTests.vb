@@ -133,4 +133,36 @@ Public Class MaliyetTests
         Assert.Equal(7.0F, Satir(Rows, "Büz Boru Döşeme Conta 60").Miktar)
     End Sub
 
+    ' Mono opens the editor of the current cell on a right click; the calculator's result must
+    ' outlast the end of that edit, and the row's total must follow it.
+    <Fact>
+    Public Sub MGrid1_CalculatorOnTheCellBeingEdited_KeepsItsResult()
+        ProjeFunc.NewProje()
+        Dim f As New MaliyetForm
+        f.Show()
+        f.Ekle_But1.PerformClick()
+        With f.MGrid1.Rows(0)
+            .Cells("Miktar").Value = 4 : .Cells("MalzemeFCT").Value = 1 : .Cells("Kur1FCT").Value = 1
+        End With
+        f.MGrid1.ClearSelection()
+        f.MGrid1.CurrentCell = f.MGrid1.Rows(0).Cells("MalzemeBRM")
+        f.MGrid1.CurrentCell.Selected = True
+        f.MGrid1.BeginEdit(True)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               For Each c As TB_Calc In Application.OpenForms.OfType(Of TB_Calc).Where(Function(x) x.Visible).ToArray
+                                   t.Stop()
+                                   c.frmIfade.Text = "25+3"
+                                   c.OK_Button.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        GetType(MaliyetForm).GetMethod("MGrid1_MouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.MGrid1, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)})
+        t.Dispose()
+        f.MGrid1.EndEdit()
+        Assert.Equal(28.0F, CSng(f.MGrid1.Rows(0).Cells("MalzemeBRM").Value))
+        Assert.Equal(112.0F, CSng(f.MGrid1.Rows(0).Cells("Kur1Top").Value))
+        f.Dispose()
+    End Sub
+
 End Class
