@@ -52,7 +52,9 @@ Partial Public Class MaliyetForm
             SayfaNo = 1
             PageSetupDialog1.Document = PrintDocument1
             PageSetupDialog1.ShowDialog()
-            ' Prints without a preview, to the printer in PrintDocument1's settings.
+            ' Prints without a preview, to the printer in PrintDocument1's settings. Mono's preview
+            ' leaves its preview controller on PrintDocument1; a plain one takes its place.
+            If PrintDocument1.PrintController.IsPreview Then PrintDocument1.PrintController = New Printing.StandardPrintController
             PrintDocument1.Print()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
@@ -70,6 +72,7 @@ Partial Public Class MaliyetForm
             SayfaNo = 1
             PageSetupDialog1.Document = PrintDocument1
             PageSetupDialog1.ShowDialog()
+            If PrintDocument1.PrintController.IsPreview Then PrintDocument1.PrintController = New Printing.StandardPrintController
             PrintDocument1.Print()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
@@ -87,6 +90,7 @@ Partial Public Class MaliyetForm
             SayfaNo = 1
             PageSetupDialog1.Document = PrintDocument1
             PageSetupDialog1.ShowDialog()
+            If PrintDocument1.PrintController.IsPreview Then PrintDocument1.PrintController = New Printing.StandardPrintController
             PrintDocument1.Print()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
