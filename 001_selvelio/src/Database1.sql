@@ -49,3 +49,48 @@ INSERT INTO KABAINS3 (ID, wid, AltAltIsler, Birim) VALUES
   (276, 39, 'Dolgu Sarfiyatı-Taş', 'm3'),
   (252, 30, 'İzolasyon Sarfiyatı-Taş', 'm3'), (246, 30, 'İzolasyon Sarfiyatı-Naylon', 'm2'), (221, 30, 'İzolasyon Sarfiyatı-Kum', 'm3'),
   (222, 30, 'İzolasyon Sarfiyatı-Kum', 'm3'), (223, 30, 'İzolasyon Sarfiyatı-Çimento', 'kg'), (228, 30, 'İzolasyon Sarfiyatı-Su', 'litre');
+-- AltIsKalemCard.AutoCalculation works these sub-items out from the room, the garden card or the flat's card by their IDs and
+-- their work items' IDs: one work item for each of its cases, one sub-item for each formula, and the rows its formulas read
+-- (doors, windows, plaster, screed, fireplace). Names as its comments and log lines give them, units as its formulas give them.
+-- A garden is a room named "BAHÇE" (Class2 bc); stairwell, façade and hall items sit on the flat (Class2 ms, dc, ah).
+-- The highest IDs leave the sequences at 180 and 561, so new items come after them.
+INSERT INTO IsKalemleri (ID, IsKalemi, Class, Class2) VALUES (42, 'Sarf Malzemesi', 'oda', NULL), (2, 'Alçıpan/Boya', 'oda', NULL),
+  (3, 'Alçı Sıva', 'oda', NULL), (5, 'Parke', 'oda', NULL), (12, 'Seramik', 'oda', NULL), (18, 'Mermer', 'oda', NULL),
+  (20, 'Yeşil Alçıpan Tavan', 'oda', NULL), (22, 'Şömine', 'oda', NULL), (7, 'Kapı', 'oda', NULL), (6, 'Doğrama', 'oda', NULL),
+  (10, 'Sıvalı Duvar', 'oda', NULL), (21, 'Sıvalı Zemin', 'oda', NULL), (180, 'Seramik Duvar', 'oda', NULL),
+  (74, 'Bahçe Zemini', 'oda', 'bc'), (72, 'Bahçe İzolasyonu', 'oda', 'bc'), (81, 'Bahçe Toprağı', 'oda', 'bc'),
+  (70, 'Bahçe Sert Zemin', 'oda', 'bc'), (73, 'Bahçe Duvarı', 'oda', 'bc'), (79, 'Bahçe Çakılı', 'oda', 'bc'),
+  (84, 'Bahçe Dolgusu', 'oda', 'bc'), (83, 'Bahçe Çiti', 'oda', 'bc'),
+  (29, 'Merdiven Sahanlık Alçıpan/Şap', 'daire', 'ms'), (32, 'Merdiven Sahanlık Zemin', 'daire', 'ms'),
+  (43, 'Merdiven Sahanlık Boya', 'daire', 'ms'), (25, 'Merdiven Sahanlık Alçı Sıva', 'daire', 'ms'), (88, 'Kapı', 'daire', 'ms'),
+  (45, 'Apartman Holü Alçı Sıva', 'daire', 'ah'), (44, 'Apartman Holü Boya', 'daire', 'ah'), (51, 'Apartman Holü Zemin', 'daire', 'ah'),
+  (50, 'Apartman Holü Alçıpan/Şap', 'daire', 'ah'),
+  (58, 'Dış Cephe Sıva/Mantolama', 'daire', 'dc'), (65, 'Dış Cephe Boya', 'daire', 'dc'), (61, 'Dış Cephe Süpürgelik', 'daire', 'dc'),
+  (69, 'Dış Cephe Denizlik', 'daire', 'dc');
+INSERT INTO AltIsKalemleri (ID, wid, Adi, Birim1, Birim2) VALUES
+  (174, 42, 'Kaba Kum/İnce Kum', 'm3', NULL), (175, 42, 'Çimento', 'kg', NULL), (180, 42, 'Su', 'litre', NULL),
+  (17, 2, 'Alçıpan/Boya Duvarı', 'm2', NULL), (2, 2, 'Alçıpan/Boya Tavanı', 'm2', NULL),
+  (4, 3, 'Alçı Sıva Duvarı', 'm2', NULL), (3, 3, 'Saten Alçı Sıva Tavanı', 'm2', NULL),
+  (9, 5, 'Uzun/Kısa/Strip Parke', 'm2', NULL), (10, 5, 'Parke Süpürgelik', 'm', NULL), (138, 5, 'Parke Çıtası', 'm', NULL),
+  (24, 12, 'Seramik Duvar', 'm2', NULL), (25, 12, 'Seramik Yer', 'm2', NULL), (27, 12, 'Seramik Süpürgelik', 'm', NULL),
+  (68, 18, 'Mermer Alan', 'm2', NULL), (69, 18, 'Mermer Süpürgelik', 'm', NULL),
+  (71, 20, 'Yeşil Alçıpan Tavan', 'm2', NULL), (72, 21, 'Şap', 'm2', NULL),
+  (74, 22, 'Şömine Baca Uzunluk', 'm', NULL), (73, 22, 'Şömine Haznesi', 'm2', NULL),
+  (12, 7, 'Kapı', 'm', NULL), (11, 6, 'Yere Kadar Doğrama', 'm2', NULL), (39, 6, 'Yere Kadar Olmayan Doğrama', 'm2', NULL),
+  (40, 6, 'Doğrama Genişlik', 'm', NULL), (15, 10, 'Kara Sıva', 'm2', NULL), (16, 10, 'Saten Alçı', 'm2', NULL),
+  (560, 180, 'Seramik Duvar Sıvası', 'm2', NULL), (561, 180, 'Mermer Sıva', 'm2', NULL),
+  (244, 74, 'Bahçe Şap', 'm2', NULL), (237, 72, 'Bahçe İzolasyon Alanı', 'm2', NULL), (238, 72, 'Bahçe İzolasyon Baskı Çıtası', 'm', NULL),
+  (253, 81, 'Bahçe Toprağı', 'm3', NULL), (230, 70, 'Bahçe Sert Zemin Kaplama', 'm2', NULL), (232, 70, 'Bahçe Sert Zemin Süpürgelik', 'm', NULL),
+  (274, 73, 'Bahçe Parapet Duvar', 'm2', NULL), (240, 73, 'Bahçe Duvar Kaplama/Sıva/Boya', 'm2', NULL),
+  (242, 73, 'Bahçe Duvar Üstü Hatıl', 'm', NULL), (251, 79, 'Bahçe Çakılı', 'm3', 'ton'), (257, 84, 'Bahçe Dolgu Hacmi', 'm3', NULL),
+  (256, 83, 'Bahçe Çiti', 'm', NULL),
+  (92, 29, 'Merdiven Sahanlık Alçıpan/Şap', 'm2', NULL), (96, 32, 'Merdiven Sahanlık Zemin Kaplama', 'm2', NULL),
+  (202, 32, 'Merdiven Sahanlık Süpürgelik', 'm', NULL), (185, 43, 'Merdiven Sahanlık Boya Duvar', 'm2', NULL),
+  (184, 43, 'Merdiven Sahanlık Boya Tavan', 'm2', NULL), (85, 25, 'Merdiven Sahanlık Kaba Alçı Sıva Duvar', 'm2', NULL),
+  (84, 25, 'Merdiven Sahanlık Kaba Alçı Sıva Tavan', 'm2', NULL), (276, 88, 'Kapı', 'm', NULL),
+  (189, 45, 'Apartman Holü Kaba Alçı Sıva Duvar', 'm2', NULL), (188, 45, 'Apartman Holü Kaba Alçı Sıva Tavan', 'm2', NULL),
+  (187, 44, 'Apartman Holü Boya Duvar', 'm2', NULL), (186, 44, 'Apartman Holü Boya Tavan', 'm2', NULL),
+  (199, 51, 'Apartman Holü Zemin Kaplama', 'm2', NULL), (203, 51, 'Apartman Holü Süpürgelik', 'm', NULL),
+  (182, 50, 'Apartman Holü Alçıpan/Şap', 'm2', NULL),
+  (217, 58, 'Dış Cephe Karasıva/Mozaik Sıva/Mantolama', 'm2', NULL), (225, 65, 'Dış Cephe Boya', 'm2', NULL),
+  (221, 61, 'Dış Cephe Süpürgelik', 'm', NULL), (229, 69, 'Dış Cephe Denizlik', 'm', NULL);

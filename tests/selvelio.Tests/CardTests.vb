@@ -78,7 +78,9 @@ Public Class CardTests
         ' Garden item: only oda/bc rows; picking one gives its ID. CallingFor2 is cleared on close.
         Dim c As New IsKalemCard With {.SelectedName = "Yeni İş Kalemi", .CallingFor = "oda", .CallingFor2 = "bc"}
         Goster(c, Sub()
-                      Assert.Equal({"Çim"}, c.frmAdi.Items.Cast(Of String).ToArray)
+                      Assert.Contains("Çim", c.frmAdi.Items.Cast(Of String))
+                      Assert.DoesNotContain("Boya", c.frmAdi.Items.Cast(Of String))
+                      Assert.DoesNotContain("Şap", c.frmAdi.Items.Cast(Of String))
                       c.frmAdi.Text = "Çim"
                       c.OK_Button.PerformClick()
                   End Sub)
@@ -88,13 +90,13 @@ Public Class CardTests
         ' A typed name becomes a new oda row; Listeden Sil drops the picked one.
         c.SelectedName = "Boya"
         Goster(c, Sub()
-                      Assert.Equal({"Boya"}, c.frmAdi.Items.Cast(Of String).ToArray)
+                      Assert.Contains("Boya", c.frmAdi.Items.Cast(Of String))
                       c.Sil_Button.PerformClick()
-                      Assert.Empty(c.frmAdi.Items)
+                      Assert.DoesNotContain("Boya", c.frmAdi.Items.Cast(Of String))
                       c.frmAdi.Text = "Sıva"
                       c.OK_Button.PerformClick()
                   End Sub)
-        Assert.Equal({"Sıva"}, IsKalemNAMELIST("oda").Cast(Of String).ToArray)
+        Assert.Contains("Sıva", IsKalemNAMELIST("oda").Cast(Of String))
         Assert.Equal({IsKalemIDbyName("Sıva"), "Sıva"}, {c.SelectedID, c.SelectedName})
         Assert.NotEqual(0L, c.SelectedID)
         Assert.Equal(0L, IsKalemIDbyName("Boya"))
@@ -208,6 +210,38 @@ Public Class CardTests
                   End Sub)
         Assert.Equal({18.0F}, {c.SelectedValue})
         Assert.Equal("m3", c.SelectedBirim)
+    End Sub
+
+    ' Tümünü Hesapla on a room, with the room's work items as the catalogue ships them: the wall
+    ' takes Çevre × hb less the door's width × hk, the ceiling takes Alan.
+    <Fact>
+    Public Sub OdaTumunuHesapla_GivesTheWallLessTheDoorAndTheCeiling_FromTheShippedCatalogue()
+        DatabaseTests.YeniVeritabani()
+        Dim Adlar As ArrayList = IsKalemNAMELIST("oda", Nothing)
+        Dim Kapi As Long = IsKalemIDLIST("oda", Nothing)(Adlar.IndexOf("Kapı"))
+        Dim Boya As Long = IsKalemIDLIST("oda", Nothing)(Adlar.IndexOf("Alçıpan/Boya"))
+        Dim KapiAlt() As Long = Nothing
+        SubIsKalemiIDByIsKalemiID(Kapi, KapiAlt)
+        ProjeFunc.NewProje()
+        MyProje.AddBlok(New Blok("A"))
+        MyProje.Bloku(1).AddDaire(New Daire("Yeni Daire", "normal"))
+        MyProje.Bloku(1).Dairesi(1).AddKat(New Kat("1. Kat", 1))
+        MyProje.Bloku(1).Dairesi(1).Kati(1).AddOda(New Oda("Salon") With {.Alan = 20, .Cevre = 18, .ha = 3.03, .hk = 2})
+        With MyProje.Bloku(1).Dairesi(1).Kati(1).Odasi(1)
+            .AddIskalem(New IsKalem("Kapı") With {.ID = Kapi})
+            .IsKalemi(1).AddSubIskalem(New SubIsKalem(SubIsKalemNameByID(KapiAlt(0))) With {.ID = KapiAlt(0), .Deger = 1})
+            .AddIskalem(New IsKalem("Alçıpan/Boya") With {.ID = Boya})
+            .IsKalemi(2).AddSubIskalem(New SubIsKalem("Alçıpan/Boya Duvarı"))
+            .IsKalemi(2).AddSubIskalem(New SubIsKalem("Alçıpan/Boya Tavanı"))
+        End With
+        RefreshTreeView()
+        Dim F1 As Form1 = Global.selvelio.My.MyProject.Forms.Form1
+        F1.TreeView1.SelectedNode = F1.TreeView1.Nodes("P").Nodes("B1").Nodes("D1").Nodes("K1").Nodes("O1")
+        F1.OdaAllCalcMenuItem.PerformClick()
+
+        With MyProje.Bloku(1).Dairesi(1).Kati(1).Odasi(1).IsKalemi(2)
+            Assert.Equal({52.0F, 20.0F}, {.AltIsKalemi(1).Deger, .AltIsKalemi(2).Deger})
+        End With
     End Sub
 
     ' Mono's FontDialog disposes its Font when the choice changes: the sample box keeps a copy.
