@@ -97,9 +97,9 @@ Partial Public Class Form1
                             'Bu kısım Oda seviyesi için
                             tmpIsKalemCallerClass = "oda"
                             ' At room level, only the room node's own text decides CallingFor2. A
-                            ' room shown exactly as "BAHÇE" sends "bc"; any other text sends
-                            ' Nothing.
-                            If tmpNode.Parent.Text = "BAHÇE" Then
+                            ' room node shows its name and factor: "BAHÇE [x1]" sends "bc"; any
+                            ' other text sends Nothing.
+                            If tmpNode.Parent.Text.StartsWith("BAHÇE [x") Then
                                 DaireType = "bc"
                             Else
                                 DaireType = Nothing

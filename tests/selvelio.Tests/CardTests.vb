@@ -244,6 +244,35 @@ Public Class CardTests
         End With
     End Sub
 
+    ' A garden's node shows "BAHÇE [x1]"; İş Kalemini Değiştir on its work item lists the garden rows.
+    <Fact>
+    Public Sub IsKalemiRename_OnAGardensWorkItem_PicksFromTheGardenRows()
+        DatabaseTests.YeniVeritabani()
+        ProjeFunc.NewProje()
+        MyProje.AddBlok(New Blok("A"))
+        MyProje.Bloku(1).AddDaire(New Daire("Yeni Daire", "normal"))
+        MyProje.Bloku(1).Dairesi(1).AddKat(New Kat("1. Kat", 1))
+        MyProje.Bloku(1).Dairesi(1).Kati(1).AddOda(New Oda("BAHÇE"))
+        MyProje.Bloku(1).Dairesi(1).Kati(1).Odasi(1).AddIskalem(New IsKalem("Yeni İş Kalemi"))
+        RefreshTreeView()
+        Dim F1 As Form1 = Global.selvelio.My.MyProject.Forms.Form1
+        F1.TreeView1.SelectedNode = F1.TreeView1.Nodes("P").Nodes("B1").Nodes("D1").Nodes("K1").Nodes("O1").Nodes("I1")
+        Dim c As IsKalemCard = Global.selvelio.My.MyProject.Forms.IsKalemCard
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               If Not c.Visible Then Exit Sub
+                               t.Stop()
+                               c.frmAdi.Text = "Bahçe Toprağı"
+                               c.OK_Button.PerformClick()
+                           End Sub
+        t.Start()
+        F1.IsKalemiRename.PerformClick()
+        t.Dispose()
+
+        Assert.Equal(IsKalemIDLIST("oda", "bc")(IsKalemNAMELIST("oda", "bc").IndexOf("Bahçe Toprağı")),
+                     MyProje.Bloku(1).Dairesi(1).Kati(1).Odasi(1).IsKalemi(1).ID)
+    End Sub
+
     ' Mono's FontDialog disposes its Font when the choice changes: the sample box keeps a copy.
     <Fact>
     Public Sub OptionsCard_SampleBoxHasItsOwnCopyOfTheDialogsFont()
