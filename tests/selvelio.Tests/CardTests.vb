@@ -10,8 +10,8 @@ Imports System.Linq
 Public Class CardTests
 
     ' Is1 runs once the dialog is on screen. A failed assertion in it closes the dialog and is
-    ' thrown once ShowDialog has returned.
-    Private Shared Sub Goster(ByVal f As Form, ByVal Is1 As Action)
+    ' thrown once ShowDialog has returned. Acan, if given, is what shows f (the program's own call).
+    Private Shared Sub Goster(ByVal f As Form, ByVal Is1 As Action, Optional ByVal Acan As Action = Nothing)
         Dim Hata As Exception = Nothing
         Dim t As New System.Windows.Forms.Timer With {.Interval = 20}
         AddHandler t.Tick, Sub()
@@ -25,7 +25,7 @@ Public Class CardTests
                                End Try
                            End Sub
         t.Start()
-        f.ShowDialog()
+        If Acan Is Nothing Then f.ShowDialog() Else Acan()
         t.Dispose()
         If Hata IsNot Nothing Then Throw Hata
     End Sub
@@ -258,16 +258,10 @@ Public Class CardTests
         Dim F1 As Form1 = Global.selvelio.My.MyProject.Forms.Form1
         F1.TreeView1.SelectedNode = F1.TreeView1.Nodes("P").Nodes("B1").Nodes("D1").Nodes("K1").Nodes("O1").Nodes("I1")
         Dim c As IsKalemCard = Global.selvelio.My.MyProject.Forms.IsKalemCard
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 20}
-        AddHandler t.Tick, Sub()
-                               If Not c.Visible Then Exit Sub
-                               t.Stop()
-                               c.frmAdi.Text = "Bahçe Toprağı"
-                               c.OK_Button.PerformClick()
-                           End Sub
-        t.Start()
-        F1.IsKalemiRename.PerformClick()
-        t.Dispose()
+        Goster(c, Sub()
+                      c.frmAdi.Text = "Bahçe Toprağı"
+                      c.OK_Button.PerformClick()
+                  End Sub, AddressOf F1.IsKalemiRename.PerformClick)
 
         Assert.Equal(IsKalemIDLIST("oda", "bc")(IsKalemNAMELIST("oda", "bc").IndexOf("Bahçe Toprağı")),
                      MyProje.Bloku(1).Dairesi(1).Kati(1).Odasi(1).IsKalemi(1).ID)
