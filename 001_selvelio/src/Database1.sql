@@ -51,7 +51,7 @@ INSERT INTO KABAINS3 (ID, wid, AltAltIsler, Birim) VALUES
   (222, 30, 'İzolasyon Sarfiyatı-Kum', 'm3'), (223, 30, 'İzolasyon Sarfiyatı-Çimento', 'kg'), (228, 30, 'İzolasyon Sarfiyatı-Su', 'litre');
 -- AltIsKalemCard.AutoCalculation works these sub-items out from the room, the garden card or the flat's card by their IDs and
 -- their work items' IDs: one work item for each of its cases, one sub-item for each formula, and the rows its formulas read
--- (doors, windows, plaster, screed, fireplace). Names as its comments and log lines give them, units as its formulas give them.
+-- (doors, block doors, windows, coverings, plaster, screed, fireplace). Names as its comments and log lines give them, units as its formulas give them.
 -- A garden is a room named "BAHÇE" (Class2 bc); stairwell, façade and hall items sit on the flat (Class2 ms, dc, ah).
 -- The highest IDs leave the sequences at 180 and 561, so new items come after them.
 INSERT INTO IsKalemleri (ID, IsKalemi, Class, Class2) VALUES (42, 'Sarf Malzemesi', 'oda', NULL), (2, 'Alçıpan/Boya', 'oda', NULL),
@@ -63,10 +63,12 @@ INSERT INTO IsKalemleri (ID, IsKalemi, Class, Class2) VALUES (42, 'Sarf Malzemes
   (84, 'Bahçe Dolgusu', 'oda', 'bc'), (83, 'Bahçe Çiti', 'oda', 'bc'),
   (29, 'Merdiven Sahanlık Alçıpan/Şap', 'daire', 'ms'), (32, 'Merdiven Sahanlık Zemin', 'daire', 'ms'),
   (43, 'Merdiven Sahanlık Boya', 'daire', 'ms'), (25, 'Merdiven Sahanlık Alçı Sıva', 'daire', 'ms'), (88, 'Kapı', 'daire', 'ms'),
+  (38, 'Merdiven Sahanlık Kaplama', 'daire', 'ms'),
   (45, 'Apartman Holü Alçı Sıva', 'daire', 'ah'), (44, 'Apartman Holü Boya', 'daire', 'ah'), (51, 'Apartman Holü Zemin', 'daire', 'ah'),
-  (50, 'Apartman Holü Alçıpan/Şap', 'daire', 'ah'),
+  (50, 'Apartman Holü Alçıpan/Şap', 'daire', 'ah'), (89, 'Kapı', 'daire', 'ah'), (56, 'Apartman Holü Kaplama', 'daire', 'ah'),
+  (55, 'Blok Kapısı', 'daire', 'ah'),
   (58, 'Dış Cephe Sıva/Mantolama', 'daire', 'dc'), (65, 'Dış Cephe Boya', 'daire', 'dc'), (61, 'Dış Cephe Süpürgelik', 'daire', 'dc'),
-  (69, 'Dış Cephe Denizlik', 'daire', 'dc');
+  (69, 'Dış Cephe Denizlik', 'daire', 'dc'), (90, 'Blok Kapısı', 'daire', 'dc'), (57, 'Dış Cephe Kaplama', 'daire', 'dc');
 INSERT INTO AltIsKalemleri (ID, wid, Adi, Birim1, Birim2) VALUES
   (174, 42, 'Kaba Kum/İnce Kum', 'm3', NULL), (175, 42, 'Çimento', 'kg', NULL), (180, 42, 'Su', 'litre', NULL),
   (17, 2, 'Alçıpan/Boya Duvarı', 'm2', NULL), (2, 2, 'Alçıpan/Boya Tavanı', 'm2', NULL),
@@ -88,9 +90,12 @@ INSERT INTO AltIsKalemleri (ID, wid, Adi, Birim1, Birim2) VALUES
   (202, 32, 'Merdiven Sahanlık Süpürgelik', 'm', NULL), (185, 43, 'Merdiven Sahanlık Boya Duvar', 'm2', NULL),
   (184, 43, 'Merdiven Sahanlık Boya Tavan', 'm2', NULL), (85, 25, 'Merdiven Sahanlık Kaba Alçı Sıva Duvar', 'm2', NULL),
   (84, 25, 'Merdiven Sahanlık Kaba Alçı Sıva Tavan', 'm2', NULL), (276, 88, 'Kapı', 'm', NULL),
+  (111, 38, 'Merdiven Sahanlık Kaplama', 'm2', NULL),
   (189, 45, 'Apartman Holü Kaba Alçı Sıva Duvar', 'm2', NULL), (188, 45, 'Apartman Holü Kaba Alçı Sıva Tavan', 'm2', NULL),
   (187, 44, 'Apartman Holü Boya Duvar', 'm2', NULL), (186, 44, 'Apartman Holü Boya Tavan', 'm2', NULL),
   (199, 51, 'Apartman Holü Zemin Kaplama', 'm2', NULL), (203, 51, 'Apartman Holü Süpürgelik', 'm', NULL),
-  (182, 50, 'Apartman Holü Alçıpan/Şap', 'm2', NULL),
+  (182, 50, 'Apartman Holü Alçıpan/Şap', 'm2', NULL), (277, 89, 'Kapı', 'm', NULL), (206, 56, 'Apartman Holü Kaplama', 'm2', NULL),
+  (204, 55, 'Blok Kapısı Genişlik', 'm', NULL), (205, 55, 'Blok Kapısı Yükseklik', 'm', NULL),
   (217, 58, 'Dış Cephe Karasıva/Mozaik Sıva/Mantolama', 'm2', NULL), (225, 65, 'Dış Cephe Boya', 'm2', NULL),
-  (221, 61, 'Dış Cephe Süpürgelik', 'm', NULL), (229, 69, 'Dış Cephe Denizlik', 'm', NULL);
+  (221, 61, 'Dış Cephe Süpürgelik', 'm', NULL), (229, 69, 'Dış Cephe Denizlik', 'm', NULL),
+  (278, 90, 'Blok Kapısı Genişlik', 'm', NULL), (279, 90, 'Blok Kapısı Yükseklik', 'm', NULL), (214, 57, 'Dış Cephe Kaplama', 'm2', NULL);

@@ -244,6 +244,32 @@ Public Class CardTests
         End With
     End Sub
 
+    ' A hall's door, picked from the shipped catalogue, comes off its wall: 18 × 3 − 1 × (2,1 + 0,06).
+    <Fact>
+    Public Sub DaireTumunuHesapla_GivesTheHallWallLessItsDoor_FromTheShippedCatalogue()
+        DatabaseTests.YeniVeritabani()
+        Dim Adlar As ArrayList = IsKalemNAMELIST("daire", "ah")
+        Dim Kapi As Long = IsKalemIDLIST("daire", "ah")(Adlar.IndexOf("Kapı"))
+        Dim KapiAlt() As Long = Nothing
+        SubIsKalemiIDByIsKalemiID(Kapi, KapiAlt)
+        ProjeFunc.NewProje()
+        MyProje.AddBlok(New Blok("A"))
+        MyProje.Bloku(1).AddDaire(New Daire("Apartman Holü", "ah"))
+        With MyProje.Bloku(1).Dairesi(1)
+            .AHCard.Cevre = 18 : .AHCard.ha = 3 : .AHCard.hk = 2.1 : .AHCard.hs = 0.06
+            .AddIskalem(New IsKalem("Kapı") With {.ID = Kapi})
+            .IsKalemi(1).AddSubIskalem(New SubIsKalem(SubIsKalemNameByID(KapiAlt(0))) With {.ID = KapiAlt(0), .Deger = 1})
+            .AddIskalem(New IsKalem("Apartman Holü Alçı Sıva") With {.ID = IsKalemIDLIST("daire", "ah")(Adlar.IndexOf("Apartman Holü Alçı Sıva"))})
+            .IsKalemi(2).AddSubIskalem(New SubIsKalem("Apartman Holü Kaba Alçı Sıva Duvar"))
+        End With
+        RefreshTreeView()
+        Dim F1 As Form1 = Global.selvelio.My.MyProject.Forms.Form1
+        F1.TreeView1.SelectedNode = F1.TreeView1.Nodes("P").Nodes("B1").Nodes("D1")
+        F1.Daire2AllCalcMenuItem.PerformClick()
+
+        Assert.Equal(51.84, MyProje.Bloku(1).Dairesi(1).IsKalemi(2).AltIsKalemi(1).Deger, 3)
+    End Sub
+
     ' A garden's node shows "BAHÇE [x1]"; İş Kalemini Değiştir on its work item lists the garden rows.
     <Fact>
     Public Sub IsKalemiRename_OnAGardensWorkItem_PicksFromTheGardenRows()
