@@ -218,8 +218,9 @@ Public Class CardTests
     Public Sub OdaTumunuHesapla_GivesTheWallLessTheDoorAndTheCeiling_FromTheShippedCatalogue()
         DatabaseTests.YeniVeritabani()
         Dim Adlar As ArrayList = IsKalemNAMELIST("oda", Nothing)
-        Dim Kapi As Long = IsKalemIDLIST("oda", Nothing)(Adlar.IndexOf("Kapı"))
-        Dim Boya As Long = IsKalemIDLIST("oda", Nothing)(Adlar.IndexOf("Alçıpan/Boya"))
+        Dim IDs As ArrayList = IsKalemIDLIST("oda", Nothing)
+        Dim Kapi As Long = IDs(Adlar.IndexOf("Kapı"))
+        Dim Boya As Long = IDs(Adlar.IndexOf("Alçıpan/Boya"))
         Dim KapiAlt() As Long = Nothing
         SubIsKalemiIDByIsKalemiID(Kapi, KapiAlt)
         ProjeFunc.NewProje()
@@ -249,7 +250,9 @@ Public Class CardTests
     Public Sub DaireTumunuHesapla_GivesTheHallWallLessItsDoor_FromTheShippedCatalogue()
         DatabaseTests.YeniVeritabani()
         Dim Adlar As ArrayList = IsKalemNAMELIST("daire", "ah")
-        Dim Kapi As Long = IsKalemIDLIST("daire", "ah")(Adlar.IndexOf("Kapı"))
+        Dim IDs As ArrayList = IsKalemIDLIST("daire", "ah")
+        Dim Kapi As Long = IDs(Adlar.IndexOf("Kapı"))
+        Dim Siva As Long = IDs(Adlar.IndexOf("Apartman Holü Alçı Sıva"))
         Dim KapiAlt() As Long = Nothing
         SubIsKalemiIDByIsKalemiID(Kapi, KapiAlt)
         ProjeFunc.NewProje()
@@ -259,7 +262,7 @@ Public Class CardTests
             .AHCard.Cevre = 18 : .AHCard.ha = 3 : .AHCard.hk = 2.1 : .AHCard.hs = 0.06
             .AddIskalem(New IsKalem("Kapı") With {.ID = Kapi})
             .IsKalemi(1).AddSubIskalem(New SubIsKalem(SubIsKalemNameByID(KapiAlt(0))) With {.ID = KapiAlt(0), .Deger = 1})
-            .AddIskalem(New IsKalem("Apartman Holü Alçı Sıva") With {.ID = IsKalemIDLIST("daire", "ah")(Adlar.IndexOf("Apartman Holü Alçı Sıva"))})
+            .AddIskalem(New IsKalem("Apartman Holü Alçı Sıva") With {.ID = Siva})
             .IsKalemi(2).AddSubIskalem(New SubIsKalem("Apartman Holü Kaba Alçı Sıva Duvar"))
         End With
         RefreshTreeView()
