@@ -27,15 +27,21 @@ Public Class AHCard
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Try
-            ' Fields are converted in this order. If one fails, those before it keep their new
-            ' values, the rest keep the constructor values, and the dialog still closes with OK.
+            ' Fields are converted in this order. If one fails, no field changes, the error is
+            ' logged, and the dialog stays open.
             ' CSng uses the current culture, and an empty box cannot be converted.
-            SelectedAlan = CSng(frmAlan.Text)
-            SelectedCevre = CSng(frmCevre.Text)
-            SelectedHa = CSng(frmHA.Text)
-            SelectedHs = CSng(frmHS.Text)
-            SelectedHk = CSng(frmHk.Text)
-            SelectedSk = CSng(frmSK.Text)
+            Dim nAlan As Single = CSng(frmAlan.Text)
+            Dim nCevre As Single = CSng(frmCevre.Text)
+            Dim nHa As Single = CSng(frmHA.Text)
+            Dim nHs As Single = CSng(frmHS.Text)
+            Dim nHk As Single = CSng(frmHk.Text)
+            Dim nSk As Single = CSng(frmSK.Text)
+            SelectedAlan = nAlan
+            SelectedCevre = nCevre
+            SelectedHa = nHa
+            SelectedHs = nHs
+            SelectedHk = nHk
+            SelectedSk = nSk
 
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
@@ -44,6 +50,7 @@ Public Class AHCard
                 AddtoAppDebugger("    StackTrace:" & .StackTrace)
                 AddtoAppDebugger("    Message:" & .Message)
             End With
+            Exit Sub
 
         End Try
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -96,17 +103,18 @@ frmAlan.KeyPress, frmCevre.KeyPress, frmHA.KeyPress, frmHS.KeyPress, frmHk.KeyPr
             ' Cursor.Position is in screen coordinates, so the calculator opens at the mouse
             ' pointer rather than relative to this form.
             Dim xy As Point = Cursor.Position
-            Dim myTB_Calc As TB_Calc = New TB_Calc(xy.X, xy.Y, frmAlan.Text)
-            ' GetItem is set only when SagTusItemleri returned an array; otherwise the calculator
-            ' keeps its own default.
-            If Not IsNothing(GetFunc) Then myTB_Calc.GetItem = GetFunc
+            Using myTB_Calc As TB_Calc = New TB_Calc(xy.X, xy.Y, frmAlan.Text)
+                ' GetItem is set only when SagTusItemleri returned an array; otherwise the calculator
+                ' keeps its own default.
+                If Not IsNothing(GetFunc) Then myTB_Calc.GetItem = GetFunc
 
-            myTB_Calc.ShowDialog()
-            If myTB_Calc.DialogResult = Windows.Forms.DialogResult.OK Then
-                ' The result goes through CSng before reaching the box. A value that cannot be
-                ' converted is logged below, and the box keeps its previous text.
-                frmAlan.Text = CSng(myTB_Calc.ReturnValue)
-            End If
+                myTB_Calc.ShowDialog()
+                If myTB_Calc.DialogResult = Windows.Forms.DialogResult.OK Then
+                    ' The result goes through CSng before reaching the box. A value that cannot be
+                    ' converted is logged below, and the box keeps its previous text.
+                    frmAlan.Text = CSng(myTB_Calc.ReturnValue)
+                End If
+            End Using
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With (ex)
@@ -123,13 +131,14 @@ frmAlan.KeyPress, frmCevre.KeyPress, frmHA.KeyPress, frmHS.KeyPress, frmHk.KeyPr
             Dim GetFunc() As CalcItemType
             SagTusItemleri(GetFunc)
             Dim xy As Point = Cursor.Position
-            Dim myTB_Calc As TB_Calc = New TB_Calc(xy.X, xy.Y, frmCevre.Text)
-            If Not IsNothing(GetFunc) Then myTB_Calc.GetItem = GetFunc
+            Using myTB_Calc As TB_Calc = New TB_Calc(xy.X, xy.Y, frmCevre.Text)
+                If Not IsNothing(GetFunc) Then myTB_Calc.GetItem = GetFunc
 
-            myTB_Calc.ShowDialog()
-            If myTB_Calc.DialogResult = Windows.Forms.DialogResult.OK Then
-                frmCevre.Text = CSng(myTB_Calc.ReturnValue)
-            End If
+                myTB_Calc.ShowDialog()
+                If myTB_Calc.DialogResult = Windows.Forms.DialogResult.OK Then
+                    frmCevre.Text = CSng(myTB_Calc.ReturnValue)
+                End If
+            End Using
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With (ex)
@@ -146,13 +155,14 @@ frmAlan.KeyPress, frmCevre.KeyPress, frmHA.KeyPress, frmHS.KeyPress, frmHk.KeyPr
             Dim GetFunc() As CalcItemType
             SagTusItemleri(GetFunc)
             Dim xy As Point = Cursor.Position
-            Dim myTB_Calc As TB_Calc = New TB_Calc(xy.X, xy.Y, frmHA.Text)
-            If Not IsNothing(GetFunc) Then myTB_Calc.GetItem = GetFunc
+            Using myTB_Calc As TB_Calc = New TB_Calc(xy.X, xy.Y, frmHA.Text)
+                If Not IsNothing(GetFunc) Then myTB_Calc.GetItem = GetFunc
 
-            myTB_Calc.ShowDialog()
-            If myTB_Calc.DialogResult = Windows.Forms.DialogResult.OK Then
-                frmHA.Text = CSng(myTB_Calc.ReturnValue)
-            End If
+                myTB_Calc.ShowDialog()
+                If myTB_Calc.DialogResult = Windows.Forms.DialogResult.OK Then
+                    frmHA.Text = CSng(myTB_Calc.ReturnValue)
+                End If
+            End Using
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With (ex)
@@ -169,13 +179,14 @@ frmAlan.KeyPress, frmCevre.KeyPress, frmHA.KeyPress, frmHS.KeyPress, frmHk.KeyPr
             Dim GetFunc() As CalcItemType
             SagTusItemleri(GetFunc)
             Dim xy As Point = Cursor.Position
-            Dim myTB_Calc As TB_Calc = New TB_Calc(xy.X, xy.Y, frmHS.Text)
-            If Not IsNothing(GetFunc) Then myTB_Calc.GetItem = GetFunc
+            Using myTB_Calc As TB_Calc = New TB_Calc(xy.X, xy.Y, frmHS.Text)
+                If Not IsNothing(GetFunc) Then myTB_Calc.GetItem = GetFunc
 
-            myTB_Calc.ShowDialog()
-            If myTB_Calc.DialogResult = Windows.Forms.DialogResult.OK Then
-                frmHS.Text = CSng(myTB_Calc.ReturnValue)
-            End If
+                myTB_Calc.ShowDialog()
+                If myTB_Calc.DialogResult = Windows.Forms.DialogResult.OK Then
+                    frmHS.Text = CSng(myTB_Calc.ReturnValue)
+                End If
+            End Using
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With (ex)
@@ -192,13 +203,14 @@ frmAlan.KeyPress, frmCevre.KeyPress, frmHA.KeyPress, frmHS.KeyPress, frmHk.KeyPr
             Dim GetFunc() As CalcItemType
             SagTusItemleri(GetFunc)
             Dim xy As Point = Cursor.Position
-            Dim myTB_Calc As TB_Calc = New TB_Calc(xy.X, xy.Y, frmHk.Text)
-            If Not IsNothing(GetFunc) Then myTB_Calc.GetItem = GetFunc
+            Using myTB_Calc As TB_Calc = New TB_Calc(xy.X, xy.Y, frmHk.Text)
+                If Not IsNothing(GetFunc) Then myTB_Calc.GetItem = GetFunc
 
-            myTB_Calc.ShowDialog()
-            If myTB_Calc.DialogResult = Windows.Forms.DialogResult.OK Then
-                frmHk.Text = CSng(myTB_Calc.ReturnValue)
-            End If
+                myTB_Calc.ShowDialog()
+                If myTB_Calc.DialogResult = Windows.Forms.DialogResult.OK Then
+                    frmHk.Text = CSng(myTB_Calc.ReturnValue)
+                End If
+            End Using
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With (ex)
@@ -219,13 +231,14 @@ frmAlan.KeyPress, frmCevre.KeyPress, frmHA.KeyPress, frmHS.KeyPress, frmHk.KeyPr
             Dim GetFunc() As CalcItemType
             SagTusItemleri(GetFunc)
             Dim xy As Point = Cursor.Position
-            Dim myTB_Calc As TB_Calc = New TB_Calc(xy.X, xy.Y, frmSK.Text)
-            If Not IsNothing(GetFunc) Then myTB_Calc.GetItem = GetFunc
+            Using myTB_Calc As TB_Calc = New TB_Calc(xy.X, xy.Y, frmSK.Text)
+                If Not IsNothing(GetFunc) Then myTB_Calc.GetItem = GetFunc
 
-            myTB_Calc.ShowDialog()
-            If myTB_Calc.DialogResult = Windows.Forms.DialogResult.OK Then
-                frmSK.Text = CSng(myTB_Calc.ReturnValue)
-            End If
+                myTB_Calc.ShowDialog()
+                If myTB_Calc.DialogResult = Windows.Forms.DialogResult.OK Then
+                    frmSK.Text = CSng(myTB_Calc.ReturnValue)
+                End If
+            End Using
 
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
