@@ -68,13 +68,13 @@ Public Class AltIsKalemCard
             OK_Button.Enabled = True
         End If
 
-        ' This test runs last, so it alone decides OK_Button.Enabled; the unit test above is
-        ' always overwritten. An empty name also locks the unit box.
+        ' This test runs last; with a name present it keeps the result of the unit test above.
+        ' An empty name also locks the unit box.
         If frmAdi.Text = "" Then
             OK_Button.Enabled = False
             frmBirim.Enabled = False
         Else
-            OK_Button.Enabled = True
+            OK_Button.Enabled = (frmBirim.Text <> "")
             frmBirim.Enabled = True
         End If
 
@@ -1446,7 +1446,7 @@ Public Class AltIsKalemCard
                                         Next
                                     ElseIf .IsKalemi(i).ID = 55 Then
                                         AddtoAppDebugger("   blok kapısı var.")
-                                        Dim x, x1 As Single
+                                        Dim x As Single = 0, x1 As Single = 0
                                         For j = 1 To .IsKalemi(i).AltIsKalemAdet
                                             Select Case .IsKalemi(i).AltIsKalemi(j).ID
                                                 Case 204
@@ -1455,9 +1455,9 @@ Public Class AltIsKalemCard
                                                     x1 += (.IsKalemi(i).AltIsKalemi(j).Deger) ' 1.5
                                                 Case Else
                                             End Select
-                                            ReturnValue -= (x * x1)
-                                            AddtoAppDebugger("ReturnValue = " & ReturnValue)
                                         Next
+                                        ReturnValue -= (x * x1)
+                                        AddtoAppDebugger("ReturnValue = " & ReturnValue)
                                     End If
                                 Next
                             End With
@@ -1508,7 +1508,7 @@ Public Class AltIsKalemCard
                                         Next
                                     ElseIf .IsKalemi(i).ID = 55 Then
                                         AddtoAppDebugger("   blok kapısı var.")
-                                        Dim x, x1 As Single
+                                        Dim x As Single = 0, x1 As Single = 0
                                         For j = 1 To .IsKalemi(i).AltIsKalemAdet
                                             Select Case .IsKalemi(i).AltIsKalemi(j).ID
                                                 Case 204
@@ -1517,9 +1517,9 @@ Public Class AltIsKalemCard
                                                     x1 += (.IsKalemi(i).AltIsKalemi(j).Deger) ' 1.5
                                                 Case Else
                                             End Select
-                                            ReturnValue -= (x * x1)
-                                            AddtoAppDebugger("ReturnValue = " & ReturnValue)
                                         Next
+                                        ReturnValue -= (x * x1)
+                                        AddtoAppDebugger("ReturnValue = " & ReturnValue)
                                     End If
                                 Next
                             End With
@@ -1569,7 +1569,7 @@ Public Class AltIsKalemCard
                                         Next
                                     ElseIf .IsKalemi(i).ID = 55 Then
                                         AddtoAppDebugger("   blok kapısı var.")
-                                        Dim x, x1 As Single
+                                        Dim x As Single = 0, x1 As Single = 0
                                         For j = 1 To .IsKalemi(i).AltIsKalemAdet
                                             Select Case .IsKalemi(i).AltIsKalemi(j).ID
                                                 Case 204
@@ -1578,9 +1578,9 @@ Public Class AltIsKalemCard
                                                     x1 += (.IsKalemi(i).AltIsKalemi(j).Deger) ' 1.5
                                                 Case Else
                                             End Select
-                                            ReturnValue -= (x)
-                                            AddtoAppDebugger("ReturnValue = " & ReturnValue)
                                         Next
+                                        ReturnValue -= (x)
+                                        AddtoAppDebugger("ReturnValue = " & ReturnValue)
                                     End If
                                 Next
                             End With
@@ -1622,6 +1622,7 @@ Public Class AltIsKalemCard
                                         For i = 1 To .IsKalemAdet
                                             If .IsKalemi(i).ID = 90 Then
                                                 AddtoAppDebugger("   blok kapısı var.")
+                                                X = 0 : X2 = 0
                                                 For j = 1 To .IsKalemi(i).AltIsKalemAdet
                                                     Select Case .IsKalemi(i).AltIsKalemi(j).ID
                                                         Case 278
@@ -1630,9 +1631,9 @@ Public Class AltIsKalemCard
                                                             X2 += (.IsKalemi(i).AltIsKalemi(j).Deger) ' 1.5
                                                         Case Else
                                                     End Select
-                                                    ReturnValue -= (X * X2)
-                                                    AddtoAppDebugger("ReturnValue = " & ReturnValue)
                                                 Next
+                                                ReturnValue -= (X * X2)
+                                                AddtoAppDebugger("ReturnValue = " & ReturnValue)
 
                                             End If
                                         Next
@@ -1700,6 +1701,7 @@ Public Class AltIsKalemCard
                                 For i = 1 To .IsKalemAdet
                                     If .IsKalemi(i).ID = 90 Then
                                         AddtoAppDebugger("   blok kapısı var.")
+                                        X = 0 : X2 = 0
                                         For j = 1 To .IsKalemi(i).AltIsKalemAdet
                                             Select Case .IsKalemi(i).AltIsKalemi(j).ID
                                                 Case 278
@@ -1708,9 +1710,9 @@ Public Class AltIsKalemCard
                                                     X2 += (.IsKalemi(i).AltIsKalemi(j).Deger) ' 1.5
                                                 Case Else
                                             End Select
-                                            ReturnValue -= (X * X2)
-                                            AddtoAppDebugger("ReturnValue = " & ReturnValue)
                                         Next
+                                        ReturnValue -= (X * X2)
+                                        AddtoAppDebugger("ReturnValue = " & ReturnValue)
 
                                     ' Only this painted-facade case takes off covering rows (214,
                                     ' 215, 216). The 58/66 case does not.
@@ -1816,7 +1818,7 @@ Public Class AltIsKalemCard
                                 Next
                                 For i = 1 To .IsKalemAdet
                                     If .IsKalemi(i).ID = 90 Then
-                                        Dim X, X2 As Single ' 0.6-0.8-1.0-1.2
+                                        Dim X As Single = 0, X2 As Single = 0 ' 0.6-0.8-1.0-1.2
                                         AddtoAppDebugger("   blok kapısı var.")
                                         For j = 1 To .IsKalemi(i).AltIsKalemAdet
                                             Select Case .IsKalemi(i).AltIsKalemi(j).ID
@@ -1826,9 +1828,9 @@ Public Class AltIsKalemCard
                                                     X2 += (.IsKalemi(i).AltIsKalemi(j).Deger) ' 1.5
                                                 Case Else
                                             End Select
-                                            ReturnValue -= X2
-                                            AddtoAppDebugger("ReturnValue = " & ReturnValue)
                                         Next
+                                        ReturnValue -= X2
+                                        AddtoAppDebugger("ReturnValue = " & ReturnValue)
                                     End If
                                 Next
                             End With
@@ -1910,8 +1912,8 @@ Public Class AltIsKalemCard
             ' implicit Single conversion throw.
             TextboxNothignCheck()
 
-            SelectedName = frmAdi.Text
             SelectedValue = frmDeger.Text
+            SelectedName = frmAdi.Text
             SelectedBirim = frmBirim.Text
             SelectedComment = frmComment.Text
             If KabaInsaatmi = False Then
@@ -1944,13 +1946,14 @@ Public Class AltIsKalemCard
                 AddtoAppDebugger("    StackTrace:" & .StackTrace)
                 AddtoAppDebugger("    Message:" & .Message)
             End With
+            Exit Sub
         End Try
 
-        ' This sits outside the Try, so the dialog closes with OK even when the block above logged
-        ' an exception. The Selected fields then hold whatever was assigned before the failure.
+        ' This is reached only when the block above completed, so the dialog closes with OK only
+        ' after all the Selected fields were assigned.
         Me.DialogResult = Windows.Forms.DialogResult.OK
-        ' OK is left disabled. Outside OkEnabledOrDisabled, only Cancel_Button_LostFocus turns it
-        ' back on.
+        ' OK is left disabled. Only OkEnabledOrDisabled turns it back on, also when Cancel loses
+        ' focus.
         Me.OK_Button.Enabled = False
         Me.Close()
 
@@ -2042,10 +2045,10 @@ Public Class AltIsKalemCard
 
 
     ''' <summary>
-    ''' Enables OK whenever Cancel loses focus, without the name test made in OkEnabledOrDisabled.
+    ''' Rechecks OK with OkEnabledOrDisabled whenever Cancel loses focus.
     ''' </summary>
     Private Sub Cancel_Button_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cancel_Button.LostFocus
-        Me.OK_Button.Enabled = True
+        OkEnabledOrDisabled()
     End Sub
 
     Private Sub frmDeger_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles frmDeger.KeyPress
@@ -2129,6 +2132,7 @@ Public Class AltIsKalemCard
                 ' more precision than SelectedValue can keep.
                 Me.frmDeger.Text = CSng(t.ReturnValue)
             End If
+            t.Dispose()
 
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
