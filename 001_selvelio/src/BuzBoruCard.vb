@@ -176,8 +176,8 @@ Public Class BuzBoruCard
                     End If
                 Case 3, 6, 7
                     If IsNumeric(Grid1.Item(e.ColumnIndex, e.RowIndex).Value) Then
-                        ' Int drops the fraction and one is added, so 4.3 becomes 5.
-                        Grid1.Item(e.ColumnIndex, e.RowIndex).Value = Int(Grid1.Item(e.ColumnIndex, e.RowIndex).Value) + 1
+                        ' A fraction is rounded up, so 4.3 becomes 5.
+                        Grid1.Item(e.ColumnIndex, e.RowIndex).Value = Math.Ceiling(CDbl(Grid1.Item(e.ColumnIndex, e.RowIndex).Value))
                     Else
                         Grid1.Item(e.ColumnIndex, e.RowIndex).Value = 0
                     End If
@@ -210,7 +210,7 @@ Public Class BuzBoruCard
         Dim val As Short = Asc(e.KeyChar)
         If Not STRFunc.TextLockSingle(val) Then e.KeyChar = Chr(0)
         ' Puts 0 in an emptied box before the key is applied, so the box is never blank.
-        If frmThickness.Text = "" Then frmThickness.Text = 0
+        If frmThickness.Text = "" Then frmThickness.Text = 0 : frmThickness.SelectionStart = frmThickness.Text.Length
     End Sub
 
     Private Sub Grid1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Grid1.MouseClick
@@ -229,6 +229,7 @@ Public Class BuzBoruCard
                 If cForm.DialogResult = System.Windows.Forms.DialogResult.OK Then
                     Grid1.SelectedCells.Item(0).Value = CSng(cForm.ReturnValue)
                 End If
+                cForm.Dispose()
                 ' Reruns the edit handler so the calculator's value updates the derived columns as
                 ' a typed edit would. This also runs when the calculator is cancelled.
                 Dim b As New DataGridViewCellEventArgs(Grid1.SelectedCells.Item(0).ColumnIndex, Grid1.SelectedCells.Item(0).RowIndex)
@@ -246,8 +247,9 @@ Public Class BuzBoruCard
 
     Private Sub frmThickness_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles frmThickness.MouseDown
         Try
-            If e.Button = MouseButtons.Right And Grid1.SelectedCells.Count <> 0 Then
-                Dim cData As Single = Grid1.SelectedCells.Item(0).Value
+            If e.Button = MouseButtons.Right Then
+                Dim cData As Single = 0
+                If IsNumeric(frmThickness.Text) Then cData = CSng(frmThickness.Text)
                 Dim cItem() As CalcItemType
                 ProjeFunc.SagTusItemleri(cItem)
                 Dim pos As Point
@@ -256,8 +258,9 @@ Public Class BuzBoruCard
                 If Not IsNothing(cItem) Then cForm.GetItem = cItem
                 cForm.ShowDialog()
                 If cForm.DialogResult = System.Windows.Forms.DialogResult.OK Then
-                    Grid1.SelectedCells.Item(0).Value = CSng(cForm.ReturnValue)
+                    frmThickness.Text = CSng(cForm.ReturnValue)
                 End If
+                cForm.Dispose()
             End If
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
