@@ -98,6 +98,12 @@ Public Class CompanyCard
         Try
             Cnt = SelectedID
 
+            If Not IsNumeric(Me.frmVergiNo.Text) Then
+                MsgBox("Vergi No sayı olmalıdır.", MsgBoxStyle.Exclamation)
+                Me.frmVergiNo.Focus()
+                Exit Sub
+            End If
+
             With MyCompanies(Cnt)
                 .Name = Me.frmName.Text
                 .Adress = Me.frmAdress.Text
@@ -105,8 +111,7 @@ Public Class CompanyCard
                 .Fax = Me.frmFax.Text
                 .Web = Me.frmWeb.Text
                 .EMail = Me.frmEmail.Text
-                ' CLng fails on a blank or non-numeric tax number; the catch logs it, the fields
-                ' set above stay stored, and RefreshData is skipped.
+                ' The tax number was checked as numeric above, before any field was stored.
                 .VergiNo = CLng(Me.frmVergiNo.Text)
             End With
 
