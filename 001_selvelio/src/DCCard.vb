@@ -88,7 +88,7 @@ Public Class DCCard
             If IsNothing(SelectedAlan) Then
                 RedimProperties(SelectedKatAdet, False)
             ElseIf SelectedAlan.Length - 1 <> SelectedKatAdet Then
-                RedimProperties(SelectedKatAdet, False)
+                RedimProperties(SelectedKatAdet, True)
             End If
             RefreshGrid1()
         Catch ex As Exception
@@ -174,6 +174,7 @@ Public Class DCCard
                 If nTC.DialogResult = DialogResult.OK Then
                     Grid1.SelectedCells(0).Value = CSng(nTC.ReturnValue)
                 End If
+                nTC.Dispose()
             End If
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
