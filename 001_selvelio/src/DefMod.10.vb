@@ -261,13 +261,12 @@ Partial Public Module DefMod
 
 
             Dim IK As New IsKalem
-            ' This runs from the last index down so that the first RemoveIsKalem takes off the
-            ' final element and shifts nothing in the array the clone still shares with the
-            ' original. Its ReDim Preserve then gives the clone its own array.
-            For i = IsKalemAdet To 1 Step -1
+            ' The clone first gets its own copy of the array, so replacing its items in place
+            ' changes nothing in the original's array, and the items keep their order.
+            If IsKalemi IsNot Nothing Then CType(Clone, Oda).IsKalemi = CType(IsKalemi.Clone, IsKalem())
+            For i = 1 To IsKalemAdet
                 IK = IsKalemi(i)
-                CType(Clone, Oda).RemoveIsKalem(i)
-                CType(Clone, Oda).AddIskalem(CType(IK.Clone, IsKalem))
+                CType(Clone, Oda).IsKalemi(i) = CType(IK.Clone, IsKalem)
             Next i
 
 
@@ -484,6 +483,7 @@ Partial Public Module DefMod
 
         Public Sub New(ByVal pName As String, ByVal pAltIsKalemAdet As Long)
             Name = pName
+            AltIsKalemAdet = pAltIsKalemAdet
             ReDim AltIsKalemi(AltIsKalemAdet)
         End Sub
         Public Sub New(ByVal pName As String)
@@ -500,28 +500,29 @@ Partial Public Module DefMod
 
 
             Dim AIK As New SubIsKalem
-            ' This walks down from the last index for the same reason as Oda.Clone: the first
-            ' removal shifts nothing in the array shared by MemberwiseClone, and ReDim Preserve
-            ' then gives the clone its own array.
-            For i = AltIsKalemAdet To 1 Step -1
+            ' As in Oda.Clone, each list in the clone first gets its own copy of the array
+            ' shared by MemberwiseClone, and its items are then replaced in place, in order.
+            If AltIsKalemi IsNot Nothing Then CType(Clone, IsKalem).AltIsKalemi = CType(AltIsKalemi.Clone, SubIsKalem())
+            For i = 1 To AltIsKalemAdet
                 AIK = AltIsKalemi(i)
-                CType(Clone, IsKalem).RemoveSubIsKalem(i)
-                CType(Clone, IsKalem).AddSubIskalem(CType(AIK.Clone, SubIsKalem))
+                CType(Clone, IsKalem).AltIsKalemi(i) = CType(AIK.Clone, SubIsKalem)
             Next i
 
             Dim IM As New IsMakine
-            For i = IsMakineAdet To 1 Step -1
+            If IsMakinesi IsNot Nothing Then CType(Clone, IsKalem).IsMakinesi = CType(IsMakinesi.Clone, IsMakine())
+            For i = 1 To IsMakineAdet
                 IM = IsMakinesi(i)
-                CType(Clone, IsKalem).RemoveIsMakine(i)
-                CType(Clone, IsKalem).AddIsMakine(CType(IM.Clone, IsMakine))
+                CType(Clone, IsKalem).IsMakinesi(i) = CType(IM.Clone, IsMakine)
             Next i
 
             Dim K As New Kamyon
-            For i = KamyonAdet To 1 Step -1
+            If Kamyonu IsNot Nothing Then CType(Clone, IsKalem).Kamyonu = CType(Kamyonu.Clone, Kamyon())
+            For i = 1 To KamyonAdet
                 K = Kamyonu(i)
-                CType(Clone, IsKalem).RemoveKamyonu(i)
-                CType(Clone, IsKalem).AddKamyonu(CType(K.Clone, Kamyon))
+                CType(Clone, IsKalem).Kamyonu(i) = CType(K.Clone, Kamyon)
             Next i
+
+            If BuzBorusu IsNot Nothing Then CType(Clone, IsKalem).BuzBorusu = CType(BuzBorusu.Clone, BuzBoru())
 
         End Function
 
