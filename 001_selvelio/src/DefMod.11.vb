@@ -70,7 +70,7 @@ Partial Public Class KabaInsaatIsı
         ' #Is KALEMLERI
         Dim cln_IsKalemi As New IsKalem
         For bas = Me.IsKalemAdet To 1 Step -1
-            cln_IsKalemi = Me.IsKalemi(bas)
+            cln_IsKalemi = Me.IsKalemi(Me.IsKalemAdet - bas + 1)
             mirror.RemoveIsKalem(bas)
             mirror.AddIsKalem(CType(cln_IsKalemi.Clone, IsKalem))
         Next bas
@@ -79,7 +79,7 @@ Partial Public Class KabaInsaatIsı
         ' #IS MAKINELERI
         Dim cln_IsMakinesi As New IsMakine
         For bas = Me.IsMakineAdet To 1 Step -1
-            cln_IsMakinesi = Me.IsMakinesi(bas)
+            cln_IsMakinesi = Me.IsMakinesi(Me.IsMakineAdet - bas + 1)
             mirror.RemoveIsMakine(bas)
             mirror.AddIsMakine(CType(cln_IsMakinesi.Clone, IsMakine))
         Next bas
@@ -88,9 +88,9 @@ Partial Public Class KabaInsaatIsı
         Dim cln_Kamyonu As New Kamyon
         ' The loop runs from the highest index down. The first RemoveKamyonu call therefore shifts
         ' nothing and only runs its ReDim Preserve, which gives mirror a new array. Later shifts
-        ' touch only that copy, so Me.Kamyonu(bas) still reads the original entries.
+        ' touch only that copy, so Me.Kamyonu still holds the original entries.
         For bas = Me.KamyonAdet To 1 Step -1
-            cln_Kamyonu = Me.Kamyonu(bas)
+            cln_Kamyonu = Me.Kamyonu(Me.KamyonAdet - bas + 1)
             mirror.RemoveKamyonu(bas)
             mirror.AddKamyonu(CType(cln_Kamyonu.Clone, Kamyon))
         Next bas
@@ -279,7 +279,7 @@ Public Class KabaInsaat
                                     If pMyMal(cnt + 1).ID = -700 And pMyMal(cnt + 2).ID = -702 Then
                                         Return cnt
                                     Else
-                                        Return -1
+                                        Continue For
                                     End If
                                 Else
                                     If Mazotlu Then
@@ -501,7 +501,7 @@ Public Class KabaInsaat
         ' RemoveSubIs call shifts nothing, and its ReDim Preserve separates mirror's array from
         ' Me's before any entry is moved.
         For bas = Me.KabaInsIsAdet To 1 Step -1
-            cln_KabaInsIsı = Me.KabaInsIsı(bas)
+            cln_KabaInsIsı = Me.KabaInsIsı(Me.KabaInsIsAdet - bas + 1)
             mirror.RemoveSubIs(bas)
             mirror.AddSubIs(CType(cln_KabaInsIsı.Clone, KabaInsaatIsı))
         Next bas
