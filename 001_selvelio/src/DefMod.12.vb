@@ -40,6 +40,8 @@ Partial Public Module DefMod
                     With y
                         If (x.ID > y.ID) Then
                             Return -1
+                        ElseIf (x.ID < y.ID) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -58,6 +60,8 @@ Partial Public Module DefMod
                     With y
                         If (x.ID < y.ID) Then
                             Return -1
+                        ElseIf (x.ID > y.ID) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -77,6 +81,8 @@ Partial Public Module DefMod
                     With y
                         If (x.wID > y.wID) Then
                             Return -1
+                        ElseIf (x.wID < y.wID) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -95,6 +101,8 @@ Partial Public Module DefMod
                     With y
                         If (x.wID < y.wID) Then
                             Return -1
+                        ElseIf (x.wID > y.wID) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -246,6 +254,8 @@ Partial Public Module DefMod
                         ' shape, and its rev class tests x < y for ascending order.
                         If (y.Miktar < x.Miktar) Then
                             Return -1
+                        ElseIf (x.Miktar < y.Miktar) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -262,6 +272,8 @@ Partial Public Module DefMod
                         ' Ascending by Miktar: the smaller value comes first.
                         If (x.Miktar < y.Miktar) Then
                             Return -1
+                        ElseIf (y.Miktar < x.Miktar) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -278,6 +290,8 @@ Partial Public Module DefMod
                         ' Descending by MalzemeBRM.
                         If (y.MalzemeBRM < x.MalzemeBRM) Then
                             Return -1
+                        ElseIf (x.MalzemeBRM < y.MalzemeBRM) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -294,6 +308,8 @@ Partial Public Module DefMod
                         ' Ascending by MalzemeBRM.
                         If (x.MalzemeBRM < y.MalzemeBRM) Then
                             Return -1
+                        ElseIf (y.MalzemeBRM < x.MalzemeBRM) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -310,6 +326,8 @@ Partial Public Module DefMod
                         ' Descending by IsciBRM.
                         If (y.IsciBRM < x.IsciBRM) Then
                             Return -1
+                        ElseIf (x.IsciBRM < y.IsciBRM) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -326,6 +344,8 @@ Partial Public Module DefMod
                         ' Ascending by IsciBRM.
                         If (x.IsciBRM < y.IsciBRM) Then
                             Return -1
+                        ElseIf (y.IsciBRM < x.IsciBRM) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -343,6 +363,8 @@ Partial Public Module DefMod
                         ' Descending by MalzemeFCT.
                         If (y.MalzemeFCT < x.MalzemeFCT) Then
                             Return -1
+                        ElseIf (x.MalzemeFCT < y.MalzemeFCT) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -359,6 +381,8 @@ Partial Public Module DefMod
                         ' Ascending by MalzemeFCT.
                         If (x.MalzemeFCT < y.MalzemeFCT) Then
                             Return -1
+                        ElseIf (y.MalzemeFCT < x.MalzemeFCT) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -375,6 +399,8 @@ Partial Public Module DefMod
                         ' Descending by IsciFCT.
                         If (y.IsciFCT < x.IsciFCT) Then
                             Return -1
+                        ElseIf (x.IsciFCT < y.IsciFCT) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -391,6 +417,8 @@ Partial Public Module DefMod
                         ' Ascending by IsciFCT.
                         If (x.IsciFCT < y.IsciFCT) Then
                             Return -1
+                        ElseIf (y.IsciFCT < x.IsciFCT) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -407,6 +435,8 @@ Partial Public Module DefMod
                         ' Descending by KDV, the stored member, which is separate from KDVTutar.
                         If (y.KDV < x.KDV) Then
                             Return -1
+                        ElseIf (x.KDV < y.KDV) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -423,6 +453,8 @@ Partial Public Module DefMod
                         ' Ascending by KDV.
                         If (x.KDV < y.KDV) Then
                             Return -1
+                        ElseIf (y.KDV < x.KDV) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -439,6 +471,8 @@ Partial Public Module DefMod
                         ' Descending by the VAT amount KDVTutar.
                         If (y.KDVTutar < x.KDVTutar) Then
                             Return -1
+                        ElseIf (x.KDVTutar < y.KDVTutar) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -455,6 +489,8 @@ Partial Public Module DefMod
                         ' Ascending by KDVTutar.
                         If (x.KDVTutar < y.KDVTutar) Then
                             Return -1
+                        ElseIf (y.KDVTutar < x.KDVTutar) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -472,6 +508,8 @@ Partial Public Module DefMod
                         ' Descending by Kur1FCT.
                         If (y.Kur1FCT < x.Kur1FCT) Then
                             Return -1
+                        ElseIf (x.Kur1FCT < y.Kur1FCT) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -488,6 +526,8 @@ Partial Public Module DefMod
                         ' Ascending by Kur1FCT.
                         If (x.Kur1FCT < y.Kur1FCT) Then
                             Return -1
+                        ElseIf (y.Kur1FCT < x.Kur1FCT) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -505,6 +545,8 @@ Partial Public Module DefMod
                         ' directions.
                         If (y.Kur2FCT < x.Kur2FCT) Then
                             Return -1
+                        ElseIf (x.Kur2FCT < y.Kur2FCT) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -521,6 +563,8 @@ Partial Public Module DefMod
                         ' Ascending by Kur2FCT.
                         If (x.Kur2FCT < y.Kur2FCT) Then
                             Return -1
+                        ElseIf (y.Kur2FCT < x.Kur2FCT) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -538,6 +582,8 @@ Partial Public Module DefMod
                         ' Descending by Kur1Top.
                         If (y.Kur1Top < x.Kur1Top) Then
                             Return -1
+                        ElseIf (x.Kur1Top < y.Kur1Top) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -554,6 +600,8 @@ Partial Public Module DefMod
                         ' Ascending by Kur1Top.
                         If (x.Kur1Top < y.Kur1Top) Then
                             Return -1
+                        ElseIf (y.Kur1Top < x.Kur1Top) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -570,6 +618,8 @@ Partial Public Module DefMod
                         ' Descending by the stored Kur1TopKDV.
                         If (y.Kur1TopKDV < x.Kur1TopKDV) Then
                             Return -1
+                        ElseIf (x.Kur1TopKDV < y.Kur1TopKDV) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -586,6 +636,8 @@ Partial Public Module DefMod
                         ' Ascending by Kur1TopKDV.
                         If (x.Kur1TopKDV < y.Kur1TopKDV) Then
                             Return -1
+                        ElseIf (y.Kur1TopKDV < x.Kur1TopKDV) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -603,6 +655,8 @@ Partial Public Module DefMod
                         ' Descending by Kur2Top.
                         If (y.Kur2Top < x.Kur2Top) Then
                             Return -1
+                        ElseIf (x.Kur2Top < y.Kur2Top) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -619,6 +673,8 @@ Partial Public Module DefMod
                         ' Ascending by Kur2Top.
                         If (x.Kur2Top < y.Kur2Top) Then
                             Return -1
+                        ElseIf (y.Kur2Top < x.Kur2Top) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -636,6 +692,8 @@ Partial Public Module DefMod
                         ' Auto_Kur2TopKDV, so the order follows whatever value that member holds.
                         If (y.Kur2TopKDV < x.Kur2TopKDV) Then
                             Return -1
+                        ElseIf (x.Kur2TopKDV < y.Kur2TopKDV) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
@@ -653,6 +711,8 @@ Partial Public Module DefMod
                         ' Auto_Kur2TopKDV is not used here.
                         If (x.Kur2TopKDV < y.Kur2TopKDV) Then
                             Return -1
+                        ElseIf (y.Kur2TopKDV < x.Kur2TopKDV) Then
+                            Return 1
                         Else : Return 0
                         End If
                     End With
