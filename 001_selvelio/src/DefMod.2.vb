@@ -116,9 +116,6 @@ Partial Public Module DefMod
                                 If pMyMal(i + 1).ID = -700 And pMyMal(i + 2).ID = -702 Then
                                     ExistInMyMalIsMakinesi = i
                                     Exit Function
-                                Else
-                                    ExistInMyMalIsMakinesi = -1
-                                    Exit Function
                                 End If
                             ElseIf Mazotlu Then
                                 If (i + 1) > (pMyMal.Length - 1) Then
