@@ -190,6 +190,8 @@ Partial Public Module DefMod
                                             Case 90
                                                 'KAPI - BLOK GIRIS KAPISI
                                                 KapiComment = ""
+                                                KapiEn = 0
+                                                KapiBoy = 0
                                                 ' Width comes from sub item 279 and height from sub
                                                 ' item 278. Their comments are joined with leading
                                                 ' spaces and trimmed at 172. The joined text is part
