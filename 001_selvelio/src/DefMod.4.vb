@@ -279,12 +279,12 @@ Partial Public Module DefMod
             ' the same Bloku and KabaInsaati arrays.
             CloningProject = MemberwiseClone()
             Dim CurrentBlok As New Blok
-            ' Walking from the last index down means the first RemoveBlok call shifts nothing. Its
+            ' The first RemoveBlok call takes the last index, so it shifts nothing. Its
             ' ReDim Preserve then gives the clone a new array before any slot is written, so the
             ' original Bloku array is left untouched.
-            For i = BlokAdet To 1 Step -1
+            For i = 1 To BlokAdet
                 CurrentBlok = Bloku(i)
-                CloningProject.RemoveBlok(i)
+                CloningProject.RemoveBlok(If(i = 1, BlokAdet, 1))
                 CloningProject.AddBlok(CurrentBlok.Clone)
             Next
 
@@ -292,11 +292,11 @@ Partial Public Module DefMod
             ' handler, so an empty slot or a failing child Clone throws to the caller.
             Dim CurrentKaba As Object
             CurrentKaba = New KabaInsaat
-            ' Same descending walk as for the blocks, so the shared KabaInsaati array is never
+            ' Same walk as for the blocks, so the shared KabaInsaati array is never
             ' written.
-            For i = KabaINSAdet To 1 Step -1
+            For i = 1 To KabaINSAdet
                 CurrentKaba = KabaInsaati(i)
-                CloningProject.RemoveKaba(i)
+                CloningProject.RemoveKaba(If(i = 1, KabaINSAdet, 1))
                 CloningProject.AddKaba(CurrentKaba.Clone)
             Next
 
@@ -483,7 +483,6 @@ Partial Public Module DefMod
                                 ExistInMyMalIsMakinesi = i
                                 Exit Function
                             End If
-                            ExistInMyMalIsMakinesi = -1 : Exit Function
                         ElseIf Mazotlu Then
                             If pMyMal.Length - 1 < i + 1 Then ExistInMyMalIsMakinesi = -1 : Exit Function
                             If pMyMal(i + 1).ID = -700 Then
