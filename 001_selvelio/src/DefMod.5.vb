@@ -125,7 +125,7 @@ Partial Public Module DefMod
                                         End If
                                     Next Fak
                                 ElseIf Kind = 90 Then 'Kapı Giriş Açıklığı
-                                    Dim BlokGirisKapisi As String = "" : Dim BG_Kapi_eni As Single : Dim BG_Kapi_boyu As Single
+                                    Dim BlokGirisKapisi As String = "" : Dim BG_Kapi_eni As Single = 0 : Dim BG_Kapi_boyu As Single = 0
                                     For Fak = 1 To .IsKalemi(j).AltIsKalemAdet
                                         ' Reassigning Kind here does not change the branch already
                                         ' taken, because the ElseIf chain was evaluated once.
@@ -272,7 +272,7 @@ Partial Public Module DefMod
                             If Not IsNothing(.Nakliye) Then
                                 For j = 0 To .Nakliye.Length - 1
                                     'Nakliye Maliyeti
-                                    Mevcut_MiktarPointer = ExistInMyMal(MyMallArray, .Nakliye(j).AracTipi, "Nakliye :", "sefer", .Nakliye(j).TopHacim & " " & .Nakliye(j).Birim & " " & .Nakliye(j).IsKalemAdi)
+                                    Mevcut_MiktarPointer = ExistInMyMal(MyMallArray, .Nakliye(j).AracTipi, "Nakliye :", "sefer", .Nakliye(j).IsKalemAdi)
                                     If Mevcut_MiktarPointer = -1 Then
                                         ReDim Preserve MyMallArray(MyMallArrayCount)
                                         MyMallArray(MyMallArrayCount).ID = -900 'Yeni Madde : Nakliye
