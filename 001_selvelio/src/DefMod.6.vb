@@ -162,21 +162,21 @@ Partial Public Module DefMod
 
             myDaire = New Daire
             For i = DaireAdet To 1 Step -1
-                myDaire = Dairesi(i)
+                myDaire = Dairesi(DaireAdet - i + 1)
                 myNewBlok.RemoveDaire(i)
                 myNewBlok.AddDaire(DirectCast(myDaire.Clone, Daire))
             Next
 
             myIsn = New IsKalem
             For i = IsKalemAdet To 1 Step -1
-                myIsn = IsKalemi(i)
+                myIsn = IsKalemi(IsKalemAdet - i + 1)
                 myNewBlok.RemoveIsKalem(i)
                 myNewBlok.AddIskalem(myIsn.Clone)
             Next
 
             myTgl = New Tugla
             For i = TuglaAdet To 1 Step -1
-                myTgl = Tuglasi(i)
+                myTgl = Tuglasi(TuglaAdet - i + 1)
                 myNewBlok.RemoveTugla(i)
                 myNewBlok.AddTugla(myTgl.Clone)
             Next
@@ -358,9 +358,8 @@ Partial Public Module DefMod
                                 If ((pMyMal(i + 1).ID = -700) And (pMyMal(i + 2).ID = -702)) Then
                                     Return i
                                 End If
-                                ' A sub-row mismatch here ends the search with -1 rather than
-                                ' trying later rows.
-                                Return -1
+                                ' A sub-row mismatch here moves on to try later rows.
+                                Continue For
                             ElseIf (Mazotlu) Then
                                 If (pMyMal.Length() - 1 < i + 1) Then
                                     Return -1
