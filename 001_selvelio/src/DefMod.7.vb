@@ -133,6 +133,7 @@ Partial Public Module DefMod
                             ' for each work item.
                             Case 90
                                 cmt = ""
+                                solCephe = 0 : onCephe = 0
                                 For j = 1 To .IsKalemi(ind).AltIsKalemAdet
                                     Select Case .IsKalemi(ind).AltIsKalemi(j).ID
                                         Case 278
@@ -270,7 +271,7 @@ Partial Public Module DefMod
                         For ind = 0 To .Nakliye.Length - 1
                             ' Only the trip count is scaled and summed. The row's unit is always
                             ' "sefer".
-                            i = ExistInMyMal(IntMalTypeArr, .Nakliye(ind).AracTipi, "Nakliye :", "sefer", .Nakliye(ind).TopHacim & " " & .Nakliye(ind).Birim & " " & .Nakliye(ind).IsKalemAdi)
+                            i = ExistInMyMal(IntMalTypeArr, .Nakliye(ind).AracTipi, "Nakliye :", "sefer", .Nakliye(ind).IsKalemAdi)
                             If i = -1 Then
                                 ReDim Preserve IntMalTypeArr(Cvr)
                                 IntMalTypeArr(Cvr).ID = -900
