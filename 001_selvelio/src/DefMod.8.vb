@@ -124,24 +124,25 @@ Partial Public Module DefMod
             ' not run and the clone keeps the source's array reference.
             Dim m As Daire = MemberwiseClone()
             Dim pKat As New Kat
-            ' Each pass removes one entry from m and appends a clone of the matching source entry,
-            ' so the count returns to KatAdet after every pass.
-            For i As Long = KatAdet To 1 Step -1
+            ' Each pass removes one entry from m (the last on the first pass, the first after that)
+            ' and appends a clone of the matching source entry, so the count returns to KatAdet
+            ' after every pass.
+            For i As Long = 1 To KatAdet
                 pKat = Kati(i)
-                m.RemoveKat(i)
+                m.RemoveKat(If(i = 1, KatAdet, 1))
                 m.AddKat(pKat.Clone)
             Next
             ' pIsKalem and pTugla are declared Object, so Clone on them is bound at run time.
             Dim pIsKalem As Object = New IsKalem
-            For i As Long = IsKalemAdet To 1 Step -1
+            For i As Long = 1 To IsKalemAdet
                 pIsKalem = IsKalemi(i)
-                m.RemoveIsKalem(i)
+                m.RemoveIsKalem(If(i = 1, IsKalemAdet, 1))
                 m.AddIskalem(pIsKalem.Clone)
             Next
             Dim pTugla As Object = New Tugla
-            For i As Long = TuglaAdet To 1 Step -1
+            For i As Long = 1 To TuglaAdet
                 pTugla = Tuglasi(i)
-                m.RemoveTugla(i)
+                m.RemoveTugla(If(i = 1, TuglaAdet, 1))
                 m.AddTugla(pTugla.Clone)
             Next
             Return m
@@ -481,8 +482,6 @@ Partial Public Module DefMod
                             If pMyMal.Length - 1 < i + 2 Then Return -1
                             If pMyMal(i + 1).ID = -700 And pMyMal(i + 2).ID = -702 Then
                                 Return i
-                            Else
-                                Return -1
                             End If
                         ElseIf Mazotlu Then
                             If pMyMal.Length - 1 < i + 1 Then Return -1
