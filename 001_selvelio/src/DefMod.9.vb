@@ -309,17 +309,17 @@ Partial Public Module DefMod
             ' That ReDim Preserve then gives the copy its own array before any later shift. With
             ' no rooms the loop does not run, and both floors keep the same array reference.
             For i = OdaAdet To 1 Step -1
-                ' The room is read from this floor's array, which keeps its original order. It is
-                ' then removed from slot i of the copy, and its clone is appended at the copy's
-                ' end.
-                ACopyOda = Odasi(i)
+                ' The room at the mirrored position is read from this floor's array, which keeps
+                ' its original order. Slot i of the copy is then removed, and the room's clone is
+                ' appended at the copy's end.
+                ACopyOda = Odasi(OdaAdet - i + 1)
                 ACopyKat.RemoveOda(i)
                 ACopyKat.AddOda(ACopyOda.Clone)
             Next
             ACopyIsKalemi = New IsKalem
             ' Work items get the same top-down remove-and-append treatment as rooms.
             For i = IsKalemAdet To 1 Step -1
-                ACopyIsKalemi = IsKalemi(i)
+                ACopyIsKalemi = IsKalemi(IsKalemAdet - i + 1)
                 ACopyKat.RemoveIsKalem(i)
                 ACopyKat.AddIskalem(ACopyIsKalemi.Clone)
             Next
@@ -520,7 +520,6 @@ Partial Public Module DefMod
                             If (pMyMal(i + 1).ID = -700) And (pMyMal(i + 2).ID = -702) Then
                                 Return i
                             End If
-                            Return -1
                         ElseIf Mazotlu Then
                             If (pMyMal.Length - 1) < (i + 1) Then Return -1
                             If pMyMal(i + 1).ID = -700 Then
