@@ -105,8 +105,7 @@ Partial Public Class Form1
 
             ' A new Clone of the clipboard is added on every paste, so CopyDaire itself never
             ' enters the project and the same copy can be pasted again. If nothing has been copied
-            ' yet, CopyDaire is Nothing and this line throws after the undo snapshot above has
-            ' already replaced the previous one.
+            ' yet, CopyDaire is the empty flat that DefMod creates at start-up.
             MyProje.Bloku(a).AddDaire(CopyDaire.Clone)
             RefreshTreeView()
             '******************************************
@@ -217,7 +216,6 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub KatCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KatCopy.Click
         Try
-            UndoProje = MyProje.Clone
             '*********************************************************************************
             Dim a, b, c As Long
             Dim selnode As TreeNode
@@ -413,9 +411,9 @@ Partial Public Class Form1
             a = NumberOfKey(selnode.Name)
 
             ' The prompt starts with the current name. InputBox returns an empty string when the
-            ' user cancels, and the result is assigned in every case, so Cancel leaves the element
-            ' with an empty name.
-            MyProje.KabaInsaati(a).Name = InputBox("Ad Girin", "Ad Değiştir", MyProje.KabaInsaati(a).Name)
+            ' user cancels, and an empty result is not assigned, so Cancel keeps the old name.
+            Dim newName As String = InputBox("Ad Girin", "Ad Değiştir", MyProje.KabaInsaati(a).Name)
+            If newName <> "" Then MyProje.KabaInsaati(a).Name = newName
             RefreshTreeView()
             '***********************************
 
@@ -468,7 +466,8 @@ Partial Public Class Form1
             selnode = Me.TreeView1.SelectedNode
             a = NumberOfKey(selnode.Name)
 
-            MyProje.Bloku(a).Name = InputBox("Ad Girin", "Ad Değiştir", MyProje.Bloku(a).Name)
+            Dim newName As String = InputBox("Ad Girin", "Ad Değiştir", MyProje.Bloku(a).Name)
+            If newName <> "" Then MyProje.Bloku(a).Name = newName
             RefreshTreeView()
             '***********************************
 
@@ -526,7 +525,8 @@ Partial Public Class Form1
             a = NumberOfKey(selnode.Name)
             b = NumberOfKey(selnode.Parent.Name)
 
-            MyProje.Bloku(b).Dairesi(a).Name = InputBox("Ad Girin", "Ad Değiştir", MyProje.Bloku(b).Dairesi(a).Name)
+            Dim newName As String = InputBox("Ad Girin", "Ad Değiştir", MyProje.Bloku(b).Dairesi(a).Name)
+            If newName <> "" Then MyProje.Bloku(b).Dairesi(a).Name = newName
             RefreshTreeView()
             '***********************************
 
@@ -614,7 +614,8 @@ Partial Public Class Form1
             b = NumberOfKey(selnode.Parent.Name)
             c = NumberOfKey(selnode.Parent.Parent.Name)
 
-            MyProje.Bloku(c).Dairesi(b).Kati(a).Name = InputBox("Ad Girin", "Ad Değiştir", MyProje.Bloku(c).Dairesi(b).Kati(a).Name)
+            Dim newName As String = InputBox("Ad Girin", "Ad Değiştir", MyProje.Bloku(c).Dairesi(b).Kati(a).Name)
+            If newName <> "" Then MyProje.Bloku(c).Dairesi(b).Kati(a).Name = newName
             RefreshTreeView()
             '***********************************
 
@@ -663,7 +664,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' The rename walks four levels, from Oda through Kat and Daire up to the Blok. The prompt's
-    ''' empty result on Cancel is stored here too.
+    ''' empty result on Cancel is not stored here either.
     ''' </summary>
     Private Sub OdaRenameMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OdaRenameMenuItem.Click
         Try
@@ -677,7 +678,8 @@ Partial Public Class Form1
             c = NumberOfKey(selnode.Parent.Parent.Name)
             d = NumberOfKey(selnode.Parent.Parent.Parent.Name)
 
-            MyProje.Bloku(d).Dairesi(c).Kati(b).Odasi(a).Name = InputBox("Ad Girin", "Ad Değiştir", MyProje.Bloku(d).Dairesi(c).Kati(b).Odasi(a).Name)
+            Dim newName As String = InputBox("Ad Girin", "Ad Değiştir", MyProje.Bloku(d).Dairesi(c).Kati(b).Odasi(a).Name)
+            If newName <> "" Then MyProje.Bloku(d).Dairesi(c).Kati(b).Odasi(a).Name = newName
             RefreshTreeView()
             '***********************************
 
