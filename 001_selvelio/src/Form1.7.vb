@@ -145,6 +145,7 @@ Partial Public Class Form1
                         .DCCard.CevreMinha = DCCardname.SelectedCevreMinha
                         .DCCard.Yukseklik = DCCardname.SelectedYukseklik
                         .DCCard.CikmaTavanAlan = DCCardname.SelectedCikmaTavanAlan
+                        DCCardname.Dispose()
                     Case "ms"
                         MSCardname = New MSCard(.MSCard.Alan, .MSCard.Cevre, .MSCard.ha, .MSCard.hs, .MSCard.hk, .MSCard.sk)
                         MSCardname.ShowDialog()
@@ -155,6 +156,7 @@ Partial Public Class Form1
                         .MSCard.hs = MSCardname.SelectedHs
                         .MSCard.hk = MSCardname.SelectedHk
                         .MSCard.sk = MSCardname.SelectedSk
+                        MSCardname.Dispose()
                     Case Else
                         AHCardname = New AHCard(.AHCard.Alan, .AHCard.Cevre, .AHCard.ha, .AHCard.hs, .AHCard.hk, .AHCard.sk)
                         ' Only the AH card gets a caption, and it is built from the flat's Name.
@@ -167,6 +169,7 @@ Partial Public Class Form1
                         .AHCard.hs = AHCardname.SelectedHs
                         .AHCard.hk = AHCardname.SelectedHk
                         .AHCard.sk = AHCardname.SelectedSk
+                        AHCardname.Dispose()
                 End Select
 
             End With
@@ -334,6 +337,7 @@ Partial Public Class Form1
                                 MyProje.KabaInsaati(BlokNo).KabaInsIsı(KabaIsKatNo).IsKalemi(KabaIsNo).Kamyonu(SegmentNo).Comment = .SelComment
 
                                 RefreshTreeView()
+                                .Dispose()
                             End With
                             ' Leaving here keeps the general sub-item card below from also opening
                             ' for a truck entry.
@@ -363,6 +367,7 @@ Partial Public Class Form1
                                 MyProje.KabaInsaati(BlokNo).KabaInsIsı(KabaIsKatNo).IsKalemi(KabaIsNo).IsMakinesi(SegmentNo).Comment = .SelComment
 
                                 RefreshTreeView()
+                                .Dispose()
                             End With
                             ' Leaving here keeps the general sub-item card below from also opening
                             ' for a machine entry.
@@ -402,6 +407,7 @@ Partial Public Class Form1
                     RefreshTreeView()
                 End If
             End With
+            AltIsKalemCardname.Dispose()
         Catch exc As Exception
             AddtoAppDebugger("Exception Raised")
             With exc
@@ -436,6 +442,7 @@ Partial Public Class Form1
                 ' MyNakliye replaces the flat's Nakliye whatever the dialog result, and the tree
                 ' is not refreshed here.
                 MyProje.Bloku(BlokNo).Dairesi(segmentNo).Nakliye = .MyNakliye
+                .Dispose()
             End With
 
         Catch exc As Exception
