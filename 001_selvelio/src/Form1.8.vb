@@ -27,6 +27,7 @@ Partial Public Class Form1
                 ' Written back whatever the dialog result is, so a cancelled dialog still stores
                 ' the card's current MyNakliye.
                 MyProje.KabaInsaati(KabaInsNo).KabaInsIsı(ObjNo).Nakliye = .MyNakliye
+                .Dispose()
             End With
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
@@ -83,6 +84,7 @@ Partial Public Class Form1
                     ' BuzBoruAdet is kept equal to the array length, for example 3 pipes gives 3.
                     .BuzBoruAdet = .BuzBorusu.Length
                 End If
+                BuzBoruForm.Dispose()
             End With
 
             Call RefreshTreeView()
@@ -112,6 +114,7 @@ Partial Public Class Form1
                     .BlokajKalinlik = KabaInsForm.sBlokajKalinlik
                     .ToprakAltiPerdeAlan = KabaInsForm.sToprakAltiPerdeAlan
                 End If
+                KabaInsForm.Dispose()
             End With
 
         Catch ex As Exception
