@@ -62,17 +62,27 @@ Public Class KabaInsCard
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Try
             ' Blank boxes must become "0" first, because converting an empty string to Single
-            ' throws and would stop the copy below part way.
+            ' throws and would keep the dialog from closing.
             TextboxNothignCheck()
 
             ' The text is converted implicitly using the current culture, so under a Turkish
             ' culture "2,5" reads as 2.5.
-            sTemelAlan = frmTemelAlan.Text
-            sTemelCevre = frmTemelCevre.Text
-            sTemelKalinlik = frmTemelKalinlik.Text
-            sBlokajKalinlik = frmBlokajKalinlik.Text
-            sToprakAltiPerdeAlan = frmToprakAltiPerdeAlan.Text
+            Dim tA As Single = frmTemelAlan.Text
+            Dim tC As Single = frmTemelCevre.Text
+            Dim tK As Single = frmTemelKalinlik.Text
+            Dim bK As Single = frmBlokajKalinlik.Text
+            Dim tAKPA As Single = frmToprakAltiPerdeAlan.Text
 
+            sTemelAlan = tA
+            sTemelCevre = tC
+            sTemelKalinlik = tK
+            sBlokajKalinlik = bK
+            sToprakAltiPerdeAlan = tAKPA
+
+            ' This runs only when every box converted, so the caller gets OK with all fields
+            ' updated together.
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+            Me.Close()
         Catch ex As Exception
             ProjeFunc.AddtoAppDebugger("Exception Raised")
             With ex
@@ -81,10 +91,6 @@ Public Class KabaInsCard
                 ProjeFunc.AddtoAppDebugger("    Message:" & .Message)
             End With
         End Try
-        ' This runs even when a conversion above throws, so the caller still gets OK, with only
-        ' the fields assigned before the failing one updated.
-        Me.DialogResult = Windows.Forms.DialogResult.OK
-        Me.Close()
     End Sub
 
     Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
@@ -137,18 +143,19 @@ Public Class KabaInsCard
 
             ' The calculator opens at the mouse's screen position and starts from the box's
             ' current text.
-            Dim TB_Id As New TB_Calc(cePosition.X, cePosition.Y, Me.frmTemelAlan.Text)
+            Using TB_Id As New TB_Calc(cePosition.X, cePosition.Y, Me.frmTemelAlan.Text)
 
-            If Not IsNothing(NewItem) Then
-                TB_Id.GetItem = NewItem
-            End If
+                If Not IsNothing(NewItem) Then
+                    TB_Id.GetItem = NewItem
+                End If
 
-            TB_Id.ShowDialog()
-            If TB_Id.DialogResult = Windows.Forms.DialogResult.OK Then
-                ' A non-numeric ReturnValue makes CSng throw before the assignment, so the box
-                ' keeps its old text.
-                Me.frmTemelAlan.Text = CSng(TB_Id.ReturnValue)
-            End If
+                TB_Id.ShowDialog()
+                If TB_Id.DialogResult = Windows.Forms.DialogResult.OK Then
+                    ' A non-numeric ReturnValue makes CSng throw before the assignment, so the box
+                    ' keeps its old text.
+                    Me.frmTemelAlan.Text = CSng(TB_Id.ReturnValue)
+                End If
+            End Using
         Catch ex As Exception
             ProjeFunc.AddtoAppDebugger("Exception Raised")
             With ex
@@ -167,16 +174,17 @@ Public Class KabaInsCard
             Dim cePosition As Point
             cePosition = Cursor.Position
 
-            Dim TB_Id As New TB_Calc(cePosition.X, cePosition.Y, Me.frmTemelCevre.Text)
+            Using TB_Id As New TB_Calc(cePosition.X, cePosition.Y, Me.frmTemelCevre.Text)
 
-            If Not IsNothing(NewItem) Then
-                TB_Id.GetItem = NewItem
-            End If
+                If Not IsNothing(NewItem) Then
+                    TB_Id.GetItem = NewItem
+                End If
 
-            TB_Id.ShowDialog()
-            If TB_Id.DialogResult = Windows.Forms.DialogResult.OK Then
-                Me.frmTemelCevre.Text = CSng(TB_Id.ReturnValue)
-            End If
+                TB_Id.ShowDialog()
+                If TB_Id.DialogResult = Windows.Forms.DialogResult.OK Then
+                    Me.frmTemelCevre.Text = CSng(TB_Id.ReturnValue)
+                End If
+            End Using
         Catch ex As Exception
             ProjeFunc.AddtoAppDebugger("Exception Raised")
             With ex
@@ -195,16 +203,17 @@ Public Class KabaInsCard
             Dim cePosition As Point
             cePosition = Cursor.Position
 
-            Dim TB_Id As New TB_Calc(cePosition.X, cePosition.Y, Me.frmTemelKalinlik.Text)
+            Using TB_Id As New TB_Calc(cePosition.X, cePosition.Y, Me.frmTemelKalinlik.Text)
 
-            If Not IsNothing(NewItem) Then
-                TB_Id.GetItem = NewItem
-            End If
+                If Not IsNothing(NewItem) Then
+                    TB_Id.GetItem = NewItem
+                End If
 
-            TB_Id.ShowDialog()
-            If TB_Id.DialogResult = Windows.Forms.DialogResult.OK Then
-                Me.frmTemelKalinlik.Text = CSng(TB_Id.ReturnValue)
-            End If
+                TB_Id.ShowDialog()
+                If TB_Id.DialogResult = Windows.Forms.DialogResult.OK Then
+                    Me.frmTemelKalinlik.Text = CSng(TB_Id.ReturnValue)
+                End If
+            End Using
         Catch ex As Exception
             ProjeFunc.AddtoAppDebugger("Exception Raised")
             With ex
@@ -223,16 +232,17 @@ Public Class KabaInsCard
             Dim cePosition As Point
             cePosition = Cursor.Position
 
-            Dim TB_Id As New TB_Calc(cePosition.X, cePosition.Y, Me.frmBlokajKalinlik.Text)
+            Using TB_Id As New TB_Calc(cePosition.X, cePosition.Y, Me.frmBlokajKalinlik.Text)
 
-            If Not IsNothing(NewItem) Then
-                TB_Id.GetItem = NewItem
-            End If
+                If Not IsNothing(NewItem) Then
+                    TB_Id.GetItem = NewItem
+                End If
 
-            TB_Id.ShowDialog()
-            If TB_Id.DialogResult = Windows.Forms.DialogResult.OK Then
-                Me.frmBlokajKalinlik.Text = CSng(TB_Id.ReturnValue)
-            End If
+                TB_Id.ShowDialog()
+                If TB_Id.DialogResult = Windows.Forms.DialogResult.OK Then
+                    Me.frmBlokajKalinlik.Text = CSng(TB_Id.ReturnValue)
+                End If
+            End Using
         Catch ex As Exception
             ProjeFunc.AddtoAppDebugger("Exception Raised")
             With ex
@@ -251,16 +261,17 @@ Public Class KabaInsCard
             Dim cePosition As Point
             cePosition = Cursor.Position
 
-            Dim TB_Id As New TB_Calc(cePosition.X, cePosition.Y, Me.frmToprakAltiPerdeAlan.Text)
+            Using TB_Id As New TB_Calc(cePosition.X, cePosition.Y, Me.frmToprakAltiPerdeAlan.Text)
 
-            If Not IsNothing(NewItem) Then
-                TB_Id.GetItem = NewItem
-            End If
+                If Not IsNothing(NewItem) Then
+                    TB_Id.GetItem = NewItem
+                End If
 
-            TB_Id.ShowDialog()
-            If TB_Id.DialogResult = Windows.Forms.DialogResult.OK Then
-                Me.frmToprakAltiPerdeAlan.Text = CSng(TB_Id.ReturnValue)
-            End If
+                TB_Id.ShowDialog()
+                If TB_Id.DialogResult = Windows.Forms.DialogResult.OK Then
+                    Me.frmToprakAltiPerdeAlan.Text = CSng(TB_Id.ReturnValue)
+                End If
+            End Using
         Catch ex As Exception
             ProjeFunc.AddtoAppDebugger("Exception Raised")
             With ex
