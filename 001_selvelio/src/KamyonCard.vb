@@ -64,9 +64,10 @@ Public Class KamyonCard
                 AddtoAppDebugger("    StackTrace:" + .StackTrace)
                 AddtoAppDebugger("    Message:" + .Message)
             End With
+            Exit Sub
         End Try
-        ' This runs after the Try, so the dialog returns OK even if a conversion threw and some
-        ' Sel fields were left unchanged.
+        ' This runs only when the Try completed, so the dialog returns OK only after every
+        ' Sel field was set.
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
