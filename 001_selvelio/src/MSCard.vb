@@ -24,8 +24,7 @@ Public Class MSCard
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Try
             ' These conversions follow the current culture. If one field fails to convert, it and
-            ' every field after it keep their earlier values. The dialog still closes with OK, so
-            ' this order decides which values get through.
+            ' every field after it keep their earlier values, and the dialog stays open.
             SelectedAlan = frmAlan.Text
             SelectedCevre = frmCevre.Text
             SelectedHa = frmHA.Text
@@ -39,6 +38,7 @@ Public Class MSCard
                 AddtoAppDebugger("    StackTrace:" + ex.StackTrace)
                 AddtoAppDebugger("    Message:" + ex.Message)
             End With
+            Exit Sub
         End Try
         ' OK_Button has no DialogResult set in the designer, so the result has to be set here.
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -113,6 +113,7 @@ Public Class MSCard
                 ' 0.3333333.
                 frmAlan.Text = CSng(MyDialog.ReturnValue)
             End If
+            MyDialog.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With ex
@@ -137,6 +138,7 @@ Public Class MSCard
             If MyDialog.DialogResult = Windows.Forms.DialogResult.OK Then
                 frmCevre.Text = CSng(MyDialog.ReturnValue)
             End If
+            MyDialog.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With ex
@@ -162,6 +164,7 @@ Public Class MSCard
             If MyDialog.DialogResult = Windows.Forms.DialogResult.OK Then
                 frmHA.Text = CSng(MyDialog.ReturnValue)
             End If
+            MyDialog.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With ex
@@ -186,6 +189,7 @@ Public Class MSCard
             If MyDialog.DialogResult = Windows.Forms.DialogResult.OK Then
                 frmHS.Text = CSng(MyDialog.ReturnValue)
             End If
+            MyDialog.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With ex
@@ -210,6 +214,7 @@ Public Class MSCard
             If MyDialog.DialogResult = Windows.Forms.DialogResult.OK Then
                 frmHk.Text = CSng(MyDialog.ReturnValue)
             End If
+            MyDialog.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With ex
@@ -234,6 +239,7 @@ Public Class MSCard
             If MyDialog.DialogResult = Windows.Forms.DialogResult.OK Then
                 frmSK.Text = CSng(MyDialog.ReturnValue)
             End If
+            MyDialog.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With ex
