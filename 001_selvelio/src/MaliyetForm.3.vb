@@ -348,7 +348,7 @@ Partial Public Class MaliyetForm
             SetUndo_MGrid1()
             ClearMGrid1()
             ' When there is no array, the grid is simply left empty.
-            If IsNothing(MyInceMaliyet) Then Return
+            If IsNothing(MyInceMaliyet) Then Exit Try
             Dim cnt As Long = MyInceMaliyet.Length - 1
             ' All rows are created at once, because SetTOMGrid1 writes into rows that must already
             ' exist. For example, an array of 5 gives cnt = 4 and RowCount = 5. A zero-length
@@ -385,7 +385,7 @@ Partial Public Class MaliyetForm
         Try
             SetUndo_MGrid2()
             ClearMGrid2()
-            If IsNothing(MyKabaMaliyet) Then Return
+            If IsNothing(MyKabaMaliyet) Then Exit Try
             Dim cntmin1 As Long = MyKabaMaliyet.Length - 1
             ' Rows are pre-created for SetTOMGrid2 in the same way as for MGrid1.
             MGrid2.RowCount = cntmin1 + 1
