@@ -30,11 +30,15 @@ Partial Public Class MaliyetForm
             If (MGrid1.SelectedRows.Count <> 0) Then
                 ' Upper bound is Count - 1, so the array has exactly one slot per selected row.
                 Dim LastIC_ItmArr_Sort(MGrid1.SelectedRows.Count - 1) As MaliyetSatiriType
+                Dim SelIdx_Sort(MGrid1.SelectedRows.Count - 1) As Integer
                 Dim i_LastIC_ItmArr_Sort As Long
 
                 For i_LastIC_ItmArr_Sort = 0 To LastIC_ItmArr_Sort.Length - 1 Step 1
-                    AddFromMGrid1(MGrid1.SelectedRows.Item(i_LastIC_ItmArr_Sort).Index, LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
+                    SelIdx_Sort(i_LastIC_ItmArr_Sort) = MGrid1.SelectedRows.Item(i_LastIC_ItmArr_Sort).Index
+                    AddFromMGrid1(SelIdx_Sort(i_LastIC_ItmArr_Sort), LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
                 Next i_LastIC_ItmArr_Sort
+                Array.Sort(SelIdx_Sort)
+                Array.Reverse(SelIdx_Sort)
 
                 'SORTING ACTIONS
                 Select Case SelSorter.Text
@@ -89,16 +93,17 @@ Partial Public Class MaliyetForm
                 ' AppWorking(True) is set only around the write-back loop, after sorting has
                 ' finished.
                 AppWorking(True)
-                ' This loop reads SelectedRows again instead of keeping the indices from the read
-                ' loop, so the selection must not change between the two loops or items land in
-                ' different rows.
+                ' This loop uses the row indices kept from the read loop, in descending order, so
+                ' items land in rows from the bottom selected row up whatever order SelectedRows
+                ' lists them in.
                 For i_LastIC_ItmArr_Sort = 0 To LastIC_ItmArr_Sort.Length - 1 Step 1
-                    ' Each sorted item goes back to the row at the same position in SelectedRows
-                    ' that it was read from, so only the row contents are reordered while the set
-                    ' of selected row indices stays fixed. For example, if SelectedRows lists
-                    ' indices 4, 5, 6 holding IDs 30, 10, 20, those rows end up holding 10, 20,
-                    ' 30.
-                    SetTOMGrid1(MGrid1.SelectedRows.Item(i_LastIC_ItmArr_Sort).Index, LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
+                    ' Each sorted item goes back to the selected row at the same position in
+                    ' descending row index order, so only the row contents are reordered while the
+                    ' set of selected row indices stays fixed. The plain comparers sort descending,
+                    ' so writing from the bottom row up leaves the rows ascending from top to
+                    ' bottom. For example, if the selected rows are 4, 5, 6 holding IDs 30, 10, 20,
+                    ' those rows end up holding 10, 20, 30.
+                    SetTOMGrid1(SelIdx_Sort(i_LastIC_ItmArr_Sort), LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
                 Next i_LastIC_ItmArr_Sort
                 AppWorking(False)
             End If
@@ -136,11 +141,15 @@ Partial Public Class MaliyetForm
 
             If (MGrid2.SelectedRows.Count <> 0) Then
                 Dim LastIC_ItmArr_Sort(MGrid2.SelectedRows.Count - 1) As MaliyetSatiriType
+                Dim SelIdx_Sort(MGrid2.SelectedRows.Count - 1) As Integer
                 Dim i_LastIC_ItmArr_Sort As Long
 
                 For i_LastIC_ItmArr_Sort = 0 To LastIC_ItmArr_Sort.Length - 1 Step 1
-                    AddFromMGrid2(MGrid2.SelectedRows.Item(i_LastIC_ItmArr_Sort).Index, LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
+                    SelIdx_Sort(i_LastIC_ItmArr_Sort) = MGrid2.SelectedRows.Item(i_LastIC_ItmArr_Sort).Index
+                    AddFromMGrid2(SelIdx_Sort(i_LastIC_ItmArr_Sort), LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
                 Next i_LastIC_ItmArr_Sort
+                Array.Sort(SelIdx_Sort)
+                Array.Reverse(SelIdx_Sort)
 
 
                 Select Case SelSorter2.Text
@@ -189,7 +198,7 @@ Partial Public Class MaliyetForm
 
                 AppWorking(True)
                 For i_LastIC_ItmArr_Sort = 0 To LastIC_ItmArr_Sort.Length - 1 Step 1
-                    SetTOMGrid2(MGrid2.SelectedRows.Item(i_LastIC_ItmArr_Sort).Index, LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
+                    SetTOMGrid2(SelIdx_Sort(i_LastIC_ItmArr_Sort), LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
                 Next i_LastIC_ItmArr_Sort
                 AppWorking(False)
             End If
@@ -211,23 +220,27 @@ Partial Public Class MaliyetForm
     ''' </summary>
     Private Sub SortZA_But1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SortZA_But1.Click
         Try
-            ' Here the undo state is saved before the heading check, so a refused descending sort
-            ' still records an undo state, unlike the ascending handlers.
-            SetUndo_MGrid1()
-
             If (CheckSel_Mgrid1() = False) Then
                 MessageBox.Show("Bu dizme işlemi iki farklı başlık altındaki terimlerin ve başlık satırlarının kendisininde terim olarak dizilmesine yol açacaktır, maliyet tablosunun stabilitesinin bozulmaması için bu işlem program tarafından iptal edilmiştir." + vbCrLf + _
                                 "Satır seçmek için maliyet formunda sol üstte bulunan 'çoktan seçmeli seçenek' ile tabloda olan başlıklardan birini seçip ve yanındaki 'Seç' butonunu kullanabilirsiniz", "Program Tarafından Dizme İşlemine Müdahele", MessageBoxButtons.OK, MessageBoxIcon.Hand)
                 Exit Sub
             End If
 
+            ' As in the ascending handlers, the undo state is saved after the heading check, so a
+            ' refused descending sort leaves the undo state untouched.
+            SetUndo_MGrid1()
+
             If (MGrid1.SelectedRows.Count <> 0) Then
                 Dim LastIC_ItmArr_Sort(MGrid1.SelectedRows.Count - 1) As MaliyetSatiriType
+                Dim SelIdx_Sort(MGrid1.SelectedRows.Count - 1) As Integer
                 Dim i_LastIC_ItmArr_Sort As Long
 
                 For i_LastIC_ItmArr_Sort = 0 To LastIC_ItmArr_Sort.Length - 1 Step 1
-                    AddFromMGrid1(MGrid1.SelectedRows.Item(i_LastIC_ItmArr_Sort).Index, LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
+                    SelIdx_Sort(i_LastIC_ItmArr_Sort) = MGrid1.SelectedRows.Item(i_LastIC_ItmArr_Sort).Index
+                    AddFromMGrid1(SelIdx_Sort(i_LastIC_ItmArr_Sort), LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
                 Next i_LastIC_ItmArr_Sort
+                Array.Sort(SelIdx_Sort)
+                Array.Reverse(SelIdx_Sort)
 
                 'SORTING ACTIONS
                 Select Case SelSorter.Text
@@ -271,10 +284,10 @@ Partial Public Class MaliyetForm
                         Exit Sub
                 End Select
 
-                ' As in the ascending sort, the i-th sorted item is written to the row at
-                ' SelectedRows.Item(i).
+                ' As in the ascending sort, sorted items are written from the bottom selected row
+                ' up, so the rev comparers leave the rows descending from top to bottom.
                 For i_LastIC_ItmArr_Sort = 0 To LastIC_ItmArr_Sort.Length - 1 Step 1
-                    SetTOMGrid1(MGrid1.SelectedRows.Item(i_LastIC_ItmArr_Sort).Index, LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
+                    SetTOMGrid1(SelIdx_Sort(i_LastIC_ItmArr_Sort), LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
                 Next i_LastIC_ItmArr_Sort
             End If
 
