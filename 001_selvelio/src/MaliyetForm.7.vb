@@ -9,9 +9,6 @@ Partial Public Class MaliyetForm
     ''' </summary>
     Private Sub SortZA_But2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SortZA_But2.Click
         Try
-            ' The undo snapshot is taken before the selection check, so it is taken even when the
-            ' sort is refused.
-            SetUndo_MGrid2()
             ' When CheckSel_Mgrid2 returns False, the user is told why and the handler returns
             ' before any row is read or written.
             If Not CheckSel_Mgrid2() Then
@@ -19,16 +16,23 @@ Partial Public Class MaliyetForm
                    "Satır seçmek için maliyet formunda sol üstte bulunan 'çoktan seçmeli seçenek' ile tabloda olan başlıklardan birini seçip ve yanındaki 'Seç' butonunu kullanabilirsiniz", "Program Tarafından Dizme İşlemine Müdahele", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
+            ' The undo snapshot is taken after the selection check, so a refused sort leaves the
+            ' undo state untouched.
+            SetUndo_MGrid2()
             Dim mCalc() As MaliyetSatiriType
             If MGrid2.SelectedRows.Count <> 0 Then
                 ReDim mCalc(MGrid2.SelectedRows.Count - 1)
-                ' mCalc(i) is filled from SelectedRows(i), the same order the write-back loop
-                ' uses, so each sorted value lands in one of the originally selected slots. For
+                Dim rowIdx(MGrid2.SelectedRows.Count - 1) As Int32
+                ' The selected row indexes are kept and put in bottom-up order for the write-back
+                ' loop, so each sorted value lands in one of the originally selected slots. For
                 ' example, selected rows 4, 7 and 9 receive the three sorted values in those three
                 ' slots.
                 For i As Int64 = 0 To mCalc.Length - 1
-                    AddFromMGrid2(MGrid2.SelectedRows(i).Index, mCalc(i))
+                    rowIdx(i) = MGrid2.SelectedRows(i).Index
+                    AddFromMGrid2(rowIdx(i), mCalc(i))
                 Next
+                Array.Sort(rowIdx)
+                Array.Reverse(rowIdx)
                 ' Matching is on header text, not column name. If two columns had the same header,
                 ' the first Case listed would win.
                 Select Case SelSorter2.Text
@@ -72,10 +76,10 @@ Partial Public Class MaliyetForm
                     Case Else
                         Exit Sub
                 End Select
-                ' SelectedRows must not change between the read loop and this write, or values
-                ' would go to the wrong rows.
+                ' Values are written to the saved row indexes, bottom row first, so the ascending
+                ' rev comparers leave the rows in descending order from top to bottom.
                 For i As Int64 = 0 To mCalc.Length - 1
-                    SetTOMGrid2(MGrid2.SelectedRows(i).Index, mCalc(i))
+                    SetTOMGrid2(rowIdx(i), mCalc(i))
                 Next
             End If
             MGrid2_Enableds()
@@ -91,15 +95,14 @@ Partial Public Class MaliyetForm
         End Try
     End Sub
     ''' <summary>
-    ''' Repeats the single-step move until SelectedRows(0) sits at index 1. The stop test looks only
-    ''' at that first entry of the collection.
+    ''' Repeats the single-step move until the topmost selected row sits at index 1.
     ''' </summary>
     Private Sub FullMoveUp_But1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FullMoveUp_But1.Click
         Try
             ' One snapshot is taken before the whole loop, so a single undo restores the order
             ' from before all the steps.
             SetUndo_MGrid1()
-            While MGrid1.SelectedRows(0).Index <> 1
+            While TopSelectedIndex(MGrid1) > 1
                 ' Each selected row is swapped with the row directly above it. The selection is
                 ' then shifted by one so it follows the moved items.
                 For Each row As DataGridViewRow In MGrid1.SelectedRows
@@ -123,10 +126,17 @@ Partial Public Class MaliyetForm
             End With
         End Try
     End Sub
+    Private Function TopSelectedIndex(ByVal grid As DataGridView) As Int32
+        Dim top As Int32 = -1
+        For Each row As DataGridViewRow In grid.SelectedRows
+            If top = -1 OrElse row.Index < top Then top = row.Index
+        Next
+        Return top
+    End Function
     Private Sub FullMoveUp_But2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FullMoveUp_But2.Click
         Try
             SetUndo_MGrid2()
-            While MGrid2.SelectedRows(0).Index <> 1
+            While TopSelectedIndex(MGrid2) > 1
                 For Each row As DataGridViewRow In MGrid2.SelectedRows
                     MGrid2SwapSatir(row.Index - 1, row.Index)
                 Next
@@ -311,13 +321,17 @@ Partial Public Class MaliyetForm
                 End If
             Next
 
-            ' Single holds about seven significant digits, so large totals are rounded. Integers
-            ' are exact only up to 16,777,216.
-            Dim KDVTutar As Single
-            Dim Kur1Top As Single
-            Dim Kur2Top As Single
-            Dim Kur1TopKDV As Single
-            Dim Kur2TopKDV As Single
+            If iGroup1 = -100 Then
+                MessageBox.Show("Seçilen başlık tabloda bulunamadı.", "Toplama", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            ' Double holds about fifteen significant digits for the running totals.
+            Dim KDVTutar As Double
+            Dim Kur1Top As Double
+            Dim Kur2Top As Double
+            Dim Kur1TopKDV As Double
+            Dim Kur2TopKDV As Double
 
             'PBar Baslangici
             AppWorking(True)
@@ -326,29 +340,28 @@ Partial Public Class MaliyetForm
                 ' DoEvents lets pending UI messages, including other clicks, run while this loop
                 ' is still in progress.
                 Application.DoEvents()
-                If i <= Abs(iGroup2 - iGroup1) + 1 Then PBar1Move(i, 0, Abs(iGroup2 - iGroup1) + 1)
+                If i - iGroup1 + 1 <= Abs(iGroup2 - iGroup1) + 1 Then PBar1Move(i - iGroup1 + 1, 0, Abs(iGroup2 - iGroup1) + 1)
 
                 KDVTutar += MGrid1.Item("KDVTutar", i).Value
                 Kur1Top += MGrid1.Item("Kur1Top", i).Value
                 Kur2Top += MGrid1.Item("Kur2Top", i).Value
                 Kur1TopKDV += MGrid1.Item("Kur1TopKDV", i).Value
                 Kur2TopKDV += MGrid1.Item("Kur2TopKDV", i).Value
-
-                ' The header and footer are rewritten on every pass with the running totals, so
-                ' after the last pass they hold the full sum. For example, items 5, 7 and 3 give
-                ' 5, then 12, then 15 in both rows.
-                MGrid1.Item("KDVTutar", iGroup1 - 1).Value = KDVTutar
-                MGrid1.Item("Kur1Top", iGroup1 - 1).Value = Kur1Top
-                MGrid1.Item("Kur2Top", iGroup1 - 1).Value = Kur2Top
-                MGrid1.Item("Kur1TopKDV", iGroup1 - 1).Value = Kur1TopKDV
-                MGrid1.Item("Kur2TopKDV", iGroup1 - 1).Value = Kur2TopKDV
-
-                MGrid1.Item("KDVTutar", iGroup2 + 1).Value = KDVTutar
-                MGrid1.Item("Kur1Top", iGroup2 + 1).Value = Kur1Top
-                MGrid1.Item("Kur2Top", iGroup2 + 1).Value = Kur2Top
-                MGrid1.Item("Kur1TopKDV", iGroup2 + 1).Value = Kur1TopKDV
-                MGrid1.Item("Kur2TopKDV", iGroup2 + 1).Value = Kur2TopKDV
             Next
+
+            ' The header and footer are written once after the loop with the full sums, so an
+            ' empty group gets zero totals. For example, items 5, 7 and 3 give 15 in both rows.
+            MGrid1.Item("KDVTutar", iGroup1 - 1).Value = KDVTutar
+            MGrid1.Item("Kur1Top", iGroup1 - 1).Value = Kur1Top
+            MGrid1.Item("Kur2Top", iGroup1 - 1).Value = Kur2Top
+            MGrid1.Item("Kur1TopKDV", iGroup1 - 1).Value = Kur1TopKDV
+            MGrid1.Item("Kur2TopKDV", iGroup1 - 1).Value = Kur2TopKDV
+
+            MGrid1.Item("KDVTutar", iGroup2 + 1).Value = KDVTutar
+            MGrid1.Item("Kur1Top", iGroup2 + 1).Value = Kur1Top
+            MGrid1.Item("Kur2Top", iGroup2 + 1).Value = Kur2Top
+            MGrid1.Item("Kur1TopKDV", iGroup2 + 1).Value = Kur1TopKDV
+            MGrid1.Item("Kur2TopKDV", iGroup2 + 1).Value = Kur2TopKDV
             'Pbar Sonlanir
             AppWorking(False)
 
@@ -356,6 +369,7 @@ Partial Public Class MaliyetForm
             If Not MGrid1.Rows(iGroup1 - 1).Displayed Then MGrid1.FirstDisplayedScrollingRowIndex = iGroup1 - 1
             MGrid_Enableds()
         Catch ex As Exception
+            AppWorking(False)
             AddtoAppDebugger("Exception Raised")
             With ex
                 AddtoAppDebugger("    Source:" & .Source)
