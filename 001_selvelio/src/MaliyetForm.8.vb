@@ -19,7 +19,7 @@ Partial Public Class MaliyetForm
     ''' rows 4 and 9.
     ''' </summary>
     Private Sub Sum_But2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Sum_But2.Click
-        Dim KDVTutar1, Kur1Top1, Kur2Top1, Kur1TopKDV1, Kur2TopKDV1 As Single
+        Dim KDVTutar1, Kur1Top1, Kur2Top1, Kur1TopKDV1, Kur2TopKDV1 As Double
         Dim stSay1 As Integer
         Dim enSay1 As Integer
         Dim i As Integer
@@ -61,9 +61,10 @@ Partial Public Class MaliyetForm
 
             ProjeFunc.AppWorking(True)      'PBar duréna kadar pasif yaptık.....
 
-            ' When no -66 row follows the header, enSay1 stays -100, this loop does not run and
-            ' nothing is totalled. When no header matches, stSay1 is also -100 and the first cell
-            ' access raises into the Catch block.
+            ' When no -66 row follows the header, enSay1 stays -100, this loop does not run, the
+            ' header row gets zero totals and the closing row write raises into the Catch block.
+            ' When no header matches, stSay1 is also -100 and the first cell access raises into
+            ' the Catch block.
             For i = stSay1 To enSay1
 
                 'Application.DoEvents() koyduğumuzda, bu program gerçekten yaparak Execute ediliyor...
@@ -72,34 +73,33 @@ Partial Public Class MaliyetForm
                 Application.DoEvents()
 
                 ' Keeps the value passed to PBar1Move no larger than the maximum it is given,
-                ' which is the group's row count while i is an absolute grid index.
-                If i <= Math.Abs(enSay1 - stSay1) + 1 Then
-                    PBar1Move(i, 0, Math.Abs(enSay1 - stSay1) + 1)
+                ' which is the group's row count; i - stSay1 + 1 is the row's place in the group.
+                If i - stSay1 + 1 <= Math.Abs(enSay1 - stSay1) + 1 Then
+                    PBar1Move(i - stSay1 + 1, 0, Math.Abs(enSay1 - stSay1) + 1)
                 End If
 
                 ' Cell values are converted implicitly because Option Strict is Off. A value that
-                ' cannot become a Single raises into the Catch block, leaving whatever partial
-                ' totals were already written.
+                ' cannot become a Double raises into the Catch block before any total is written.
                 KDVTutar1 = KDVTutar1 + MGrid2.Item("KDVTutar1", i).Value
                 Kur1Top1 = Kur1Top1 + MGrid2.Item("Kur1Top1", i).Value
                 Kur2Top1 = Kur2Top1 + MGrid2.Item("Kur2Top1", i).Value
                 Kur1TopKDV1 = Kur1TopKDV1 + MGrid2.Item("Kur1TopKDV1", i).Value
                 Kur2TopKDV1 = Kur2TopKDV1 + MGrid2.Item("Kur2TopKDV1", i).Value
-
-                ' The header and closing rows are rewritten on every pass, so they hold running
-                ' totals until the last data row is added.
-                MGrid2.Item("KDVTutar1", stSay1 - 1).Value = KDVTutar1
-                MGrid2.Item("Kur1Top1", stSay1 - 1).Value = Kur1Top1
-                MGrid2.Item("Kur2Top1", stSay1 - 1).Value = Kur2Top1
-                MGrid2.Item("Kur1TopKDV1", stSay1 - 1).Value = Kur1TopKDV1
-                MGrid2.Item("Kur2TopKDV1", stSay1 - 1).Value = Kur2TopKDV1
-
-                MGrid2.Item("KDVTutar1", enSay1 + 1).Value = KDVTutar1
-                MGrid2.Item("Kur1Top1", enSay1 + 1).Value = Kur1Top1
-                MGrid2.Item("Kur2Top1", enSay1 + 1).Value = Kur2Top1
-                MGrid2.Item("Kur1TopKDV1", enSay1 + 1).Value = Kur1TopKDV1
-                MGrid2.Item("Kur2TopKDV1", enSay1 + 1).Value = Kur2TopKDV1
             Next
+
+            ' The header and closing rows are written once after the loop, so an empty group
+            ' gets zero totals.
+            MGrid2.Item("KDVTutar1", stSay1 - 1).Value = KDVTutar1
+            MGrid2.Item("Kur1Top1", stSay1 - 1).Value = Kur1Top1
+            MGrid2.Item("Kur2Top1", stSay1 - 1).Value = Kur2Top1
+            MGrid2.Item("Kur1TopKDV1", stSay1 - 1).Value = Kur1TopKDV1
+            MGrid2.Item("Kur2TopKDV1", stSay1 - 1).Value = Kur2TopKDV1
+
+            MGrid2.Item("KDVTutar1", enSay1 + 1).Value = KDVTutar1
+            MGrid2.Item("Kur1Top1", enSay1 + 1).Value = Kur1Top1
+            MGrid2.Item("Kur2Top1", enSay1 + 1).Value = Kur2Top1
+            MGrid2.Item("Kur1TopKDV1", enSay1 + 1).Value = Kur1TopKDV1
+            MGrid2.Item("Kur2TopKDV1", enSay1 + 1).Value = Kur2TopKDV1
 
             ProjeFunc.AppWorking(False)      'PBar duréna kadar pasif yaptık.....
 
@@ -112,6 +112,7 @@ Partial Public Class MaliyetForm
             MGrid2_Enableds()
 
         Catch ex As Exception
+            ProjeFunc.AppWorking(False)
             AddtoAppDebugger("Exception Raised")
             With ex
                 AddtoAppDebugger("    Source:" + .Source)
@@ -389,7 +390,7 @@ Partial Public Class MaliyetForm
 
             End If
 
-            MGrid_Enableds()
+            MGrid2_Enableds()
 
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
@@ -588,8 +589,8 @@ Partial Public Class MaliyetForm
                 .Margins.Right = 100
                 .Margins.Top = 100
                 .Margins.Bottom = 100
-                ' PaperSize is in hundredths of an inch: 1169 by 827 is 11.69 by 8.27 inches.
-                .PaperSize = New System.Drawing.Printing.PaperSize("A4", 1169, 827)
+                ' PaperSize is in hundredths of an inch: 827 by 1169 is 8.27 by 11.69 inches, turned sideways by Landscape.
+                .PaperSize = New System.Drawing.Printing.PaperSize("A4", 827, 1169)
             End With
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
