@@ -125,6 +125,7 @@ Partial Public Class MaliyetForm
             Dim TX_Brush As System.Drawing.Brush
             TX_Brush = Brushes.Black
             Dim TX_Font As Font
+            Dim TX_BoldFont As Font = Nothing
             Dim TX_string As String
             Dim X_Pos As Int32
             Dim Y_Pos As Int32
@@ -141,10 +142,9 @@ Partial Public Class MaliyetForm
                 ' The header is drawn on every page of the table, so each page shows the project
                 ' name and its own page number.
                 TX_string = "Proje Adı : " & MyProje.Name & ". İnce İnşaat Maliyet Tablosu.     Sayfa : " & SayfaNo
-                ' The header's left edge comes from the form caption's length, not from this
-                ' string. For example, a 20-character caption with a font height of 9 puts it 180
-                ' units left of the margin width.
-                X_Pos = e.MarginBounds.Width - Me.Text.Length * TX_Font.Height
+                ' The header's left edge comes from this string's measured width, so the header
+                ' ends at the right margin.
+                X_Pos = e.MarginBounds.Right - CInt(e.Graphics.MeasureString(TX_string, TX_Font).Width)
                 e.Graphics.DrawString(TX_string, TX_Font, Brushes.Brown, X_Pos, Y_Pos + TX_Font.Height)
                 Y_Pos += TX_Font.Height
                 '--------------------------------------------
@@ -154,6 +154,7 @@ Partial Public Class MaliyetForm
                     ' The same check filters header and row cells, so the printed headers stay
                     ' over their values.
                     If IsInIncePrintCols_Check(Col.HeaderText) = True Then
+                        TX_Font.Dispose()
                         TX_Font = New Font("Arial", 6, FontStyle.Bold)
                         TX_string = Col.HeaderText
                         e.Graphics.DrawString(TX_string, TX_Font, Brushes.Navy, X_Pos, Y_Pos + TX_Font.Height)
@@ -164,6 +165,7 @@ Partial Public Class MaliyetForm
                     End If
                 Next
                 Y_Pos += TX_Font.Height
+                TX_BoldFont = TX_Font
                 '--------------------------------------------
                 'Get Row Data
                 X_Pos = PrintDocument1.DefaultPageSettings.Margins.Left
@@ -197,7 +199,9 @@ Partial Public Class MaliyetForm
                                     ' rows and print bold. This relies on MGrid1 keeping a column
                                     ' named "ID".
                                     If Row.Cells("ID").Value < 0 And Row.Cells("ID").Value > -700 Then
-                                        TX_Font = New Font(TX_Font, FontStyle.Bold)
+                                        If TX_BoldFont IsNot Nothing Then TX_BoldFont.Dispose()
+                                        TX_BoldFont = New Font(TX_Font, FontStyle.Bold)
+                                        TX_Font = TX_BoldFont
                                     End If
                                     e.Graphics.DrawString(TX_string, TX_Font, TX_Brush, X_Pos, Y_Pos + TX_Font.Height)
                                     X_Pos += (Col.Width + Col.Width / 10)
@@ -225,6 +229,7 @@ Partial Public Class MaliyetForm
                         End If
                     End If
                 Next
+                If TX_BoldFont IsNot Nothing Then TX_BoldFont.Dispose()
                 ' More pages are asked for while the last printed row is not the grid's last row.
                 ' An empty grid never enters the row loop and leaves drIndex at 0, which is not
                 ' below -1, so only one page of headers prints.
@@ -246,7 +251,7 @@ Partial Public Class MaliyetForm
                 X_Pos = PrintDocument1.DefaultPageSettings.Margins.Left
                 TX_Font = New Font("Arial", 6, FontStyle.Italic)
                 TX_string = "Proje Adı : " & MyProje.Name & ". Kaba İnşaat Maliyet Tablosu.     Sayfa : " & SayfaNo
-                X_Pos = e.MarginBounds.Width - Me.Text.Length * TX_Font.Height
+                X_Pos = e.MarginBounds.Right - CInt(e.Graphics.MeasureString(TX_string, TX_Font).Width)
                 e.Graphics.DrawString(TX_string, TX_Font, Brushes.Brown, X_Pos, Y_Pos + TX_Font.Height)
                 Y_Pos += TX_Font.Height
                 '--------------------------------------------
@@ -254,6 +259,7 @@ Partial Public Class MaliyetForm
                 X_Pos = PrintDocument1.DefaultPageSettings.Margins.Left
                 For Each Col In G_Grid.Columns
                     If IsInKabaPrintCols_Check(Col.HeaderText) = True Then
+                        TX_Font.Dispose()
                         TX_Font = New Font("Arial", 6, FontStyle.Bold)
                         TX_string = Col.HeaderText
                         e.Graphics.DrawString(TX_string, TX_Font, Brushes.Navy, X_Pos, Y_Pos + TX_Font.Height)
@@ -261,6 +267,7 @@ Partial Public Class MaliyetForm
                     End If
                 Next
                 Y_Pos += TX_Font.Height
+                TX_BoldFont = TX_Font
                 '--------------------------------------------
                 'Get Row Data
                 X_Pos = PrintDocument1.DefaultPageSettings.Margins.Left
@@ -282,7 +289,9 @@ Partial Public Class MaliyetForm
                                     ' Same group-row rule as the fine-works table, but keyed on
                                     ' the "ID1" column, which MGrid2 must keep.
                                     If Row.Cells("ID1").Value < 0 And Row.Cells("ID1").Value > -700 Then
-                                        TX_Font = New Font(TX_Font, FontStyle.Bold)
+                                        If TX_BoldFont IsNot Nothing Then TX_BoldFont.Dispose()
+                                        TX_BoldFont = New Font(TX_Font, FontStyle.Bold)
+                                        TX_Font = TX_BoldFont
                                     End If
                                     e.Graphics.DrawString(TX_string, TX_Font, TX_Brush, X_Pos, Y_Pos + TX_Font.Height)
                                     X_Pos += (Col.Width + Col.Width / 10)
@@ -303,6 +312,7 @@ Partial Public Class MaliyetForm
                         End If
                     End If
                 Next
+                If TX_BoldFont IsNot Nothing Then TX_BoldFont.Dispose()
                 If drIndex < G_Grid.Rows.Count - 1 Then
                     e.HasMorePages = True
                     Y_Pos = PrintDocument1.DefaultPageSettings.Margins.Top
@@ -449,13 +459,15 @@ Partial Public Class MaliyetForm
             End If
         Catch ex As Exception
             ' An exception stops printing after the current page, because HasMorePages is only set
-            ' after the rows are drawn and stays false. The details go only to the debug log.
+            ' after the rows are drawn and stays false. The details go to the debug log and the
+            ' message is shown to the user.
             AddtoAppDebugger("Exception Raised")
             With ex
                 AddtoAppDebugger("    Source:" & .Source)
                 AddtoAppDebugger("    StackTrace:" & .StackTrace)
                 AddtoAppDebugger("    Message:" & .Message)
             End With
+            MessageBox.Show(ex.Message, "Yazdırma", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
