@@ -404,15 +404,18 @@ Public Class NakliyeCard
                         ' Trips are the total divided by the load, rounded up. For example, 10 / 3
                         ' = 3.33 gives 4 trips. Setting the value in code does not raise
                         ' CellEndEdit, so the trip rule below is not applied on top of it.
-                        Grid1.Item(5, e.RowIndex).Value = Math.Ceiling(Grid1.Item(2, e.RowIndex).Value / Grid1.Item(3, e.RowIndex).Value)
+                        If CSng(Grid1.Item(3, e.RowIndex).Value) <> 0 Then
+                            Grid1.Item(5, e.RowIndex).Value = Math.Ceiling(Grid1.Item(2, e.RowIndex).Value / Grid1.Item(3, e.RowIndex).Value)
+                        Else
+                            Grid1.Item(5, e.RowIndex).Value = 0
+                        End If
                     Else
                         Grid1.Item(e.ColumnIndex, e.RowIndex).Value = 0
                     End If
                 Case 5
                     If IsNumeric(Grid1.Item(e.ColumnIndex, e.RowIndex).Value) Then
-                        ' A typed trip count is rounded up and then increased by one: 3.2 becomes
-                        ' 5 and 3 becomes 4. Every edit of this cell adds one again.
-                        Grid1.Item(e.ColumnIndex, e.RowIndex).Value = Math.Ceiling(Grid1.Item(e.ColumnIndex, e.RowIndex).Value) + 1
+                        ' A typed trip count is rounded up: 3.2 becomes 4 and 3 stays 3.
+                        Grid1.Item(e.ColumnIndex, e.RowIndex).Value = Math.Ceiling(Grid1.Item(e.ColumnIndex, e.RowIndex).Value)
                     Else
                         Grid1.Item(e.ColumnIndex, e.RowIndex).Value = 0
                     End If
@@ -486,6 +489,7 @@ Public Class NakliyeCard
                 If DegerGir.DialogResult = Windows.Forms.DialogResult.OK Then
                     Grid1.SelectedCells(0).Value = CSng(DegerGir.ReturnValue)
                 End If
+                DegerGir.Dispose()
                 Dim e1 As System.Windows.Forms.DataGridViewCellEventArgs = New System.Windows.Forms.DataGridViewCellEventArgs(Grid1.SelectedCells(0).ColumnIndex, Grid1.SelectedCells(0).RowIndex)
                 ' Runs even when the calculator was cancelled, so the trip count is recalculated
                 ' either way.
