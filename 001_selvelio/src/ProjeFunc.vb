@@ -177,20 +177,20 @@ Module ProjeFunc
                                 .Nodes("P").Nodes("Z" & CStr(i)).Nodes("X" & CStr(j)).Nodes("C" & CStr(k)).Nodes("V" & CStr(l)).ToolTipText = pTip
                             Next
                             For l = 1 To MyProje.KabaInsaati(i).KabaInsIsı(j).IsKalemi(k).KamyonAdet
-                                .Nodes("P").Nodes("Z" & CStr(i)).Nodes("X" & CStr(j)).Nodes("C" & CStr(k)).Nodes.Add("V" & CStr(l), MyProje.KabaInsaati(i).KabaInsIsı(j).IsKalemi(k).Kamyonu(l).Name)
+                                Dim KamyonNode As TreeNode = .Nodes("P").Nodes("Z" & CStr(i)).Nodes("X" & CStr(j)).Nodes("C" & CStr(k)).Nodes.Add("V" & CStr(l), MyProje.KabaInsaati(i).KabaInsIsı(j).IsKalemi(k).Kamyonu(l).Name)
                                 pTip = MyProje.KabaInsaati(i).KabaInsIsı(j).IsKalemi(k).Kamyonu(l).Name & vbCr
                                 pTip += MyProje.KabaInsaati(i).KabaInsIsı(j).IsKalemi(k).Kamyonu(l).Sefer & " sefer" & vbCr
                                 pTip += MyProje.KabaInsaati(i).KabaInsIsı(j).IsKalemi(k).Kamyonu(l).Hacim & " m3" & vbCr
                                 pTip += MyProje.KabaInsaati(i).KabaInsIsı(j).IsKalemi(k).Kamyonu(l).Comment & vbCr
-                                .Nodes("P").Nodes("Z" & CStr(i)).Nodes("X" & CStr(j)).Nodes("C" & CStr(k)).Nodes("V" & CStr(l)).ToolTipText = pTip
+                                KamyonNode.ToolTipText = pTip
                             Next
                             For l = 1 To MyProje.KabaInsaati(i).KabaInsIsı(j).IsKalemi(k).IsMakineAdet
-                                .Nodes("P").Nodes("Z" & CStr(i)).Nodes("X" & CStr(j)).Nodes("C" & CStr(k)).Nodes.Add("V" & CStr(l), MyProje.KabaInsaati(i).KabaInsIsı(j).IsKalemi(k).IsMakinesi(l).Name)
+                                Dim MakineNode As TreeNode = .Nodes("P").Nodes("Z" & CStr(i)).Nodes("X" & CStr(j)).Nodes("C" & CStr(k)).Nodes.Add("V" & CStr(l), MyProje.KabaInsaati(i).KabaInsIsı(j).IsKalemi(k).IsMakinesi(l).Name)
                                 pTip = MyProje.KabaInsaati(i).KabaInsIsı(j).IsKalemi(k).IsMakinesi(l).Name & vbCr
                                 pTip += MyProje.KabaInsaati(i).KabaInsIsı(j).IsKalemi(k).IsMakinesi(l).Deger & " "
                                 pTip += MyProje.KabaInsaati(i).KabaInsIsı(j).IsKalemi(k).IsMakinesi(l).Birim & " " & vbCr
                                 pTip += MyProje.KabaInsaati(i).KabaInsIsı(j).IsKalemi(k).IsMakinesi(l).Comment & vbCr
-                                .Nodes("P").Nodes("Z" & CStr(i)).Nodes("X" & CStr(j)).Nodes("C" & CStr(k)).Nodes("V" & CStr(l)).ToolTipText = pTip
+                                MakineNode.ToolTipText = pTip
                             Next
 
                         Next
@@ -251,12 +251,12 @@ Module ProjeFunc
 
 
                             For l = 1 To MyProje.Bloku(i).Dairesi(j).IsKalemi(k).IsMakineAdet
-                                .Nodes("P").Nodes("B" & CStr(i)).Nodes("D" & CStr(j)).Nodes("ID" & CStr(k)).Nodes.Add("AD" & CStr(l), MyProje.Bloku(i).Dairesi(j).IsKalemi(k).IsMakinesi(l).Name)
+                                Dim MakineNode As TreeNode = .Nodes("P").Nodes("B" & CStr(i)).Nodes("D" & CStr(j)).Nodes("ID" & CStr(k)).Nodes.Add("AD" & CStr(l), MyProje.Bloku(i).Dairesi(j).IsKalemi(k).IsMakinesi(l).Name)
                                 pTip = MyProje.Bloku(i).Dairesi(j).IsKalemi(k).IsMakinesi(l).Name & vbCr
                                 pTip += MyProje.Bloku(i).Dairesi(j).IsKalemi(k).IsMakinesi(l).Deger & " "
                                 pTip += MyProje.Bloku(i).Dairesi(j).IsKalemi(k).IsMakinesi(l).Birim & " " & vbCr
                                 pTip += MyProje.Bloku(i).Dairesi(j).IsKalemi(k).IsMakinesi(l).Comment & vbCr
-                                .Nodes("P").Nodes("B" & CStr(i)).Nodes("D" & CStr(j)).Nodes("ID" & CStr(k)).Nodes("AD" & CStr(l)).ToolTipText = pTip
+                                MakineNode.ToolTipText = pTip
                             Next
                         Next
 
