@@ -101,8 +101,6 @@ Partial Public Module DefMod
                                 ExistInMyMalIsMakinesi = k
                                 Exit Function
                             End If
-                            ExistInMyMalIsMakinesi = -1
-                            Exit Function
                         ElseIf Mazotlu Then
                             If pMyMal.Length - 1 < k + 1 Then
                                 ExistInMyMalIsMakinesi = -1
