@@ -247,14 +247,14 @@ Partial Public Module DefMod
             Dim TempObj As New Blok
             For t = BlokAdet To 1 Step -1
                 ' Reads from this instance's array, which still holds the original blocks.
-                TempObj = Bloku(t)
+                TempObj = Bloku(BlokAdet + 1 - t)
                 TempClas.RemoveBlok(t)
                 TempClas.AddBlok(TempObj.Clone)
             Next
             ' Declared Object, so Clone below is called late-bound.
             Dim TempObjKaba As Object = New KabaInsaat
             For t = KabaINSAdet To 1 Step -1
-                TempObjKaba = KabaInsaati(t)
+                TempObjKaba = KabaInsaati(KabaINSAdet + 1 - t)
                 TempClas.RemoveKaba(t)
                 TempClas.AddKaba(TempObjKaba.Clone)
             Next
@@ -414,7 +414,6 @@ Partial Public Module DefMod
                             If (pMyMal(t + 1).ID = -700) And (pMyMal(t + 2).ID = -702) Then
                                 Return t
                             End If
-                            Return -1
                         ElseIf Mazotlu Then
                             If pMyMal.Length - 1 < t + 1 Then Return -1
                             If (pMyMal(t + 1).ID = -700) Then
