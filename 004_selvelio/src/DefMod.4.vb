@@ -187,7 +187,7 @@ Partial Public Module DefMod
                 For i As Long = DaireAdet To 1 Step -1
                     ' Dairesi and DaireAdet here are the original's. The loop bounds are read
                     ' once, before the clone's count starts changing.
-                    newDaire = Dairesi(i)
+                    newDaire = Dairesi(DaireAdet - i + 1)
                     .RemoveDaire(i)
                     .AddDaire(newDaire.Clone)
                 Next
@@ -195,13 +195,13 @@ Partial Public Module DefMod
                 ' converted when it is passed to AddIskalem.
                 Dim newIsKalem As Object = New IsKalem
                 For i As Long = IsKalemAdet To 1 Step -1
-                    newIsKalem = IsKalemi(i)
+                    newIsKalem = IsKalemi(IsKalemAdet - i + 1)
                     .RemoveIsKalem(i)
                     .AddIskalem(newIsKalem.Clone)
                 Next
                 Dim newTugla As Object = New Tugla
                 For i As Long = TuglaAdet To 1 Step -1
-                    newTugla = Tuglasi(i)
+                    newTugla = Tuglasi(TuglaAdet - i + 1)
                     .RemoveTugla(i)
                     .AddTugla(newTugla.Clone)
                 Next
@@ -388,8 +388,7 @@ Partial Public Module DefMod
                                 ExistInMyMalIsMakinesi = i
                                 Exit Function
                             Else
-                                ExistInMyMalIsMakinesi = -1
-                                Exit Function
+                                Continue For
                             End If
                         ElseIf Mazotlu Then
                             If pMyMal.Length - 1 < i + 1 Then
