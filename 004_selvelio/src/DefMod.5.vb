@@ -5,13 +5,13 @@ Partial Public Module DefMod
         Partial Public Class SortByKur2Toprev
             Implements IComparer(Of MaliyetSatiriType)
             ''' <summary>
-            ''' Orders lines by Kur2Top, lowest first. It returns -1 only when x is strictly lower,
-            ''' otherwise 0.
+            ''' Orders lines by Kur2Top, lowest first. It returns -1 when x is strictly lower,
+            ''' 1 when x is strictly higher, otherwise 0.
             ''' </summary>
             Public Function Compare(ByVal x As MaliyetSatiriType, ByVal y As MaliyetSatiriType) As Integer Implements System.Collections.Generic.IComparer(Of MaliyetSatiriType).Compare
                 Dim a As MaliyetSatiriType = CType(x, MaliyetSatiriType)
                 Dim b As MaliyetSatiriType = CType(y, MaliyetSatiriType)
-                If a.Kur2Top < b.Kur2Top Then Return -1 Else Return 0
+                If a.Kur2Top < b.Kur2Top Then Return -1 Else If a.Kur2Top > b.Kur2Top Then Return 1 Else Return 0
             End Function
         End Class
         Class SortByKur2TopKDV
@@ -23,7 +23,7 @@ Partial Public Module DefMod
             Public Function Compare(ByVal x As MaliyetSatiriType, ByVal y As MaliyetSatiriType) As Integer Implements System.Collections.Generic.IComparer(Of MaliyetSatiriType).Compare
                 Dim a As MaliyetSatiriType = CType(x, MaliyetSatiriType)
                 Dim b As MaliyetSatiriType = CType(y, MaliyetSatiriType)
-                If b.Kur2TopKDV < a.Kur2TopKDV Then Return -1 Else Return 0
+                If b.Kur2TopKDV < a.Kur2TopKDV Then Return -1 Else If b.Kur2TopKDV > a.Kur2TopKDV Then Return 1 Else Return 0
             End Function
         End Class
         Class SortByKur2TopKDVrev
@@ -34,7 +34,7 @@ Partial Public Module DefMod
             Public Function Compare(ByVal x As MaliyetSatiriType, ByVal y As MaliyetSatiriType) As Integer Implements System.Collections.Generic.IComparer(Of MaliyetSatiriType).Compare
                 Dim a As MaliyetSatiriType = CType(x, MaliyetSatiriType)
                 Dim b As MaliyetSatiriType = CType(y, MaliyetSatiriType)
-                If a.Kur2TopKDV < b.Kur2TopKDV Then Return -1 Else Return 0
+                If a.Kur2TopKDV < b.Kur2TopKDV Then Return -1 Else If a.Kur2TopKDV > b.Kur2TopKDV Then Return 1 Else Return 0
             End Function
         End Class
     End Structure
