@@ -500,6 +500,7 @@ Partial Public Module DefMod
                     AddtoAppDebugger("    StackTrace:" & .StackTrace)
                     AddtoAppDebugger("    Message:" & .Message)
                 End With
+                Return -1
             End Try
         End Function
 
@@ -530,6 +531,7 @@ Partial Public Module DefMod
                     AddtoAppDebugger("    StackTrace:" & .StackTrace)
                     AddtoAppDebugger("    Message:" & .Message)
                 End With
+                Return -1
             End Try
         End Function
 
