@@ -33,6 +33,7 @@ Partial Public Class Form1
                 ' This is written back whatever result the dialog closed with, so a cancel does
                 ' not skip the assignment.
                 MyProje.KabaInsaati(bag).KabaInsIsı(kaba).Nakliye = .MyNakliye
+                .Dispose()
             End With
         Catch ex As Exception
             ' Every handler here logs the exception instead of showing it, so a failed edit looks
@@ -98,6 +99,7 @@ Partial Public Class Form1
                     ' BuzBoruAdet to 3.
                     .BuzBoruAdet = .BuzBorusu.Length
                 End If
+                frmBuzBoru.Dispose()
             End With
 
             RefreshTreeView()
@@ -131,6 +133,7 @@ Partial Public Class Form1
                     .BlokajKalinlik = frmKabaIsNakliye.sBlokajKalinlik
                     .ToprakAltiPerdeAlan = frmKabaIsNakliye.sToprakAltiPerdeAlan
                 End If
+                frmKabaIsNakliye.Dispose()
             End With
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
