@@ -235,11 +235,17 @@ Partial Public Class MaliyetForm
             If MGrid1.SelectedRows.Count <> 0 Then
                 'Ilk Dizi Doldurulması
                 Dim FirstMGrid(MGrid1.SelectedRows.Count - 1) As MaliyetSatiriType
+                Dim SelIdx(MGrid1.SelectedRows.Count - 1) As Integer
+                For i3 = 0 To SelIdx.Length - 1
+                    SelIdx(i3) = MGrid1.SelectedRows(i3).Index
+                Next
+                Array.Sort(SelIdx)
+                Array.Reverse(SelIdx)
                 For i3 = 0 To FirstMGrid.Length - 1
-                    ' Rows are read and written back through the same SelectedRows indices. The
-                    ' sorted rows fill exactly the selected positions, in that collection's order,
-                    ' which need not be top to bottom.
-                    Call AddFromMGrid1(MGrid1.SelectedRows(i3).Index, FirstMGrid(i3))
+                    ' Rows are read and written back through the same row indices. The sorted
+                    ' rows fill exactly the selected positions, from the bottom selected row up, so
+                    ' the descending comparers leave the rows ascending from top to bottom.
+                    Call AddFromMGrid1(SelIdx(i3), FirstMGrid(i3))
                 Next
                 'Dizme Düzeni (Comperer)
                 Select Case SelSorter.Text
@@ -294,7 +300,7 @@ Partial Public Class MaliyetForm
                 For i3 = 0 To FirstMGrid.Length - 1
                     ' AppWorking brackets only the write-back, so the flag is not raised while
                     ' rows are read or sorted.
-                    Call SetTOMGrid1(MGrid1.SelectedRows(i3).Index, FirstMGrid(i3))
+                    Call SetTOMGrid1(SelIdx(i3), FirstMGrid(i3))
                 Next
                 'Appworking=false kapat
                 AppWorking(False)
