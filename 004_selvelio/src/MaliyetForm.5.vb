@@ -30,8 +30,7 @@ Partial Public Class MaliyetForm
                 'Satır dizisini doldur.
                 For itr = 0 To sline.Length - 1 Step 1
                     ' Entries are filled in the order SelectedRows gives them. The write-back
-                    ' below uses that same order, so the two loops must walk SelectedRows the same
-                    ' way.
+                    ' below places them by grid position, so this order does not matter.
                     AddFromMGrid2(MGrid2.SelectedRows(itr).Index, sline(itr))
                 Next
 
@@ -89,10 +88,17 @@ Partial Public Class MaliyetForm
                 'Maliyet Tablosunu yenile.
                 Dim i As Long
                 ' Sorted items go back into the same rows they were read from: entry i lands on
-                ' the row at position i of SelectedRows. Only the row contents move, so the block
+                ' the i-th selected row counted from the bottom, so the descending comparers leave
+                ' the rows ascending from top to bottom. Only the row contents move, so the block
                 ' stays under its heading.
+                Dim rowIdx(0 To sline.Length - 1) As Integer
                 For i = 0 To sline.Length - 1 Step 1
-                    SetTOMGrid2(MGrid2.SelectedRows(i).Index, sline(i))
+                    rowIdx(i) = MGrid2.SelectedRows(i).Index
+                Next
+                Array.Sort(rowIdx)
+                Array.Reverse(rowIdx)
+                For i = 0 To sline.Length - 1 Step 1
+                    SetTOMGrid2(rowIdx(i), sline(i))
                 Next
                 AppWorking(False)
 
@@ -118,15 +124,14 @@ Partial Public Class MaliyetForm
     Private Sub SortZA_But1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SortZA_But1.Click
         Try
 
-            ' The undo state is taken before the selection check, so it is recorded even when the
-            ' sort is then refused.
-            SetUndo_MGrid1()
-
             'Eğer ayrımcı sütün seçili ise uyarı ver ve işlemi sonlandır.
             If CheckSel_Mgrid1() = False Then
                 MessageBox.Show("Bu dizme işlemi iki farklı başlık altındaki terimlerin ve başlık satırlarının kendisininde terim olarak dizilmesine yol açacaktır, maliyet tablosunun stabilitesinin bozulmaması için bu işlem program tarafından iptal edilmiştir." + System.Environment.NewLine + "Satır seçmek için maliyet formunda sol üstte bulunan 'çoktan seçmeli seçenek' ile tabloda olan başlıklardan birini seçip ve yanındaki 'Seç' butonunu kullanabilirsiniz", "Program Tarafından Dizme İşlemine Müdahele", MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 Exit Sub
             End If
+
+            ' The undo state is taken once the selection check has passed.
+            SetUndo_MGrid1()
 
             If MGrid1.SelectedRows.Count <> 0 Then
 
@@ -189,10 +194,17 @@ Partial Public Class MaliyetForm
 
                 'Maliyet Tablosunu yenile.
                 Dim i As Long
-                ' Same write-back rule as MGrid2: entry i goes to the row at position i of
-                ' SelectedRows, the same positions the reading loop used.
+                ' Same write-back rule as MGrid2: entry i goes to the i-th selected row from
+                ' the bottom, the same rows the reading loop used, so the ascending rev comparers
+                ' leave the rows descending from top to bottom.
+                Dim rowIdx(0 To sline.Length - 1) As Integer
                 For i = 0 To sline.Length - 1 Step 1
-                    SetTOMGrid1(MGrid1.SelectedRows(i).Index, sline(i))
+                    rowIdx(i) = MGrid1.SelectedRows(i).Index
+                Next
+                Array.Sort(rowIdx)
+                Array.Reverse(rowIdx)
+                For i = 0 To sline.Length - 1 Step 1
+                    SetTOMGrid1(rowIdx(i), sline(i))
                 Next
 
             End If
@@ -216,15 +228,14 @@ Partial Public Class MaliyetForm
     Private Sub SortZA_But2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SortZA_But2.Click
         Try
 
-            ' The undo state is taken before the check, as in the MGrid1 Z-A handler.
-            SetUndo_MGrid2()
-
             'Eğer ayrımcı sütün seçili ise uyarı ver ve işlemi sonlandır.
             If CheckSel_Mgrid2() = False Then
                 MessageBox.Show("Bu dizme işlemi iki farklı başlık altındaki terimlerin ve başlık satırlarının kendisininde terim olarak dizilmesine yol açacaktır, maliyet tablosunun stabilitesinin bozulmaması için bu işlem program tarafından iptal edilmiştir." + System.Environment.NewLine + "Satır seçmek için maliyet formunda sol üstte bulunan 'çoktan seçmeli seçenek' ile tabloda olan başlıklardan birini seçip ve yanındaki 'Seç' butonunu kullanabilirsiniz", "Program Tarafından Dizme İşlemine Müdahele", MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 Exit Sub
             End If
 
+            ' The undo state is taken after the check, as in the MGrid1 Z-A handler.
+            SetUndo_MGrid2()
 
             If MGrid2.SelectedRows.Count <> 0 Then
 
@@ -285,9 +296,15 @@ Partial Public Class MaliyetForm
                 'Maliyet Tablosunu yenile.
                 Dim i As Long
                 ' Rows are rewritten in place over the same selected positions they were read
-                ' from.
+                ' from, starting from the bottom selected row.
+                Dim rowIdx(0 To sline.Length - 1) As Integer
                 For i = 0 To sline.Length - 1 Step 1
-                    SetTOMGrid2(MGrid2.SelectedRows(i).Index, sline(i))
+                    rowIdx(i) = MGrid2.SelectedRows(i).Index
+                Next
+                Array.Sort(rowIdx)
+                Array.Reverse(rowIdx)
+                For i = 0 To sline.Length - 1 Step 1
+                    SetTOMGrid2(rowIdx(i), sline(i))
                 Next
 
             End If
