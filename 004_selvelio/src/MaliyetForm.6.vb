@@ -280,7 +280,7 @@ Partial Public Class MaliyetForm
         Try
             SetUndo_MGrid1()
             Dim Total_Row, NewTotal_Row As MaliyetSatiriType
-            Dim TotKDVTutar, TotKur1Top, TotKur2Top, TotKur1TopKDV, TotKur2TopKDV As Single
+            Dim TotKDVTutar, TotKur1Top, TotKur2Top, TotKur1TopKDV, TotKur2TopKDV As Double
             ' -100 means "not found", since row indexes are never negative.
             Dim UstSatir As Integer = -100
             Dim AltSatir As Integer = -100
@@ -304,41 +304,40 @@ Partial Public Class MaliyetForm
             AppWorking(True)
             ' Example: a header at row 3, lines at rows 4 to 6 and a -66 row at 7 give rows 4 to 6
             ' summed and the totals written to rows 3 and 7. If the header is directly followed by
-            ' -66, UstSatir is greater than AltSatir, the loop does not run, and both rows keep
-            ' their old values. If no header matches, the loop runs once with i = -100, the
+            ' -66, UstSatir is greater than AltSatir, the loop does not run, and both rows get
+            ' zero totals. If no header matches, the loop runs once with i = -100, the
             ' indexer throws, and the catch logs it.
             For i As Integer = UstSatir To AltSatir
 
                 ' Lets the progress bar repaint. It also lets other queued UI events run while the
                 ' sum is in progress.
                 Application.DoEvents()
-                ' i is the absolute row index, not the position in the section. For rows 5 to 14
-                ' the count is 10, and the bar is updated only for i from 5 to 10.
-                If i <= Math.Abs(AltSatir - UstSatir) + 1 Then PBar1Move(i, 0, Math.Abs(AltSatir - UstSatir) + 1)
+                ' The bar is driven by the position in the section, i - UstSatir + 1, which runs
+                ' from 1 to the section's line count.
+                If i - UstSatir + 1 <= Math.Abs(AltSatir - UstSatir) + 1 Then PBar1Move(i - UstSatir + 1, 0, Math.Abs(AltSatir - UstSatir) + 1)
 
-                ' Cell values are converted late-bound into Single accumulators, which hold about
-                ' 7 significant digits.
+                ' Cell values are converted late-bound into Double accumulators, which hold about
+                ' 15 significant digits.
                 TotKDVTutar += MGrid1.Item("KDVTutar", i).Value
                 TotKur1Top += MGrid1.Item("Kur1Top", i).Value
                 TotKur2Top += MGrid1.Item("Kur2Top", i).Value
                 TotKur1TopKDV += MGrid1.Item("Kur1TopKDV", i).Value
                 TotKur2TopKDV += MGrid1.Item("Kur2TopKDV", i).Value
-
-
-                ' The header row and the -66 end row are rewritten on every pass, so they show
-                ' running totals. Only after the last line do they hold the full section sums.
-                MGrid1.Item("KDVTutar", UstSatir - 1).Value = TotKDVTutar
-                MGrid1.Item("Kur1Top", UstSatir - 1).Value = TotKur1Top
-                MGrid1.Item("Kur2Top", UstSatir - 1).Value = TotKur2Top
-                MGrid1.Item("Kur1TopKDV", UstSatir - 1).Value = TotKur1TopKDV
-                MGrid1.Item("Kur2TopKDV", UstSatir - 1).Value = TotKur2TopKDV
-
-                MGrid1.Item("KDVTutar", AltSatir + 1).Value = TotKDVTutar
-                MGrid1.Item("Kur1Top", AltSatir + 1).Value = TotKur1Top
-                MGrid1.Item("Kur2Top", AltSatir + 1).Value = TotKur2Top
-                MGrid1.Item("Kur1TopKDV", AltSatir + 1).Value = TotKur1TopKDV
-                MGrid1.Item("Kur2TopKDV", AltSatir + 1).Value = TotKur2TopKDV
             Next
+
+            ' The header row and the -66 end row are written once after the loop, so they hold
+            ' the full section sums, or zero for an empty section.
+            MGrid1.Item("KDVTutar", UstSatir - 1).Value = TotKDVTutar
+            MGrid1.Item("Kur1Top", UstSatir - 1).Value = TotKur1Top
+            MGrid1.Item("Kur2Top", UstSatir - 1).Value = TotKur2Top
+            MGrid1.Item("Kur1TopKDV", UstSatir - 1).Value = TotKur1TopKDV
+            MGrid1.Item("Kur2TopKDV", UstSatir - 1).Value = TotKur2TopKDV
+
+            MGrid1.Item("KDVTutar", AltSatir + 1).Value = TotKDVTutar
+            MGrid1.Item("Kur1Top", AltSatir + 1).Value = TotKur1Top
+            MGrid1.Item("Kur2Top", AltSatir + 1).Value = TotKur2Top
+            MGrid1.Item("Kur1TopKDV", AltSatir + 1).Value = TotKur1TopKDV
+            MGrid1.Item("Kur2TopKDV", AltSatir + 1).Value = TotKur2TopKDV
             AppWorking(False)
             If Not MGrid1.Rows(UstSatir - 1).Displayed Then
                 MGrid1.FirstDisplayedScrollingRowIndex = UstSatir - 1
@@ -346,6 +345,7 @@ Partial Public Class MaliyetForm
 
             MGrid_Enableds()
         Catch ex As Exception
+            AppWorking(False)
             AddtoAppDebugger("Exception Raised")
             With ex
                 AddtoAppDebugger("    Source:" & .Source)
@@ -361,7 +361,7 @@ Partial Public Class MaliyetForm
         Try
             SetUndo_MGrid2()
             Dim Total_Row, NewTotal_Row As MaliyetSatiriType
-            Dim TotKDVTutar, TotKur1Top, TotKur2Top, TotKur1TopKDV, TotKur2TopKDV As Single
+            Dim TotKDVTutar, TotKur1Top, TotKur2Top, TotKur1TopKDV, TotKur2TopKDV As Double
             Dim UstSatir As Integer = -100
             Dim AltSatir As Integer = -100
             Dim TanimSec1 As Object = Selection_Combo2.Text
@@ -380,7 +380,7 @@ Partial Public Class MaliyetForm
             For i As Integer = UstSatir To AltSatir
 
                 Application.DoEvents()
-                If i <= Math.Abs(AltSatir - UstSatir) + 1 Then PBar1Move(i, 0, Math.Abs(AltSatir - UstSatir) + 1)
+                If i - UstSatir + 1 <= Math.Abs(AltSatir - UstSatir) + 1 Then PBar1Move(i - UstSatir + 1, 0, Math.Abs(AltSatir - UstSatir) + 1)
 
                 TotKDVTutar += MGrid2.Item("KDVTutar1", i).Value
                 TotKur1Top += MGrid2.Item("Kur1Top1", i).Value
@@ -409,6 +409,7 @@ Partial Public Class MaliyetForm
 
             MGrid2_Enableds()
         Catch ex As Exception
+            AppWorking(False)
             AddtoAppDebugger("Exception Raised")
             With ex
                 AddtoAppDebugger("    Source:" & .Source)
