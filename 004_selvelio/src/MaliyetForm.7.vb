@@ -167,7 +167,7 @@ Partial Public Class MaliyetForm
                     MGrid2_CellEndEdit(MGrid2(MGrid2.SelectedCells(0).ColumnIndex, ind), New System.Windows.Forms.DataGridViewCellEventArgs(MGrid2(MGrid2.SelectedCells(0).ColumnIndex, ind).ColumnIndex, ind))
                 End While
             End If
-            MGrid_Enableds()
+            MGrid2_Enableds()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             AddtoAppDebugger("    Source:" + ex.Source)
@@ -354,8 +354,8 @@ Partial Public Class MaliyetForm
                 .Margins.Right = 100
                 .Margins.Top = 100
                 .Margins.Bottom = 100
-                ' 1169 by 827 hundredths is 11.69 by 8.27 inches.
-                .PaperSize = New System.Drawing.Printing.PaperSize("A4", 1169, 827)
+                ' 827 by 1169 hundredths is 8.27 by 11.69 inches.
+                .PaperSize = New System.Drawing.Printing.PaperSize("A4", 827, 1169)
             End With
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
