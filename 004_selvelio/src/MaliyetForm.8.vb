@@ -20,6 +20,7 @@ Partial Public Class MaliyetForm
             Dim drColor As Brush = Brushes.Black
             Dim s As String
             Dim font As Font
+            Dim boldFont As Font = Nothing
             Dim i, j As Integer
             If TabControl1.SelectedIndex = 2 Then
                 dg = Me.MGrid1
@@ -38,6 +39,7 @@ Partial Public Class MaliyetForm
                     ' The same column check must be used in the row loop, or cells will not line
                     ' up under their headers.
                     If IsInIncePrintCols_Check(dc.HeaderText) Then
+                        font.Dispose()
                         font = New Font("Arial", 6, FontStyle.Bold)
                         s = dc.HeaderText
                         e.Graphics.DrawString(s, font, Brushes.Navy, i, j + font.Height)
@@ -48,6 +50,7 @@ Partial Public Class MaliyetForm
                     End If
                 Next
                 j = j + font.Height
+                boldFont = font
                 i = PrintDocument1.DefaultPageSettings.Margins.Left
                 For Each dr In dg.Rows
                     ' A value of 0 is treated as the starting state and turned into -1, so that
@@ -76,7 +79,9 @@ Partial Public Class MaliyetForm
                                 End If
                                 ' Rows whose ID lies strictly between -700 and 0 print in bold.
                                 If dr.Cells("ID").Value() < 0 And dr.Cells("ID").Value() > -700 Then
-                                    font = New Font(font, FontStyle.Bold)
+                                    If boldFont IsNot Nothing Then boldFont.Dispose()
+                                    boldFont = New Font(font, FontStyle.Bold)
+                                    font = boldFont
                                 End If
                                 e.Graphics.DrawString(s, font, drColor, i, j + font.Height)
                                 i = i + (dc.Width + dc.Width / 10)
@@ -102,6 +107,7 @@ Partial Public Class MaliyetForm
                         drIndex = dr.Index
                     End If
                 Next
+                If boldFont IsNot Nothing Then boldFont.Dispose()
                 ' More pages follow while the last printed row is not the final grid row. For an
                 ' empty grid, Rows.Count - 1 is -1, so this is False.
                 If drIndex < dg.Rows.Count - 1 Then
@@ -129,6 +135,7 @@ Partial Public Class MaliyetForm
                 i = PrintDocument1.DefaultPageSettings.Margins.Left
                 For Each dc In dg.Columns
                     If IsInKabaPrintCols_Check(dc.HeaderText) Then
+                        font.Dispose()
                         font = New Font("Arial", 6, FontStyle.Bold)
                         s = dc.HeaderText
                         e.Graphics.DrawString(s, font, Brushes.Navy, i, j + font.Height)
@@ -136,6 +143,7 @@ Partial Public Class MaliyetForm
                     End If
                 Next
                 j = j + font.Height
+                boldFont = font
                 i = PrintDocument1.DefaultPageSettings.Margins.Left
                 For Each dr In dg.Rows
                     If drIndex = 0 Then drIndex = -1
@@ -154,7 +162,9 @@ Partial Public Class MaliyetForm
                                 End If
                                 ' Rows whose ID1 lies strictly between -700 and 0 print in bold.
                                 If dr.Cells("ID1").Value() < 0 And dr.Cells("ID1").Value() > -700 Then
-                                    font = New Font(font, FontStyle.Bold)
+                                    If boldFont IsNot Nothing Then boldFont.Dispose()
+                                    boldFont = New Font(font, FontStyle.Bold)
+                                    font = boldFont
                                 End If
                                 e.Graphics.DrawString(s, font, drColor, i, j + font.Height)
                                 i = i + (dc.Width + dc.Width / 10)
@@ -174,6 +184,7 @@ Partial Public Class MaliyetForm
                         drIndex = dr.Index
                     End If
                 Next
+                If boldFont IsNot Nothing Then boldFont.Dispose()
                 If drIndex < dg.Rows.Count - 1 Then
                     e.HasMorePages = True
                     j = PrintDocument1.DefaultPageSettings.Margins.Top
