@@ -232,8 +232,8 @@ Partial Public Class MaliyetForm
 
         Try
             ' This mirrors GetValueFromGenel on MGrid2 and its suffixed columns. The section name
-            ' still comes from the first item of Selection_Combo1.
-            IsTanim = Selection_Combo1.Items(0).ToString
+            ' comes from the first item of Selection_Combo2.
+            IsTanim = Selection_Combo2.Items(0).ToString
             For Each MyRow In MGrid2.Rows
                 If (MyRow.Cells("ID1").Value < 0) And (MyRow.Cells("IsTanim1").Value = IsTanim) Then
                     StartIndex = MyRow.Index + 1
