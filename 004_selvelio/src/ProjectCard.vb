@@ -44,12 +44,13 @@ Public Class ProjectCard
                                         frmSantiyeSefi.Text _
                                         )
             ' Save is disabled after a successful save, and focus moves to Close so that leaving
-            ' Close re-enables it. A failed save skips this and the tree refresh, and is only
-            ' logged.
+            ' Close re-enables it. A failed save skips this and the tree refresh, and is logged
+            ' and reported to the user.
             ButSave.Enabled = False
             ButClose.Focus()
             ProjeFunc.RefreshTreeView()
         Catch ex As Exception
+            MsgBox("Proje kartı kaydedilemedi: " & ex.Message, MsgBoxStyle.Exclamation)
             ProjeFunc.AddtoAppDebugger("Exception Raised")
             With ex
                 ProjeFunc.AddtoAppDebugger("    Source:" & .Source)
