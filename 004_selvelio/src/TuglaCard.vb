@@ -3,9 +3,10 @@ Public Class TuglaCard
 
     Private Sub TextboxNothignCheck()
         Try
-            ' Only direct children of the form are visited. frmAdet, frmKum, frmCimento and frmSu
-            ' sit inside Panel1, so an empty Text there is left as it is.
-            For Each dNM As Object In Me.Controls
+            ' Direct children of the form and of Panel1 are visited. frmAdet, frmKum, frmCimento
+            ' and frmSu sit inside Panel1.
+            For Each Cnt As Control In New Control() {Me, Panel1}
+            For Each dNM As Object In Cnt.Controls
                 ' The match is on the exact type name, so a control derived from TextBox is not
                 ' matched. Text is reached late-bound through Object.
                 If dNM.GetType.ToString = "System.Windows.Forms.TextBox" Then
@@ -15,6 +16,7 @@ Public Class TuglaCard
                         dNM.Text = 0
                     End If
                 End If
+            Next
             Next
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
@@ -28,11 +30,11 @@ Public Class TuglaCard
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Try
-            ' This runs before the assignments so that empty top-level boxes convert as 0.
+            ' This runs before the assignments so that empty boxes convert as 0.
             TextboxNothignCheck()
 
             ' Each Text is converted implicitly to the property's type. Text that fails to convert
-            ' stops the remaining assignments and is only logged.
+            ' stops the remaining assignments, is logged, and the dialog stays open.
             SelTugla.Cins = frmCins.Text
             SelTugla.En = frmEn.Text
             SelTugla.Boy = frmBoy.Text
@@ -58,10 +60,10 @@ Public Class TuglaCard
                 AddtoAppDebugger("    StackTrace:" & .StackTrace)
                 AddtoAppDebugger("    Message:" & .Message)
             End With
+            Exit Sub
         End Try
 
-        ' This is outside the Try, so the dialog still closes with OK after a logged failure
-        ' above.
+        ' This is reached only when every value above was saved.
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
@@ -126,6 +128,7 @@ Public Class TuglaCard
         ' The check runs before the pressed character is inserted, so it sees the text as it was
         ' before this key.
         Dim KeyAscii As Short = Asc(e.KeyChar)
+        Dim WasEmpty As Boolean = (sender.Text = "")
 
         If TextLockSingle(KeyAscii) = False Then
             ' Replacing the character with Chr(0) swallows the key.
@@ -133,6 +136,7 @@ Public Class TuglaCard
         End If
 
         TextboxNothignCheck()
+        If WasEmpty Then sender.SelectAll()
     End Sub
 
     ''' <summary>
@@ -140,12 +144,14 @@ Public Class TuglaCard
     ''' </summary>
     Private Sub IntegerTextboxlar_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles frmAdet.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
+        Dim WasEmpty As Boolean = (sender.Text = "")
 
         If TextLockInteger(KeyAscii) = False Then
             e.KeyChar = Nothing
         End If
 
         TextboxNothignCheck()
+        If WasEmpty Then sender.SelectAll()
     End Sub
 
     Private Sub AutoCalcBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoCalcBut.Click
@@ -236,6 +242,7 @@ Public Class TuglaCard
                 ' 1.23456789 becomes 1.234568.
                 frmEn.Text = CSng(Dly.ReturnValue)
             End If
+            Dly.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With ex
@@ -262,6 +269,7 @@ Public Class TuglaCard
             If Dly.DialogResult = System.Windows.Forms.DialogResult.OK Then
                 frmBoy.Text = CSng(Dly.ReturnValue)
             End If
+            Dly.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With ex
@@ -288,6 +296,7 @@ Public Class TuglaCard
             If Dly.DialogResult = System.Windows.Forms.DialogResult.OK Then
                 frmYuk.Text = CSng(Dly.ReturnValue)
             End If
+            Dly.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With ex
@@ -314,6 +323,7 @@ Public Class TuglaCard
             If Dly.DialogResult = System.Windows.Forms.DialogResult.OK Then
                 frmDuvarAlan.Text = CSng(Dly.ReturnValue)
             End If
+            Dly.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With ex
@@ -340,6 +350,7 @@ Public Class TuglaCard
             If Dly.DialogResult = System.Windows.Forms.DialogResult.OK Then
                 frmAdet.Text = CSng(Dly.ReturnValue)
             End If
+            Dly.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With ex
@@ -366,6 +377,7 @@ Public Class TuglaCard
             If Dly.DialogResult = System.Windows.Forms.DialogResult.OK Then
                 frmKum.Text = CSng(Dly.ReturnValue)
             End If
+            Dly.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With ex
@@ -392,6 +404,7 @@ Public Class TuglaCard
             If Dly.DialogResult = System.Windows.Forms.DialogResult.OK Then
                 frmCimento.Text = CSng(Dly.ReturnValue)
             End If
+            Dly.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With ex
@@ -418,6 +431,7 @@ Public Class TuglaCard
             If Dly.DialogResult = System.Windows.Forms.DialogResult.OK Then
                 frmSu.Text = CSng(Dly.ReturnValue)
             End If
+            Dly.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             With ex
