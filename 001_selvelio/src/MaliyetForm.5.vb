@@ -260,6 +260,7 @@ Partial Public Class MaliyetForm
                     MGrid1.EndEdit()
                     MGrid1.SelectedCells(0).Value = CSng(TB_Calc1.ReturnValue)
                 End If
+                TB_Calc1.Dispose()
                 Dim lParam As New System.Windows.Forms.DataGridViewCellEventArgs(MGrid1.SelectedCells(0).ColumnIndex, MGrid1.SelectedCells(0).RowIndex)
                 ' CellEndEdit is called by hand after OK and after Cancel alike. A value set by
                 ' the calculator thus gets the same numeric clean-up and total recalculation as a
@@ -292,6 +293,7 @@ Partial Public Class MaliyetForm
                     MGrid2.EndEdit()
                     MGrid2.SelectedCells(0).Value = CSng(TB_Calc1.ReturnValue)
                 End If
+                TB_Calc1.Dispose()
                 Dim lParam As New System.Windows.Forms.DataGridViewCellEventArgs(MGrid2.SelectedCells(0).ColumnIndex, MGrid2.SelectedCells(0).RowIndex)
                 MGrid2_CellEndEdit(MGrid2.SelectedCells(0), lParam)
             End If

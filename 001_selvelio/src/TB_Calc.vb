@@ -82,6 +82,7 @@ Public Class TB_Calc
             If MyDialog.DialogResult = Windows.Forms.DialogResult.OK Then
                 Box.Text = CSng(MyDialog.ReturnValue)
             End If
+            MyDialog.Dispose()
         Catch ex As Exception
             AddtoAppDebugger("Exception Raised")
             AddtoAppDebugger("    Source:" + ex.Source)
