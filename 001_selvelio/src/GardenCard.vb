@@ -11,7 +11,8 @@ Public Class GardenCard
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Try
-            ' As in MSCard, a box that fails to convert keeps it and every field after it unchanged.
+            ' As in MSCard, a box that fails to convert keeps it and every field after it unchanged,
+            ' and the dialog stays open.
             bAlan = frmAlan.Text
             bCevre = frmCevre.Text
             bCparapet = frmCparapet.Text
@@ -31,6 +32,7 @@ Public Class GardenCard
                 AddtoAppDebugger("    StackTrace:" + ex.StackTrace)
                 AddtoAppDebugger("    Message:" + ex.Message)
             End With
+            Exit Sub
         End Try
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()

@@ -62,9 +62,10 @@ Public Class IsMakineCard
             AddtoAppDebugger("    Source:" & ex.Source)
             AddtoAppDebugger("    StackTrace:" & ex.StackTrace)
             AddtoAppDebugger("    Message:" & ex.Message)
+            Exit Sub
         End Try
-        ' This runs outside the Try, so the dialog always closes with OK; if a conversion threw,
-        ' the fields after it keep their previous values.
+        ' This runs only when the Try completed, so the dialog closes with OK only after every
+        ' field was set.
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
