@@ -473,6 +473,7 @@ Partial Public Module DefMod
                 Next
                 myReturn = -1
             Catch ex As Exception
+                myReturn = -1
                 AddtoAppDebugger("Exception Raised")
                 AddtoAppDebugger("    Source:" & ex.Source)
                 AddtoAppDebugger("    StackTrace:" & ex.StackTrace)
@@ -499,6 +500,7 @@ Partial Public Module DefMod
                 Next
                 myReturn = -1
             Catch ex As Exception
+                myReturn = -1
                 AddtoAppDebugger("Exception Raised")
                 AddtoAppDebugger("    Source:" & ex.Source)
                 AddtoAppDebugger("    StackTrace:" & ex.StackTrace)
@@ -526,6 +528,7 @@ Partial Public Module DefMod
                 Next
                 myReturn = -1
             Catch ex As Exception
+                myReturn = -1
                 AddtoAppDebugger("Exception Raised")
                 AddtoAppDebugger("    Source:" & ex.Source)
                 AddtoAppDebugger("    StackTrace:" & ex.StackTrace)
