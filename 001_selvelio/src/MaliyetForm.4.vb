@@ -254,9 +254,9 @@ Partial Public Class MaliyetForm
 
             Dim mGenMillStartRow As Long = -100
             Dim mGenMillEndRow As Long = -100
-            ' The section title still comes from Selection_Combo1, as in GetValueFromGenel, but it
-            ' is matched against IsTanim1 in grid 2.
-            Dim mriffle As Object = Selection_Combo1.Items(0).ToString()
+            ' The section title comes from the first item of Selection_Combo2, grid 2's own
+            ' headers, and is matched against IsTanim1 in grid 2.
+            Dim mriffle As Object = Selection_Combo2.Items(0).ToString()
 
 
             For Each mRow In MGrid2.Rows
