@@ -245,14 +245,18 @@ Public Class CardTests
         End With
     End Sub
 
-    ' A hall's door, picked from the shipped catalogue, comes off its wall: 18 × 3 − 1 × (2,1 + 0,06).
+    ' A hall's door, picked from the shipped catalogue, comes off its wall: 18 × 3 − 1 × (2,1 + 0,06);
+    ' its block door (1,5 wide, 2 high) takes 3 more off the wall and its width once off the
+    ' skirting: 18 − 1 − 1,5.
     <Fact>
-    Public Sub DaireTumunuHesapla_GivesTheHallWallLessItsDoor_FromTheShippedCatalogue()
+    Public Sub DaireTumunuHesapla_GivesTheHallWallAndSkirtingLessItsDoors_FromTheShippedCatalogue()
         DatabaseTests.YeniVeritabani()
         Dim Adlar As ArrayList = IsKalemNAMELIST("daire", "ah")
         Dim IDs As ArrayList = IsKalemIDLIST("daire", "ah")
         Dim Kapi As Long = IDs(Adlar.IndexOf("Kapı"))
         Dim Siva As Long = IDs(Adlar.IndexOf("Apartman Holü Alçı Sıva"))
+        Dim BlokKapisi As Long = IDs(Adlar.IndexOf("Blok Kapısı"))
+        Dim Zemin As Long = IDs(Adlar.IndexOf("Apartman Holü Zemin"))
         Dim KapiAlt() As Long = Nothing
         SubIsKalemiIDByIsKalemiID(Kapi, KapiAlt)
         ProjeFunc.NewProje()
@@ -264,13 +268,43 @@ Public Class CardTests
             .IsKalemi(1).AddSubIskalem(New SubIsKalem(SubIsKalemNameByID(KapiAlt(0))) With {.ID = KapiAlt(0), .Deger = 1})
             .AddIskalem(New IsKalem("Apartman Holü Alçı Sıva") With {.ID = Siva})
             .IsKalemi(2).AddSubIskalem(New SubIsKalem("Apartman Holü Kaba Alçı Sıva Duvar"))
+            .AddIskalem(New IsKalem("Blok Kapısı") With {.ID = BlokKapisi})
+            .IsKalemi(3).AddSubIskalem(New SubIsKalem("Blok Kapısı Genişlik") With {.ID = 204, .Deger = 1.5})
+            .IsKalemi(3).AddSubIskalem(New SubIsKalem("Blok Kapısı Yükseklik") With {.ID = 205, .Deger = 2})
+            .AddIskalem(New IsKalem("Apartman Holü Zemin") With {.ID = Zemin})
+            .IsKalemi(4).AddSubIskalem(New SubIsKalem("Apartman Holü Süpürgelik"))
         End With
         RefreshTreeView()
         Dim F1 As Form1 = Global.selvelio.My.MyProject.Forms.Form1
         F1.TreeView1.SelectedNode = F1.TreeView1.Nodes("P").Nodes("B1").Nodes("D1")
         F1.Daire2AllCalcMenuItem.PerformClick()
 
-        Assert.Equal(51.84, MyProje.Bloku(1).Dairesi(1).IsKalemi(2).AltIsKalemi(1).Deger, 3)
+        Assert.Equal(48.84, MyProje.Bloku(1).Dairesi(1).IsKalemi(2).AltIsKalemi(1).Deger, 3)
+        Assert.Equal(15.5, MyProje.Bloku(1).Dairesi(1).IsKalemi(4).AltIsKalemi(1).Deger, 3)
+    End Sub
+
+    ' Cancel in the rename prompt keeps the block's name; OK takes the typed one.
+    <Fact>
+    Public Sub BlokRename_CancelKeepsTheName_OkTakesTheTypedOne()
+        ProjeFunc.NewProje()
+        MyProje.AddBlok(New Blok("A Blok"))
+        RefreshTreeView()
+        Dim F1 As Form1 = Global.selvelio.My.MyProject.Forms.Form1
+        For Each Tamam As Boolean In {False, True}
+            F1.TreeView1.SelectedNode = F1.TreeView1.Nodes("P").Nodes("B1")
+            Dim t As New System.Windows.Forms.Timer With {.Interval = 20}
+            AddHandler t.Tick, Sub()
+                                   For Each Soru As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.Text = "Ad Değiştir").ToArray
+                                       t.Stop()
+                                       Soru.Controls.OfType(Of TextBox).First.Text = "B Blok"
+                                       Soru.DialogResult = If(Tamam, DialogResult.OK, DialogResult.Cancel)
+                                   Next
+                               End Sub
+            t.Start()
+            F1.BlokRenameMenuItem.PerformClick()
+            t.Dispose()
+            Assert.Equal(If(Tamam, "B Blok", "A Blok"), MyProje.Bloku(1).Name)
+        Next
     End Sub
 
     ' A garden's node shows "BAHÇE [x1]"; İş Kalemini Değiştir on its work item lists the garden rows.
@@ -306,7 +340,8 @@ Public Class CardTests
                   End Sub)
     End Sub
 
-    ' Under Turkish "." groups thousands; the default thickness must still be 0,5.
+    ' Under Turkish "." groups thousands; the default thickness must still be 0,5. A typed whole
+    ' sleeve count stays as typed.
     <Fact>
     Public Sub BuzBoruCard_DefaultThicknessUnderTurkish_GivesSixPipesFrom10To7()
         Dim Eski As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
@@ -320,10 +355,15 @@ Public Class CardTests
                           c.Grid1.BeginEdit(True)
                           c.Grid1.EditingControl.Text = "7"
                           c.Grid1.EndEdit()
+                          c.Grid1.CurrentCell = c.Grid1(6, 0)
+                          c.Grid1.BeginEdit(True)
+                          c.Grid1.EditingControl.Text = "4"
+                          c.Grid1.EndEdit()
                           c.OK_Button.PerformClick()
                       End Sub)
             Assert.Equal(0.5F, c.SelBuzBoru(0).Thickness)
             Assert.Equal(6, c.SelBuzBoru(0).Adet)
+            Assert.Equal(4, c.SelBuzBoru(0).Manson)
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = Eski
         End Try

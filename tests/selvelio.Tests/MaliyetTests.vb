@@ -165,4 +165,24 @@ Public Class MaliyetTests
         f.Dispose()
     End Sub
 
+    ' Rows picked in any order: A-Z leaves their Miktar ascending from the top down, Z-A descending.
+    <Fact>
+    Public Sub MGrid1_SortAZAndZA_OrderTheSelectedRowsFromTheTop_WhateverOrderTheyWerePickedIn()
+        ProjeFunc.NewProje()
+        MyProje.InceMaliyet = {New MaliyetSatiriType With {.ID = 1, .Miktar = 30}, New MaliyetSatiriType With {.ID = 2, .Miktar = 10}, New MaliyetSatiriType With {.ID = 3, .Miktar = 20}}
+        Dim f As New MaliyetForm
+        f.Show()
+        f.SelSorter.Text = f.MGrid1.Columns("Miktar").HeaderText
+        For Each Dugme As ToolStripButton In {f.SortAZ_But1, f.SortZA_But1}
+            f.MGrid1.ClearSelection()
+            For Each i As Integer In {1, 2, 0}
+                f.MGrid1.Rows(i).Selected = True
+            Next
+            Dugme.PerformClick()
+            Dim Miktarlar As Single() = (From i In {0, 1, 2} Select CSng(f.MGrid1.Rows(i).Cells("Miktar").Value)).ToArray
+            Assert.Equal(If(Dugme Is f.SortAZ_But1, {10.0F, 20.0F, 30.0F}, {30.0F, 20.0F, 10.0F}), Miktarlar)
+        Next
+        f.Dispose()
+    End Sub
+
 End Class
