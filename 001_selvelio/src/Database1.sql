@@ -98,4 +98,4 @@ INSERT INTO AltIsKalemleri (ID, wid, Adi, Birim1, Birim2) VALUES
   (204, 55, 'Blok Kapısı Genişlik', 'm', NULL), (205, 55, 'Blok Kapısı Yükseklik', 'm', NULL),
   (217, 58, 'Dış Cephe Karasıva/Mozaik Sıva/Mantolama', 'm2', NULL), (225, 65, 'Dış Cephe Boya', 'm2', NULL),
   (221, 61, 'Dış Cephe Süpürgelik', 'm', NULL), (229, 69, 'Dış Cephe Denizlik', 'm', NULL),
-  (278, 90, 'Blok Kapısı Genişlik', 'm', NULL), (279, 90, 'Blok Kapısı Yükseklik', 'm', NULL), (214, 57, 'Dış Cephe Kaplama', 'm2', NULL);
+  (278, 90, 'Blok Kapısı Yükseklik', 'm', NULL), (279, 90, 'Blok Kapısı Genişlik', 'm', NULL), (214, 57, 'Dış Cephe Kaplama', 'm2', NULL);
