@@ -59,7 +59,7 @@ Partial Public Module DefMod
                                     Else
                                         ' Merging only adds to Miktar. The description, unit and
                                         ' comment of the first matching entry are kept.
-                                        AddHK(BulunduMu).Miktar += (CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem)).MinhaliDeger() * .ScaleFactor
+                                        AddHK(BulunduMu).Miktar += .IsKalemi(i).AltIsKalemi(k).MinhaliDeger() * .ScaleFactor
                                     End If
                                 Next
                             Next
@@ -97,7 +97,7 @@ Partial Public Module DefMod
                                                         AddHK(j).Comment = Trim(.IsKalemi(i).IsMakinesi(k).Comment)
                                                         j += 1
                                                         'Mazot
-                                                        If (CType((.IsKalemi(i).IsMakinesi(k)), DefMod.IsMakine)).Mazot > 0 Then
+                                                        If .IsKalemi(i).IsMakinesi(k).Mazot > 0 Then
                                                             ReDim Preserve AddHK(j)
                                                             AddHK(j).wID = .IsKalemi(i).ID
                                                             ' Fixed negative IDs mark rows with no catalog sub
@@ -121,7 +121,7 @@ Partial Public Module DefMod
                                                             j += 1
                                                         End If
                                                         'TamiratBakim
-                                                        If (CType((.IsKalemi(i).IsMakinesi(k)), DefMod.IsMakine)).TamiratBakim = True Then
+                                                        If .IsKalemi(i).IsMakinesi(k).TamiratBakim = True Then
                                                             ReDim Preserve AddHK(j)
                                                             AddHK(j).wID = .IsKalemi(i).ID
                                                             AddHK(j).ID = -701
@@ -137,7 +137,7 @@ Partial Public Module DefMod
                                                             j += 1
                                                         End If
                                                         'OzelGider
-                                                        If (CType((.IsKalemi(i).IsMakinesi(k)), DefMod.IsMakine)).OzelGider = True Then
+                                                        If .IsKalemi(i).IsMakinesi(k).OzelGider = True Then
                                                             ReDim Preserve AddHK(j)
                                                             AddHK(j).wID = .IsKalemi(i).ID
                                                             AddHK(j).ID = -702
@@ -198,15 +198,15 @@ Partial Public Module DefMod
                                                 ' of the match, so doors of equal size with
                                                 ' different comments stay separate.
                                                 For k = 1 To .IsKalemi(i).AltIsKalemAdet
-                                                    p = CType(.IsKalemi(i).AltIsKalemi(k), DefMod.SubIsKalem).ID
+                                                    p = .IsKalemi(i).AltIsKalemi(k).ID
                                                     If p <= 279 AndAlso p >= 278 Then '//KAPI
                                                         Select Case p
                                                             Case 278 'YUK
-                                                                KapiBoy = CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem).MinhaliDeger
-                                                                KapiComment += " " & Trim((CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem)).Comments)
+                                                                KapiBoy = .IsKalemi(i).AltIsKalemi(k).MinhaliDeger
+                                                                KapiComment += " " & Trim(.IsKalemi(i).AltIsKalemi(k).Comments)
                                                             Case 279 'EN
-                                                                KapiEn = CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem).MinhaliDeger
-                                                                KapiComment += " " & Trim((CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem)).Comments)
+                                                                KapiEn = .IsKalemi(i).AltIsKalemi(k).MinhaliDeger
+                                                                KapiComment += " " & Trim(.IsKalemi(i).AltIsKalemi(k).Comments)
                                                         End Select
                                                     End If
                                                 Next 'Kapi yukselik ve eni
@@ -246,7 +246,7 @@ Partial Public Module DefMod
                                                 For k = 1 To .IsKalemi(i).AltIsKalemAdet
                                                     ' Only sub item 419 is counted under item 114; every
                                                     ' other sub item of it is ignored.
-                                                    z = CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem).ID
+                                                    z = .IsKalemi(i).AltIsKalemi(k).ID
                                                     If z = 419 Then 'Sin_Masrafsiz_Vazoneli_Kapi
                                                         ' Matching is on the sub item value rather than its
                                                         ' name, and that value leads the description at 195.
@@ -259,7 +259,7 @@ Partial Public Module DefMod
                                                             AddHK(j).ID = .IsKalemi(i).AltIsKalemi(k).ID
                                                             AddHK(j).wIDName = .IsKalemi(i).Name
                                                             AddHK(j).IDName = .IsKalemi(i).AltIsKalemi(k).Name
-                                                            AddHK(j).IsTanim = (CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem)).MinhaliDeger & " " & .IsKalemi(i).Name
+                                                            AddHK(j).IsTanim = .IsKalemi(i).AltIsKalemi(k).MinhaliDeger & " " & .IsKalemi(i).Name
                                                             AddHK(j).Miktar = 1 * Bloku(BlokID).ScaleFactor * .ScaleFactor
                                                             AddHK(j).Birim = "adet"
                                                             AddHK(j).Comment = Trim(.IsKalemi(i).AltIsKalemi(k).Comments)
@@ -280,12 +280,12 @@ Partial Public Module DefMod
                                                         AddHK(j).wIDName = .IsKalemi(i).Name
                                                         AddHK(j).IDName = .IsKalemi(i).AltIsKalemi(k).Name
                                                         AddHK(j).IsTanim = AddHK(j).Auto_IsTanim
-                                                        AddHK(j).Miktar = (CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem)).MinhaliDeger() * Bloku(BlokID).ScaleFactor * .ScaleFactor
+                                                        AddHK(j).Miktar = .IsKalemi(i).AltIsKalemi(k).MinhaliDeger() * Bloku(BlokID).ScaleFactor * .ScaleFactor
                                                         AddHK(j).Birim = .IsKalemi(i).AltIsKalemi(k).Birim
                                                         AddHK(j).Comment = Trim(.IsKalemi(i).AltIsKalemi(k).Comments)
                                                         j += 1
                                                     Else
-                                                        AddHK(BulunduMu).Miktar += (CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem)).MinhaliDeger() * Bloku(BlokID).ScaleFactor * .ScaleFactor
+                                                        AddHK(BulunduMu).Miktar += .IsKalemi(i).AltIsKalemi(k).MinhaliDeger() * Bloku(BlokID).ScaleFactor * .ScaleFactor
                                                     End If
                                                 Next
                                         End Select
@@ -402,12 +402,12 @@ Partial Public Module DefMod
                                                         ' floor factors. Inside this With, .ScaleFactor is
                                                         ' the floor's own, so the apartment factor has to be
                                                         ' reached through Bloku(BlokID).Dairesi(DaireID).
-                                                        AddHK(j).Miktar = (CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem)).MinhaliDeger() * Bloku(BlokID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).ScaleFactor * .ScaleFactor
+                                                        AddHK(j).Miktar = .IsKalemi(i).AltIsKalemi(k).MinhaliDeger() * Bloku(BlokID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).ScaleFactor * .ScaleFactor
                                                         AddHK(j).Birim = .IsKalemi(i).AltIsKalemi(k).Birim
                                                         AddHK(j).Comment = Trim(.IsKalemi(i).AltIsKalemi(k).Comments)
                                                         j += 1
                                                     Else
-                                                        AddHK(BulunduMu).Miktar += (CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem)).MinhaliDeger() * Bloku(BlokID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).ScaleFactor * .ScaleFactor
+                                                        AddHK(BulunduMu).Miktar += .IsKalemi(i).AltIsKalemi(k).MinhaliDeger() * Bloku(BlokID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).ScaleFactor * .ScaleFactor
                                                     End If
                                                 Next
                                             Next
@@ -443,7 +443,7 @@ Partial Public Module DefMod
                                                                         ' Sub item 40 under item 6 is left out both here and
                                                                         ' in the merge branch at 391, so the two exclusion
                                                                         ' lists must stay the same.
-                                                                        Select Case CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem).ID
+                                                                        Select Case .IsKalemi(i).AltIsKalemi(k).ID
                                                                             Case 40 'PARKE_KAPLAMASI_LAMINED
                                                                             Case Else
                                                                                 AddHK(j).wID = .IsKalemi(i).ID
@@ -454,7 +454,7 @@ Partial Public Module DefMod
                                                                                 ' Room quantities carry all four factors: block,
                                                                                 ' apartment, floor and room. For example, a value of
                                                                                 ' 10 with factors 2, 3, 1.5 and 1 gives 90.
-                                                                                AddHK(j).Miktar = (CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem)).MinhaliDeger() * Bloku(BlokID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).Kati(KatID).ScaleFactor * .ScaleFactor
+                                                                                AddHK(j).Miktar = .IsKalemi(i).AltIsKalemi(k).MinhaliDeger() * Bloku(BlokID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).Kati(KatID).ScaleFactor * .ScaleFactor
                                                                                 AddHK(j).Birim = .IsKalemi(i).AltIsKalemi(k).Birim
                                                                                 AddHK(j).Comment = Trim(.IsKalemi(i).AltIsKalemi(k).Comments)
                                                                                 j += 1
@@ -464,13 +464,13 @@ Partial Public Module DefMod
                                                                         ' even if it holds sub item 12. The quantity is one
                                                                         ' piece per entry, not the sub item value.
                                                                         If DBOdaKapiSayByName(.Name) = True Then 'HER ODAYA TEK ADET KURULUYOR
-                                                                            Select Case CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem).ID
+                                                                            Select Case .IsKalemi(i).AltIsKalemi(k).ID
                                                                                 Case 12 'ALUMINUM_KISMI_CAMLI_KOMBINE_KAPI
                                                                                     AddHK(j).wID = .IsKalemi(i).ID
                                                                                     AddHK(j).ID = .IsKalemi(i).AltIsKalemi(k).ID
                                                                                     AddHK(j).wIDName = .IsKalemi(i).Name
                                                                                     AddHK(j).IDName = .IsKalemi(i).AltIsKalemi(k).Name
-                                                                                    AddHK(j).IsTanim = (CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem)).MinhaliDeger & " " & .IsKalemi(i).Name
+                                                                                    AddHK(j).IsTanim = .IsKalemi(i).AltIsKalemi(k).MinhaliDeger & " " & .IsKalemi(i).Name
                                                                                     AddHK(j).Miktar = 1 * Bloku(BlokID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).Kati(KatID).ScaleFactor * .ScaleFactor
                                                                                     AddHK(j).Birim = "adet"
                                                                                     AddHK(j).Comment = Trim(.IsKalemi(i).AltIsKalemi(k).Comments)
@@ -483,7 +483,7 @@ Partial Public Module DefMod
                                                                         AddHK(j).wIDName = .IsKalemi(i).Name
                                                                         AddHK(j).IDName = .IsKalemi(i).AltIsKalemi(k).Name
                                                                         AddHK(j).IsTanim = AddHK(j).Auto_IsTanim
-                                                                        AddHK(j).Miktar = (CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem)).MinhaliDeger() * Bloku(BlokID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).Kati(KatID).ScaleFactor * .ScaleFactor
+                                                                        AddHK(j).Miktar = .IsKalemi(i).AltIsKalemi(k).MinhaliDeger() * Bloku(BlokID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).Kati(KatID).ScaleFactor * .ScaleFactor
                                                                         AddHK(j).Birim = .IsKalemi(i).AltIsKalemi(k).Birim
                                                                         AddHK(j).Comment = Trim(.IsKalemi(i).AltIsKalemi(k).Comments)
                                                                         j += 1
@@ -491,20 +491,20 @@ Partial Public Module DefMod
                                                             Else
                                                                 Select Case .IsKalemi(i).ID
                                                                     Case 6 'BANYO YAPIMI
-                                                                        Select Case CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem).ID
+                                                                        Select Case .IsKalemi(i).AltIsKalemi(k).ID
                                                                             Case 40
                                                                             Case Else
-                                                                                AddHK(BulunduMu).Miktar += (CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem)).MinhaliDeger() * Bloku(BlokID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).Kati(KatID).ScaleFactor * .ScaleFactor
+                                                                                AddHK(BulunduMu).Miktar += .IsKalemi(i).AltIsKalemi(k).MinhaliDeger() * Bloku(BlokID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).Kati(KatID).ScaleFactor * .ScaleFactor
                                                                         End Select
                                                                     Case 7 'JUSTICE
                                                                         If DBOdaKapiSayByName(.Name) = True Then
-                                                                            Select Case CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem).ID
+                                                                            Select Case .IsKalemi(i).AltIsKalemi(k).ID
                                                                                 Case 12
                                                                                     AddHK(BulunduMu).Miktar += 1 * Bloku(BlokID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).Kati(KatID).ScaleFactor * .ScaleFactor
                                                                             End Select
                                                                         End If
                                                                     Case Else
-                                                                        AddHK(BulunduMu).Miktar += (CType((.IsKalemi(i).AltIsKalemi(k)), DefMod.SubIsKalem)).MinhaliDeger() * Bloku(BlokID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).Kati(KatID).ScaleFactor * .ScaleFactor
+                                                                        AddHK(BulunduMu).Miktar += .IsKalemi(i).AltIsKalemi(k).MinhaliDeger() * Bloku(BlokID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).ScaleFactor * Bloku(BlokID).Dairesi(DaireID).Kati(KatID).ScaleFactor * .ScaleFactor
                                                                 End Select
                                                             End If
                                                         Next
