@@ -196,12 +196,12 @@ Partial Public Class MaliyetForm
             Dim mGenMillEndRow As Long = -100
             ' The general section is whatever title comes first in Selection_Combo1. If the picker
             ' is empty, Items(0) throws, the error is logged and nothing is copied.
-            Dim mriffle As Object = Selection_Combo1.Items(0).ToString()
+            Dim mGenelBaslik As Object = Selection_Combo1.Items(0).ToString()
 
 
             For Each mRow In MGrid1.Rows
 
-                If (mRow.Cells("ID").Value < 0 And mRow.Cells("IsTanim").Value = mriffle) Then
+                If (mRow.Cells("ID").Value < 0 And mRow.Cells("IsTanim").Value = mGenelBaslik) Then
                     mGenMillStartRow = mRow.Index + 1
                 End If
                 ' The section ends at the first -66 row after the start header. If there is no -66
@@ -256,12 +256,12 @@ Partial Public Class MaliyetForm
             Dim mGenMillEndRow As Long = -100
             ' The section title comes from the first item of Selection_Combo2, grid 2's own
             ' headers, and is matched against IsTanim1 in grid 2.
-            Dim mriffle As Object = Selection_Combo2.Items(0).ToString()
+            Dim mGenelBaslik As Object = Selection_Combo2.Items(0).ToString()
 
 
             For Each mRow In MGrid2.Rows
 
-                If (mRow.Cells("ID1").Value < 0 And mRow.Cells("IsTanim1").Value = mriffle) Then
+                If (mRow.Cells("ID1").Value < 0 And mRow.Cells("IsTanim1").Value = mGenelBaslik) Then
                     mGenMillStartRow = mRow.Index + 1
                 End If
                 If (mRow.Cells("ID1").Value = -66 AndAlso mGenMillStartRow <> -100) Then
