@@ -480,8 +480,8 @@ Public Class NakliyeCard
                 Dim IcerikDegeri As Double = Grid1.SelectedCells(0).Value
                 Dim ItemType() As CalcItemType
                 Call SagTusItemleri(ItemType)
-                Dim klason As Point = System.Windows.Forms.Cursor.Position
-                Dim DegerGir As TB_Calc = New TB_Calc(klason.X, klason.Y, IcerikDegeri.ToString)
+                Dim ImlecKonumu As Point = System.Windows.Forms.Cursor.Position
+                Dim DegerGir As TB_Calc = New TB_Calc(ImlecKonumu.X, ImlecKonumu.Y, IcerikDegeri.ToString)
                 If Not IsNothing(ItemType) Then
                     DegerGir.GetItem = ItemType
                 End If
