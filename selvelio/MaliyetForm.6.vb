@@ -30,15 +30,12 @@ Partial Public Class MaliyetForm
             If (MGrid1.SelectedRows.Count <> 0) Then
                 ' Upper bound is Count - 1, so the array has exactly one slot per selected row.
                 Dim LastIC_ItmArr_Sort(MGrid1.SelectedRows.Count - 1) As MaliyetSatiriType
-                Dim SelIdx_Sort(MGrid1.SelectedRows.Count - 1) As Integer
+                Dim SelIdx_Sort() As Integer = SelectedIndexesBottomUp(MGrid1)
                 Dim i_LastIC_ItmArr_Sort As Long
 
                 For i_LastIC_ItmArr_Sort = 0 To LastIC_ItmArr_Sort.Length - 1 Step 1
-                    SelIdx_Sort(i_LastIC_ItmArr_Sort) = MGrid1.SelectedRows.Item(i_LastIC_ItmArr_Sort).Index
                     AddFromMGrid1(SelIdx_Sort(i_LastIC_ItmArr_Sort), LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
                 Next i_LastIC_ItmArr_Sort
-                Array.Sort(SelIdx_Sort)
-                Array.Reverse(SelIdx_Sort)
 
                 'SORTING ACTIONS
                 Select Case SelSorter.Text
@@ -93,9 +90,9 @@ Partial Public Class MaliyetForm
                 ' AppWorking(True) is set only around the write-back loop, after sorting has
                 ' finished.
                 AppWorking(True)
-                ' This loop uses the row indices kept from the read loop, in descending order, so
-                ' items land in rows from the bottom selected row up whatever order SelectedRows
-                ' lists them in.
+                ' This loop uses the row indices from SelectedIndexesBottomUp, in descending
+                ' order, so items land in rows from the bottom selected row up whatever order
+                ' SelectedRows lists them in.
                 For i_LastIC_ItmArr_Sort = 0 To LastIC_ItmArr_Sort.Length - 1 Step 1
                     ' Each sorted item goes back to the selected row at the same position in
                     ' descending row index order, so only the row contents are reordered while the
@@ -141,15 +138,12 @@ Partial Public Class MaliyetForm
 
             If (MGrid2.SelectedRows.Count <> 0) Then
                 Dim LastIC_ItmArr_Sort(MGrid2.SelectedRows.Count - 1) As MaliyetSatiriType
-                Dim SelIdx_Sort(MGrid2.SelectedRows.Count - 1) As Integer
+                Dim SelIdx_Sort() As Integer = SelectedIndexesBottomUp(MGrid2)
                 Dim i_LastIC_ItmArr_Sort As Long
 
                 For i_LastIC_ItmArr_Sort = 0 To LastIC_ItmArr_Sort.Length - 1 Step 1
-                    SelIdx_Sort(i_LastIC_ItmArr_Sort) = MGrid2.SelectedRows.Item(i_LastIC_ItmArr_Sort).Index
                     AddFromMGrid2(SelIdx_Sort(i_LastIC_ItmArr_Sort), LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
                 Next i_LastIC_ItmArr_Sort
-                Array.Sort(SelIdx_Sort)
-                Array.Reverse(SelIdx_Sort)
 
 
                 Select Case SelSorter2.Text
@@ -232,15 +226,12 @@ Partial Public Class MaliyetForm
 
             If (MGrid1.SelectedRows.Count <> 0) Then
                 Dim LastIC_ItmArr_Sort(MGrid1.SelectedRows.Count - 1) As MaliyetSatiriType
-                Dim SelIdx_Sort(MGrid1.SelectedRows.Count - 1) As Integer
+                Dim SelIdx_Sort() As Integer = SelectedIndexesBottomUp(MGrid1)
                 Dim i_LastIC_ItmArr_Sort As Long
 
                 For i_LastIC_ItmArr_Sort = 0 To LastIC_ItmArr_Sort.Length - 1 Step 1
-                    SelIdx_Sort(i_LastIC_ItmArr_Sort) = MGrid1.SelectedRows.Item(i_LastIC_ItmArr_Sort).Index
                     AddFromMGrid1(SelIdx_Sort(i_LastIC_ItmArr_Sort), LastIC_ItmArr_Sort(i_LastIC_ItmArr_Sort))
                 Next i_LastIC_ItmArr_Sort
-                Array.Sort(SelIdx_Sort)
-                Array.Reverse(SelIdx_Sort)
 
                 'SORTING ACTIONS
                 Select Case SelSorter.Text

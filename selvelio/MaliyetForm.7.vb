@@ -22,17 +22,14 @@ Partial Public Class MaliyetForm
             Dim mCalc() As MaliyetSatiriType
             If MGrid2.SelectedRows.Count <> 0 Then
                 ReDim mCalc(MGrid2.SelectedRows.Count - 1)
-                Dim rowIdx(MGrid2.SelectedRows.Count - 1) As Int32
+                Dim rowIdx() As Integer = SelectedIndexesBottomUp(MGrid2)
                 ' The selected row indexes are kept and put in bottom-up order for the write-back
                 ' loop, so each sorted value lands in one of the originally selected slots. For
                 ' example, selected rows 4, 7 and 9 receive the three sorted values in those three
                 ' slots.
                 For i As Int64 = 0 To mCalc.Length - 1
-                    rowIdx(i) = MGrid2.SelectedRows(i).Index
                     AddFromMGrid2(rowIdx(i), mCalc(i))
                 Next
-                Array.Sort(rowIdx)
-                Array.Reverse(rowIdx)
                 ' Matching is on header text, not column name. If two columns had the same header,
                 ' the first Case listed would win.
                 Select Case SelSorter2.Text
@@ -132,6 +129,16 @@ Partial Public Class MaliyetForm
             If top = -1 OrElse row.Index < top Then top = row.Index
         Next
         Return top
+    End Function
+    ''' <summary>
+    ''' The selected rows' indexes from the bottom row up, whatever order SelectedRows lists them
+    ''' in. The sorts write their sorted items to these rows in this order.
+    ''' </summary>
+    Private Function SelectedIndexesBottomUp(ByVal grid As DataGridView) As Integer()
+        Dim idx() As Integer = (From row As DataGridViewRow In grid.SelectedRows Select row.Index).ToArray
+        Array.Sort(idx)
+        Array.Reverse(idx)
+        Return idx
     End Function
     Private Sub FullMoveUp_But2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FullMoveUp_But2.Click
         Try
