@@ -347,7 +347,7 @@ Partial Public Class MaliyetForm
                 ' DoEvents lets pending UI messages, including other clicks, run while this loop
                 ' is still in progress.
                 Application.DoEvents()
-                If i - iGroup1 + 1 <= Abs(iGroup2 - iGroup1) + 1 Then PBar1Move(i - iGroup1 + 1, 0, Abs(iGroup2 - iGroup1) + 1)
+                PBar1Move(i - iGroup1 + 1, 0, Abs(iGroup2 - iGroup1) + 1)
 
                 KDVTutar += MGrid1.Item("KDVTutar", i).Value
                 Kur1Top += MGrid1.Item("Kur1Top", i).Value

@@ -72,11 +72,9 @@ Partial Public Class MaliyetForm
                 '===========================================================================
                 Application.DoEvents()
 
-                ' Keeps the value passed to PBar1Move no larger than the maximum it is given,
-                ' which is the group's row count; i - stSay1 + 1 is the row's place in the group.
-                If i - stSay1 + 1 <= Math.Abs(enSay1 - stSay1) + 1 Then
-                    PBar1Move(i - stSay1 + 1, 0, Math.Abs(enSay1 - stSay1) + 1)
-                End If
+                ' i - stSay1 + 1 is the row's place in the group, so it never passes the group's
+                ' row count, the maximum PBar1Move is given.
+                PBar1Move(i - stSay1 + 1, 0, Math.Abs(enSay1 - stSay1) + 1)
 
                 ' Cell values are converted implicitly because Option Strict is Off. A value that
                 ' cannot become a Double raises into the Catch block before any total is written.
