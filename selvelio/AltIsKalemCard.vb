@@ -74,7 +74,6 @@ Public Class AltIsKalemCard
             OK_Button.Enabled = False
             frmBirim.Enabled = False
         Else
-            OK_Button.Enabled = (frmBirim.Text <> "")
             frmBirim.Enabled = True
         End If
 
