@@ -223,7 +223,8 @@ Module DBFunctions
                 Dim Rd = .ExecuteReader
                 While Rd.Read
                     If DBRead(Rd("ID")) = pID Then
-                        Return DBRead(Rd("kapisi sayilirmi"))
+                        DBOdaKapiSayByID = DBRead(Rd("kapisi sayilirmi"))
+                        Exit While
                     End If
                 End While
                 cn.Close()
@@ -246,7 +247,8 @@ Module DBFunctions
                 Dim Rd = .ExecuteReader
                 While Rd.Read
                     If DBRead(Rd("Adi")) = pNAME Then
-                        Return DBRead(Rd("kapisi sayilirmi"))
+                        DBOdaKapiSayByName = DBRead(Rd("kapisi sayilirmi"))
+                        Exit While
                     End If
                 End While
                 cn.Close()
@@ -988,7 +990,8 @@ Module DBFunctions
                 Dim Rd = .ExecuteReader
                 While Rd.Read
                     If DBRead(Rd("ID")) = pID Then
-                        Return DBRead(Rd("Isler"))
+                        DBKabaINS_NameById = DBRead(Rd("Isler"))
+                        Exit While
                     End If
                 End While
                 cn.Close()
@@ -1010,7 +1013,8 @@ Module DBFunctions
                 Dim Rd = .ExecuteReader
                 While Rd.Read
                     If DBRead(Rd("ID")) = pID Then
-                        Return DBRead(Rd("AltIsler"))
+                        DBKabaINS2_NameById = DBRead(Rd("AltIsler"))
+                        Exit While
                     End If
                 End While
                 cn.Close()
@@ -1032,7 +1036,8 @@ Module DBFunctions
                 Dim Rd = .ExecuteReader
                 While Rd.Read
                     If DBRead(Rd("ID")) = pID Then
-                        Return DBRead(Rd("AltAltIsler"))
+                        DBKabaINS3_NameById = DBRead(Rd("AltAltIsler"))
+                        Exit While
                     End If
                 End While
                 cn.Close()
@@ -1741,7 +1746,8 @@ Module DBFunctions
                 LogLine = ""
                 For jj = 0 To MyDataSet.Tables(TableName).Columns.Count - 1
                     ' A null cell arrives as Nothing. BasHarfiBuyut then throws on its Length call
-                    ' inside that method, which logs it and leaves sText as Nothing.
+                    ' inside that method, which logs it and leaves sText as Nothing, and the cell
+                    ' gets its null back.
                     sText = DBRead(MyDataSet.Tables(TableName).Rows(ii)(jj))
                     ' The column-name test is case-insensitive through ToLower. Non-text columns
                     ' such as ID also pass through here in their string form; digits are
@@ -1749,12 +1755,12 @@ Module DBFunctions
                     If Not MyDataSet.Tables(TableName).Columns(jj).ToString.ToLower.Contains("birim") Then
                         BasHarfiBuyut(True, sText)
                         LogLine &= Space(5) & sText
-                        MyDataSet.Tables(TableName).Rows(ii)(jj) = sText
+                        MyDataSet.Tables(TableName).Rows(ii)(jj) = IIf(sText Is Nothing, DBNull.Value, sText)
                     End If
                     If MyDataSet.Tables(TableName).Columns(jj).ToString.ToLower.Contains("class") Then
                         BasHarfiKucult(True, sText)
                         LogLine &= Space(5) & sText
-                        MyDataSet.Tables(TableName).Rows(ii)(jj) = sText
+                        MyDataSet.Tables(TableName).Rows(ii)(jj) = IIf(sText Is Nothing, DBNull.Value, sText)
                     End If
                 Next
                 AddtoAppDebugger(LogLine)

@@ -37,7 +37,7 @@ Namespace Global.System.Data.OleDb
             Return Command.ExecuteNonQuery()
         End Function
 
-        ' Callers leave readers open and return from inside the read loop; an unfinished SQLite read keeps the file
+        ' Callers leave readers open and stop reading at the row they look for; an unfinished SQLite read keeps the file
         ' locked against every write. So all rows are read here and the statement finished at once.
         Public Function ExecuteReader() As DataTableReader
             Dim rows As New DataTable

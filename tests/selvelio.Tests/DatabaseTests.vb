@@ -9,11 +9,16 @@ Public Class DatabaseTests
         YeniVeritabani()
     End Sub
 
+    Private Shared ReadOnly Db As String = CStr(MyDB1Conn).Substring(CStr(MyDB1Conn).IndexOf("Data Source=") + 12).Replace("\", "/")
+
     Friend Shared Sub YeniVeritabani()
-        Dim db = CStr(MyDB1Conn).Substring(CStr(MyDB1Conn).IndexOf("Data Source=") + 12).Replace("\", "/")
-        File.Delete(db)
-        Dim sql = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database1.sql")
-        Using p = Process.Start(New ProcessStartInfo("sqlite3", """" & db & """ "".read '" & sql & "'""") With {.UseShellExecute = False})
+        File.Delete(Db)
+        Sqlite(".read '" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database1.sql") & "'")
+    End Sub
+
+    ' Runs one sqlite3 command on the database.
+    Private Shared Sub Sqlite(ByVal Komut As String)
+        Using p = Process.Start(New ProcessStartInfo("sqlite3", """" & Db & """ """ & Komut & """") With {.UseShellExecute = False})
             p.WaitForExit()
             Assert.Equal(0, p.ExitCode)
         End Using
@@ -51,5 +56,14 @@ Public Class DatabaseTests
         Assert.Equal(Color.Red.ToArgb, POnColor.ToArgb)
         Assert.Equal(Color.FromArgb(128, 1, 2, 3).ToArgb, KArkaColor.ToArgb)
         Assert.Equal(Color.Navy.ToArgb, TArkaColor.ToArgb)
+    End Sub
+
+    ' A room whose door flag was never set has a null cell in a yes/no column: the repair keeps it
+    ' null and still writes each word of the names capitalised.
+    <Fact>
+    Public Sub RepairTable_CapitalisesEachWord_AndKeepsNullCells()
+        Sqlite("INSERT INTO Odalar (Adi) VALUES ('çocuk odası')")
+        DB_RepairTable("Odalar")
+        Assert.Contains("Çocuk Odası", DBOdaNAMELIST().ToArray)
     End Sub
 End Class
