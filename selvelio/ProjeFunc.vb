@@ -69,6 +69,10 @@ Module ProjeFunc
                 AddtoAppDebugger("    StackTrace:" & .StackTrace)
                 AddtoAppDebugger("    Message:" & .Message)
             End With
+            ' The callers go on with the new project they made before the load; without the file's
+            ' name, Kaydet asks for one instead of writing that project over the file.
+            DefMod.FileName = Nothing
+            MsgBox("Proje dosyası açılamadı: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 

@@ -1,12 +1,17 @@
 Imports System.IO
 Imports System.Linq
 
-' The Dosya menu's items on MDIMain's default instance, as Form1 reaches it; each modal dialog that
-' opens is closed (Cancel) once it is on screen, and its title kept.
+' The Dosya menu's items on MDIMain's default instance, as Form1 reaches it.
 <Collection("Database1")>
 Public Class MDIMainTests
 
     Private Shared Function Tikla(ByVal Item As ToolStripItem) As List(Of String)
+        Return AcilanlariKapat(AddressOf Item.PerformClick)
+    End Function
+
+    ' Runs Is1; each modal dialog that opens meanwhile is closed (Cancel) once it is on screen, and
+    ' its title kept.
+    Friend Shared Function AcilanlariKapat(ByVal Is1 As Action) As List(Of String)
         Dim Acilan As New List(Of String)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 20}
         AddHandler t.Tick, Sub()
@@ -15,7 +20,7 @@ Public Class MDIMainTests
                                Next
                            End Sub
         t.Start()
-        Item.PerformClick()
+        Is1()
         t.Dispose()
         Return Acilan
     End Function

@@ -23,5 +23,13 @@ Public Class ProjeFileTests
         Assert.Equal(2, MyProje.Bloku(1).ScaleFactor)
         Assert.Equal("Salon", MyProje.Bloku(1).Dairesi(1).Kati(1).Odasi(1).Name)
         Assert.Equal("Temel", MyProje.KabaInsaati(1).Name)
+
+        ' A file that is no project: the load says so and drops the file's name, so Kaydet cannot
+        ' write the new, empty project over it.
+        File.WriteAllText(Dosya, "proje değil")
+        FileName = Dosya
+        ProjeFunc.NewProje()
+        Assert.Equal(1, MDIMainTests.AcilanlariKapat(Sub() Load_Binary(Dosya)).Count)
+        Assert.Null(FileName)
     End Sub
 End Class
