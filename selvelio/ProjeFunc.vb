@@ -58,6 +58,7 @@ Module ProjeFunc
     Public Sub Load_Binary(ByVal FileName As String)
         Try
             Dim binreader As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            binreader.Binder = New ProjeBinder
             Dim tem() As Byte
             Dim binser As New MemoryStream
             tem = My.Computer.FileSystem.ReadAllBytes(FileName)
@@ -75,6 +76,34 @@ Module ProjeFunc
             MsgBox("Proje dosyası açılamadı: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A project file may name only the types that Proje's fields hold, directly or through the
+    ''' fields of those, so reading a file from elsewhere builds no other class.
+    ''' </summary>
+    Private Class ProjeBinder
+        Inherits Runtime.Serialization.SerializationBinder
+        Private ReadOnly Turler As New HashSet(Of Type)
+
+        Public Sub New()
+            TurEkle(GetType(Proje))
+        End Sub
+
+        Private Sub TurEkle(ByVal Tur As Type)
+            If Tur.IsPrimitive OrElse Not Turler.Add(Tur) Then Exit Sub
+            If Tur.IsArray Then TurEkle(Tur.GetElementType)
+            For Each Alan As Reflection.FieldInfo In Tur.GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+                TurEkle(Alan.FieldType)
+            Next
+        End Sub
+
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            For Each Tur As Type In Turler
+                If Tur.FullName = typeName And Tur.Assembly.FullName = assemblyName Then Return Tur
+            Next
+            Throw New Runtime.Serialization.SerializationException("Proje dosyasında beklenmeyen tür: " & typeName)
+        End Function
+    End Class
 
     Public Sub RefreshTreeView()
         Try
