@@ -203,150 +203,150 @@ Public Class OptionsCard
     End Sub
    
     ''' <summary>
-    ''' Every colour button below follows the same pattern: one shared dialog, then the colour goes
-    ''' to the row label and its sample box. The box must be set, because PutColorsToRam reads only
-    ''' the boxes.
+    ''' Every colour button below follows the same pattern: one shared dialog, then, on OK, the
+    ''' colour goes to the row label and its sample box. The box must be set, because
+    ''' PutColorsToRam reads only the boxes.
     ''' </summary>
     Private Sub ponSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles POnSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         PLabel.ForeColor = ColorDialog1.Color
         POnDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub parkaSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PArkaSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         PLabel.BackColor = ColorDialog1.Color
         PArkaDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub zonSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZOnSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         ZLabel.ForeColor = ColorDialog1.Color
         ZOnDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub zarkaSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZArkaSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         ZLabel.BackColor = ColorDialog1.Color
         ZArkaDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub xonSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XOnSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         XLabel.ForeColor = ColorDialog1.Color
         XOnDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub xarkaSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XarkaSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         XLabel.BackColor = ColorDialog1.Color
         XArkaDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub conSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles COnSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         CLabel.ForeColor = ColorDialog1.Color
         COnDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub carkaSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CArkaSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         CLabel.BackColor = ColorDialog1.Color
         CArkaDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub vonSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VOnSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         VLabel.ForeColor = ColorDialog1.Color
         VOnDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub varkaSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VArkaSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         VLabel.BackColor = ColorDialog1.Color
         VArkaDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub bonSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BOnSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         BLabel.ForeColor = ColorDialog1.Color
         BOnDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub barkaSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BArkaSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         BLabel.BackColor = ColorDialog1.Color
         BArkaDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub donSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DOnSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         Dlabel.ForeColor = ColorDialog1.Color
         DOnDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub darkaSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DArkaSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         Dlabel.BackColor = ColorDialog1.Color
         DArkaDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub konSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KOnSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         KLabel.ForeColor = ColorDialog1.Color
         KOnDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub karkaSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KArkaSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         KLabel.BackColor = ColorDialog1.Color
         KArkaDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub oonSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OOnSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         OLabel.ForeColor = ColorDialog1.Color
         OOnDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub oarkaSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OArkaSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         OLabel.BackColor = ColorDialog1.Color
         OArkaDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub ionSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IOnSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         ILabel.ForeColor = ColorDialog1.Color
         IOnDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub iarkaSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IArkaSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         ILabel.BackColor = ColorDialog1.Color
         IArkaDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub aonSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AOnSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         ALabel.ForeColor = ColorDialog1.Color
         AOnDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub aarkaSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AArkaSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         ALabel.BackColor = ColorDialog1.Color
         AArkaDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub tonSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TOnSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         TLabel.ForeColor = ColorDialog1.Color
         TOnDisp.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub tarkaSec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TArkaSec.Click
-        ColorDialog1.ShowDialog()
+        If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         TLabel.BackColor = ColorDialog1.Color
         TArkaDisp.BackColor = ColorDialog1.Color
     End Sub

@@ -340,6 +340,18 @@ Public Class CardTests
                   End Sub)
     End Sub
 
+    ' The colour dialog is shared: Cancel on one row must not give it the colour picked last.
+    <Fact>
+    Public Sub OptionsCard_CancelledColourLeavesTheRowAsItWas()
+        Dim c As New OptionsCard
+        c.Show()
+        Dim Renk As Drawing.Color = c.KArkaDisp.BackColor
+        c.ColorDialog1.Color = Drawing.Color.Yellow
+        MDIMainTests.AcilanlariKapat(AddressOf c.KArkaSec.PerformClick)
+        Assert.Equal(Renk, c.KArkaDisp.BackColor)
+        c.Dispose()
+    End Sub
+
     ' Under Turkish "." groups thousands; the default thickness must still be 0,5. A typed whole
     ' sleeve count stays as typed.
     <Fact>
