@@ -327,15 +327,16 @@ Partial Public Class MaliyetForm
 
     ''' <summary>
     ''' The grids are copied back into MyInceMaliyet and MyKabaMaliyet first, so the comparison sees
-    ''' unsaved edits. Yes stores both tables in the project, No closes without storing, and Cancel
-    ''' keeps the form open. When neither table differs, no prompt appears and MaliyetFormClosed is
-    ''' not set here.
+    ''' unsaved edits. It compares the rows field by field, as the copies are always new arrays. Yes
+    ''' stores both tables in the project, No closes without storing, and Cancel keeps the form
+    ''' open. When neither table differs, no prompt appears and the form closes.
     ''' </summary>
     Private Sub MaliyetForm_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         MGrid1ToMyInceMaliyet()
         MGrid2ToMyKabaMaliyet()
 
-        If Not Equals(MyInceMaliyet, MyProje.InceMaliyet) Or Not Equals(MyKabaMaliyet, MyProje.KabaMaliyet) Then
+        MaliyetFormClosed = True
+        If Not StructuralComparisons.StructuralEqualityComparer.Equals(MyInceMaliyet, MyProje.InceMaliyet) Or Not StructuralComparisons.StructuralEqualityComparer.Equals(MyKabaMaliyet, MyProje.KabaMaliyet) Then
             Dim mResult As DialogResult = MessageBox.Show("Maliyet tablolarını kapatmadan önce kaydetmek istiyormusunuz?", "Maliyet Tablosu Kapat", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
             If mResult = DialogResult.Yes Then
                 MyProje.InceMaliyet = MyInceMaliyet

@@ -305,11 +305,11 @@ Partial Public Class MaliyetForm
         ' edits made in the grids are counted.
         Call MGrid1ToMyInceMaliyet()
         Call MGrid2ToMyKabaMaliyet()
-        ' Object.Equals on arrays compares references, not contents. The prompt appears only when
-        ' the two converters above leave MyInceMaliyet or MyKabaMaliyet pointing at a different
-        ' array than the project holds. If both still match, the form closes with no prompt and
-        ' MaliyetFormClosed is not changed here.
-        If Not Object.Equals(MyInceMaliyet, MyProje.InceMaliyet) Or Not Object.Equals(MyKabaMaliyet, MyProje.KabaMaliyet) Then
+        ' The converters above always make new arrays, so the rows are compared field by field.
+        ' The prompt appears only when a table differs from the one the project holds. If both
+        ' match, the form closes with no prompt.
+        MaliyetFormClosed = True
+        If Not StructuralComparisons.StructuralEqualityComparer.Equals(MyInceMaliyet, MyProje.InceMaliyet) Or Not StructuralComparisons.StructuralEqualityComparer.Equals(MyKabaMaliyet, MyProje.KabaMaliyet) Then
             Chc = MessageBox.Show("Maliyet tablolarını kapatmadan önce kaydetmek istiyormusunuz?", "Maliyet Tablosu Kapat", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
             ' Yes stores the working arrays into the project. Cancel keeps the form open. No
             ' closes it without saving.

@@ -165,6 +165,27 @@ Public Class MaliyetTests
         f.Dispose()
     End Sub
 
+    ' Closing compares the rows, not the arrays: unedited tables close with no question, an edited
+    ' cell brings it, and closing the question (Cancel) keeps the form open.
+    <Fact>
+    Public Sub MaliyetForm_Close_AsksToSaveOnlyWhenATableWasEdited()
+        ProjeFunc.NewProje()
+        MyProje.InceMaliyet = {New MaliyetSatiriType With {.ID = 1, .IsTanim = "Boya", .Miktar = 30}}
+        MyProje.KabaMaliyet = {New MaliyetSatiriType With {.ID = 2, .IsTanim = "Hafriyat", .Miktar = 5}}
+        Dim f As New MaliyetForm
+        f.Show()
+        Assert.Empty(MDIMainTests.AcilanlariKapat(AddressOf f.Close))
+        Assert.True(MaliyetFormClosed)
+
+        f = New MaliyetForm
+        f.Show()
+        f.MGrid1.Rows(0).Cells("Miktar").Value = 31.0F
+        Assert.Equal({"Maliyet Tablosu Kapat"}, MDIMainTests.AcilanlariKapat(AddressOf f.Close))
+        Assert.False(MaliyetFormClosed)
+        f.Dispose()
+        MaliyetFormClosed = True
+    End Sub
+
     ' Rows picked in any order: A-Z leaves their Miktar ascending from the top down, Z-A descending.
     <Fact>
     Public Sub MGrid1_SortAZAndZA_OrderTheSelectedRowsFromTheTop_WhateverOrderTheyWerePickedIn()
